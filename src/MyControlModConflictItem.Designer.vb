@@ -1,0 +1,196 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MyControlModConflictItem
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.LModA = New System.Windows.Forms.Label()
+        Me.LModB = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.BBrowseB = New System.Windows.Forms.Button()
+        Me.BBrowseA = New System.Windows.Forms.Button()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.TConflicts = New System.Windows.Forms.TextBox()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.BMergeMods = New System.Windows.Forms.Button()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'LModA
+        '
+        Me.LModA.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LModA.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LModA.Location = New System.Drawing.Point(0, 0)
+        Me.LModA.Name = "LModA"
+        Me.LModA.Size = New System.Drawing.Size(518, 27)
+        Me.LModA.TabIndex = 0
+        Me.LModA.Text = "LModA"
+        Me.LModA.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LModB
+        '
+        Me.LModB.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LModB.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LModB.Location = New System.Drawing.Point(0, 27)
+        Me.LModB.Name = "LModB"
+        Me.LModB.Size = New System.Drawing.Size(518, 27)
+        Me.LModB.TabIndex = 1
+        Me.LModB.Text = "LModB"
+        Me.LModB.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Panel3)
+        Me.Panel1.Controls.Add(Me.Panel5)
+        Me.Panel1.Controls.Add(Me.Panel4)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Padding = New System.Windows.Forms.Padding(0, 4, 0, 0)
+        Me.Panel1.Size = New System.Drawing.Size(718, 62)
+        Me.Panel1.TabIndex = 2
+        '
+        'BBrowseB
+        '
+        Me.BBrowseB.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BBrowseB.Location = New System.Drawing.Point(3, 28)
+        Me.BBrowseB.Name = "BBrowseB"
+        Me.BBrowseB.Size = New System.Drawing.Size(103, 24)
+        Me.BBrowseB.TabIndex = 4
+        Me.BBrowseB.Text = "Open Folder"
+        Me.BBrowseB.UseVisualStyleBackColor = True
+        '
+        'BBrowseA
+        '
+        Me.BBrowseA.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BBrowseA.Location = New System.Drawing.Point(3, 3)
+        Me.BBrowseA.Name = "BBrowseA"
+        Me.BBrowseA.Size = New System.Drawing.Size(103, 24)
+        Me.BBrowseA.TabIndex = 3
+        Me.BBrowseA.Text = "Open Folder"
+        Me.BBrowseA.UseVisualStyleBackColor = True
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.TConflicts)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(0, 62)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Padding = New System.Windows.Forms.Padding(5)
+        Me.Panel2.Size = New System.Drawing.Size(718, 304)
+        Me.Panel2.TabIndex = 3
+        '
+        'TConflicts
+        '
+        Me.TConflicts.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TConflicts.Font = New System.Drawing.Font("Consolas", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TConflicts.Location = New System.Drawing.Point(5, 5)
+        Me.TConflicts.Multiline = True
+        Me.TConflicts.Name = "TConflicts"
+        Me.TConflicts.ReadOnly = True
+        Me.TConflicts.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TConflicts.Size = New System.Drawing.Size(708, 294)
+        Me.TConflicts.TabIndex = 0
+        Me.TConflicts.WordWrap = False
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.LModB)
+        Me.Panel3.Controls.Add(Me.LModA)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(115, 4)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(518, 58)
+        Me.Panel3.TabIndex = 5
+        '
+        'Panel4
+        '
+        Me.Panel4.Controls.Add(Me.BBrowseA)
+        Me.Panel4.Controls.Add(Me.BBrowseB)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel4.Location = New System.Drawing.Point(0, 4)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(115, 58)
+        Me.Panel4.TabIndex = 6
+        '
+        'Panel5
+        '
+        Me.Panel5.Controls.Add(Me.BMergeMods)
+        Me.Panel5.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Panel5.Location = New System.Drawing.Point(633, 4)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(85, 58)
+        Me.Panel5.TabIndex = 7
+        '
+        'BMergeMods
+        '
+        Me.BMergeMods.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BMergeMods.Location = New System.Drawing.Point(11, 3)
+        Me.BMergeMods.Name = "BMergeMods"
+        Me.BMergeMods.Size = New System.Drawing.Size(69, 49)
+        Me.BMergeMods.TabIndex = 0
+        Me.BMergeMods.Text = "Merge Mods"
+        Me.ToolTip1.SetToolTip(Me.BMergeMods, "Some mod files can be merged to make both mods work together." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "You will need to test the mods after a me" &
+                "rge to see if they" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "work together.")
+        Me.BMergeMods.UseVisualStyleBackColor = True
+        '
+        'MyControlModConflictItem
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 18.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer))
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
+        Me.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "MyControlModConflictItem"
+        Me.Size = New System.Drawing.Size(718, 366)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel5.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents LModA As Label
+    Friend WithEvents LModB As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents BBrowseB As Button
+    Friend WithEvents BBrowseA As Button
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents TConflicts As TextBox
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents BMergeMods As Button
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents ToolTip1 As ToolTip
+End Class

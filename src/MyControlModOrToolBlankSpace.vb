@@ -1,0 +1,6 @@
+''' <summary>
+''' Transparent and empty; it only adds fixed space between list entries.
+''' </summary>
+Public Class MyControlModOrToolBlankSpace
+
+End Class
