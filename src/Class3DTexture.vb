@@ -57,7 +57,7 @@ Public Class Class3DTexture
 
             Dim TempBitmap = New Bitmap(TempImage)
             ' MyGraphics is tied to the passed image and is released by Dispose.
-            MyGraphics = Graphics.FromImage(TempImage)
+            MyGraphics = System.Drawing.Graphics.FromImage(TempImage)
 
 
             Dim TempHBitmap As IntPtr = TempBitmap.GetHbitmap()
@@ -81,7 +81,7 @@ Public Class Class3DTexture
 
         If MyImage Is Nothing = False Then
             Dim TempBitmap = New Bitmap(MyImage)
-            MyGraphics = Graphics.FromImage(MyImage)
+            MyGraphics = System.Drawing.Graphics.FromImage(MyImage)
 
 
             Dim TempHBitmap As IntPtr = TempBitmap.GetHbitmap()

@@ -140,7 +140,7 @@ Public Class ClassAITrailersPaintJobsPrg
 
                 'The folder where the paint job belongs.
                 Dim TheTempFolder As String =
-                    TempBasePath + MyData.SCS.BaseFolders.AITrailersPaintJobsAccessoryRelateDataFiles(TempTrailer.Value.TrailerType, ClassSCS.EGame.NotSet).Replace("/", "\")
+                    TempBasePath + MyData.SCS.BaseFolders.AITrailersCompaniesSiiFiles(TempTrailer.Value.TrailerType, ClassSCS.EGame.NotSet).Replace("/", "\")
 
                 'The folder where the tobj file belongs.
                 Dim TobjFileFolder As String = TempBasePath + MyData.SCS.BaseFolders.AITrailersCompaniesTobjFiles(TempTrailer.Value.TrailerType, ClassSCS.EGame.NotSet).Replace("/", "\")

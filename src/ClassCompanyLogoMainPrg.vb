@@ -184,7 +184,7 @@ Public Class ClassCompanyLogoMainPrg
                         'Create paintjob bitmap
                         TempTruckInfos(i).Scale = MyData.Mods.CompanyLogo.TextureScale
                         Dim TempBitmap As New Bitmap(TempTruckInfos(i).UVMapSizeScaled.Width, TempTruckInfos(i).UVMapSizeScaled.Height, Imaging.PixelFormat.Format32bppArgb)
-                        Dim TempGraphics As Graphics = Graphics.FromImage(TempBitmap)
+                        Dim TempGraphics As Graphics = System.Drawing.Graphics.FromImage(TempBitmap)
                         MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
                         ' The texture stays transparent outside the two logos. The base colour
                         ' reaches the game through the paint job's BaseColor instead.
@@ -320,7 +320,7 @@ Public Class ClassCompanyLogoMainPrg
                     ' 24-bit with no alpha: the base colour is baked into the trailer texture,
                     ' unlike the truck textures.
                     Dim TempTextureBitmap As New Bitmap(TempTrailerBitmapSize.Width, TempTrailerBitmapSize.Height, Imaging.PixelFormat.Format24bppRgb)
-                    Dim TempGraphics As Graphics = Graphics.FromImage(TempTextureBitmap)
+                    Dim TempGraphics As Graphics = System.Drawing.Graphics.FromImage(TempTextureBitmap)
                     MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
 
                     TempGraphics.Clear(MyData.Mods.CompanyLogo.BaseColor)
@@ -422,7 +422,7 @@ Public Class ClassCompanyLogoMainPrg
 
                 'create bitmap image
                 Dim TempBitmap As New Bitmap(TempTrailerInfo.UVMapSizeScaled.Width, TempTrailerInfo.UVMapSizeScaled.Height, Imaging.PixelFormat.Format32bppArgb)
-                Dim TempGraphics As Graphics = Graphics.FromImage(TempBitmap)
+                Dim TempGraphics As Graphics = System.Drawing.Graphics.FromImage(TempBitmap)
                 MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
                 TempGraphics.Clear(Color.Transparent)
 
@@ -458,7 +458,7 @@ Public Class ClassCompanyLogoMainPrg
                     TempTobjDataByte = MyLibs.SCS.GetTobjFileWithHeader("/vehicle/trailer_owned/upgrade/paintjob/" & TempTrailerInfo.TrailerNameVehicle & "/" & TempModInfo.NameForPack & "/Transparent.dds", CType(MyLibs.SourceFiles.GetResource("TobjHeader_Truck_Skin"), Byte()))
                     IO.File.WriteAllBytes(TempTransFile & ".tobj", TempTobjDataByte)
                     Dim TempTransparent As New Bitmap(16, 16, Imaging.PixelFormat.Format32bppArgb)
-                    Dim TempTransGraphs As Graphics = Graphics.FromImage(TempTransparent)
+                    Dim TempTransGraphs As Graphics = System.Drawing.Graphics.FromImage(TempTransparent)
                     TempTransGraphs.Clear(Color.Transparent)
                     TempTransGraphs.Dispose()
 

@@ -193,7 +193,7 @@ Public Class ClassCroppedImage
                 If ApplyGammaCorrection Then GammaCorrection(TempImage)
 
                 Dim TempBmp As New Bitmap(TempImage)
-                Dim TempG As Graphics = Graphics.FromImage(FilteredImage)
+                Dim TempG As Graphics = System.Drawing.Graphics.FromImage(FilteredImage)
                 MyLibs.Graphics.SetGraphicsQuality(TempG)
                 ' This offset, slightly enlarged pass lies under the exact pass that follows, so
                 ' edge pixels that smoothing blends toward transparency have image colour behind
@@ -227,7 +227,7 @@ Public Class ClassCroppedImage
             If ApplyGammaCorrection Then GammaCorrection(TempImage)
 
             Dim TempBmp As New Bitmap(TempImage)
-            Dim TempG As Graphics = Graphics.FromImage(GetCroppedImage)
+            Dim TempG As Graphics = System.Drawing.Graphics.FromImage(GetCroppedImage)
             MyLibs.Graphics.SetGraphicsQuality(TempG)
             TempG.DrawImage(TempBmp, New Rectangle(-2, -2, Crop.Width + 2, Crop.Height + 2), Crop, GraphicsUnit.Pixel)
             TempG.DrawImage(TempBmp, New Rectangle(0, 0, Crop.Width, Crop.Height), Crop, GraphicsUnit.Pixel)
@@ -241,7 +241,7 @@ Public Class ClassCroppedImage
         FilteredCroppedImage = CType(GetCroppedImage().Clone, Image)
         Dim TempBmpResampled As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpFiltered As New Bitmap(FilteredCroppedImage)
-        Dim TempG As Graphics = Graphics.FromImage(TempBmpResampled)
+        Dim TempG As Graphics = System.Drawing.Graphics.FromImage(TempBmpResampled)
         MyLibs.Graphics.SetGraphicsQuality(TempG)
 
         TempG.DrawImage(TempBmpFiltered, New Rectangle(-2, -2, TempSize.Width + 2, TempSize.Height + 2), New Rectangle(0, 0, FilteredCroppedImage.Width, FilteredCroppedImage.Height), GraphicsUnit.Pixel)
@@ -253,7 +253,7 @@ Public Class ClassCroppedImage
     Private Function GetShowCrop(Optional TempAlpha As Integer = 128) As Image
         Dim TempBmp As Bitmap = New Bitmap(MyImage.Width, MyImage.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpImage As Bitmap = New Bitmap(MyImage)
-        Dim TempG As Graphics = Graphics.FromImage(TempBmp)
+        Dim TempG As Graphics = System.Drawing.Graphics.FromImage(TempBmp)
 
         MyLibs.Graphics.SetGraphicsQuality(TempG)
         TempG.DrawImage(TempBmpImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height), New Rectangle(0, 0, MyImage.Width, MyImage.Height), GraphicsUnit.Pixel)
@@ -281,7 +281,7 @@ Public Class ClassCroppedImage
         ' of use.
         AnimatedCrop = New Bitmap(MyImage.Width, MyImage.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpImage As Bitmap = New Bitmap(MyImage)
-        Dim TempG As Graphics = Graphics.FromImage(AnimatedCrop)
+        Dim TempG As Graphics = System.Drawing.Graphics.FromImage(AnimatedCrop)
 
         TempG.DrawImage(TempBmpImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height), New Rectangle(0, 0, MyImage.Width, MyImage.Height), GraphicsUnit.Pixel)
         TempG.FillRectangle(New SolidBrush(Color.FromArgb(CropAlpha, CropAnimColor, CropAnimColor, CropAnimColor)), Crop)

@@ -124,7 +124,7 @@ Public Class ClassDataAITrailerPaintJob
     End Function
     Public Function GetFinalImage(TempSize As Size) As Image
         Dim TempBmp As New Bitmap(TempSize.Width, TempSize.Height)
-        Dim TempG As Graphics = Graphics.FromImage(TempBmp)
+        Dim TempG As Graphics = System.Drawing.Graphics.FromImage(TempBmp)
         MyLibs.Graphics.SetGraphicsQuality(TempG)
         ' Layers go trailer colour, then edited images, then blank locations, which cover anything
         ' drawn beneath them.

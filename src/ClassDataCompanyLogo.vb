@@ -8,6 +8,7 @@ Public Class ClassDataCompanyLogo
     Public OriginalImage As ClassOriginalImage = Nothing
     Public BaseColor As Color = Color.FromArgb(255, 51, 51, 191)
     Public MetallicPaint As Boolean = False
+    Public UseRGBSeparatedColors As Boolean = False
     ''' <summary>
     ''' This path is taken once, when the object is created, so MyData.Mods must already exist and
     ''' later path changes are not followed.
@@ -167,7 +168,7 @@ Public Class ClassDataCompanyLogo
     Public Function AdjustForLicense() As List(Of String)
         Dim returnlist As New List(Of String)
 
-        If MyData.Config.SoftwareLicense = ClassDataConfig.ESoftwareLicense.FreeVersion Then
+        If MyData.Config.SoftwareLicense = ClassConfig.ESoftwareLicense.Free Then
             TextureScale = 0.5F
             returnlist.Add("Texture Resolution has been modified.")
         End If

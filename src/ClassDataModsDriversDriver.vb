@@ -86,7 +86,7 @@ Public Class ClassDataModsDriversDriver
     ''' and last dots, so "+3.J.R.Png" gives UID 3 and name "J.R".
     ''' </summary>
     Public Sub Load(ByVal TempFile As String)
-        Dim TempFileName As String = TempFile.Substring(TempFile.LastIndexOf("\") + 1)
+        Dim TempFileName As String = TempFile.Substring(TempFile.LastIndexOfAny({"\"c, "/"c}) + 1)
         If TempFileName.Substring(0, 1) = "+" Then
             Sex = ESex.Female
         Else
@@ -169,7 +169,7 @@ Public Class ClassDataModsDriversDriver
         Dim FrontBitmap As Bitmap
         FrontBitmap = New Bitmap(_Photo)
         Dim BackBitmapGraphics As Graphics
-        BackBitmapGraphics = Graphics.FromImage(BackBitmap)
+        BackBitmapGraphics = System.Drawing.Graphics.FromImage(BackBitmap)
         BackBitmapGraphics.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         BackBitmapGraphics.DrawImage(FrontBitmap, 0, 0, 96, 96)
         BackBitmapGraphics.Dispose()

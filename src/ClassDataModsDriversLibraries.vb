@@ -25,7 +25,7 @@ Public Class ClassDataModsDriversLibraries
             ' Each subfolder of "Libraries\" is one library, and its folder name becomes Folder.
             For Each TempPath As String In System.IO.Directory.GetDirectories(Path)
                 Dim TempLibrary As New ClassDataModsDriversLibrary
-                TempLibrary.Folder = TempPath.Substring(TempPath.LastIndexOf("\") + 1)
+                TempLibrary.Folder = TempPath.Substring(TempPath.LastIndexOfAny({"\"c, "/"c}) + 1)
                 Libraries.Add(TempLibrary)
 
                 TempLibrary.Load()
@@ -118,7 +118,7 @@ Public Class ClassDataModsDriversLibraries
         For Each TempLibrary As ClassDataModsDriversLibrary In Libraries
             If IO.Directory.Exists(TempLibrary.PathOnDrive) Then
                 For Each TempFile As String In IO.Directory.GetFiles(TempLibrary.PathOnDrive)
-                    Dim TempFilename As String = TempFile.Substring(TempFile.LastIndexOf("\") + 1)
+                    Dim TempFilename As String = TempFile.Substring(TempFile.LastIndexOfAny({"\"c, "/"c}) + 1)
 
                     ' Every file must have a dot after its first character, or Substring throws.
                     ' The UID is the text between them: "x12.png" gives Val("12") = 12, and

@@ -81,7 +81,7 @@ Public Class ClassDataModsNewProfile
     Public Function AdjustForLicense() As List(Of String)
         Dim TempOutput As New List(Of String)
         Select Case MyData.Config.SoftwareLicense
-            Case ClassDataConfiguration.ESoftwareLicense.Free
+            Case ClassConfig.ESoftwareLicense.Free
                 If StartingMoney > 1000000 Then
                     StartingMoney = 1000000
                     TempOutput.Add("Starting money has been set to 1,000,000.")

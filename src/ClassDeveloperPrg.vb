@@ -30,7 +30,7 @@ Public Class ClassDeveloperPrg
         'This sub will handle when a mod type has been chose. 
 
         'Check if the licensing is available.
-        If MyData.Config.SoftwareLicense = EProgrammeLicense.Free Then
+        If MyData.Config.SoftwareLicense = ClassConfig.ESoftwareLicense.Free Then
             'Only pro version is available.
 
             MyLibs.License.ShowOnlyAvailableInPro()

@@ -19,7 +19,7 @@ Public Class ClassLib3DModel
         Dim LocalSize As New Drawing.Size(CInt(TempSize.Width * TempQualityMultiplier), CInt(TempSize.Height * TempQualityMultiplier))
         Dim BitmapUV As New Bitmap(LocalSize.Width, LocalSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim GraphicsUV As Drawing.Graphics = Drawing.Graphics.FromImage(BitmapUV)
-        Graphics.SetGraphicsQuality(GraphicsUV)
+        MyLibs.Graphics.SetGraphicsQuality(GraphicsUV)
 
         GraphicsUV.Clear(BackgroundColor)
         Dim UVFillBrush As New SolidBrush(FillColor)
@@ -60,7 +60,7 @@ Public Class ClassLib3DModel
         GraphicsUV.Dispose() : GraphicsUV = Nothing
         Dim TempBitmap As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempGraphics As Drawing.Graphics = Drawing.Graphics.FromImage(TempBitmap)
-        Graphics.SetGraphicsQuality(TempGraphics)
+        MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
         TempGraphics.DrawImage(BitmapUV, New Drawing.Rectangle(0, 0, TempBitmap.Width, TempBitmap.Height), New Drawing.Rectangle(0, 0, LocalSize.Width, LocalSize.Height), GraphicsUnit.Pixel)
         ' The result is a separate copy, so the bitmaps disposed below are not referenced by it.
         TempImage = (New Bitmap(TempBitmap)).Clone

@@ -8,7 +8,7 @@ Public Class ClassLibConverterPix
         Get
             ' This is the folder of the running executable plus the fixed tool subfolder. It ends
             ' in a backslash so FileExe can be appended directly.
-            Return Application.ExecutablePath.Substring(0, Application.ExecutablePath.LastIndexOf("\") + 1) & "Resources\Tools\Converter Pix\"
+            Return Application.StartupPath & "\Resources\Tools\Converter Pix\"
         End Get
     End Property
     Public ReadOnly Property FileExe() As String
@@ -37,7 +37,7 @@ Public Class ClassLibConverterPix
         Dim Parameters As String = Chr(34) & FolderConverterPix & Chr(34)
         ' Output is redirected, with UseShellExecute False, so the percentage lines can be read
         ' below.
-        Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = Chr(34) & CommandLine & Chr(34), .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters,
+        Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = CommandLine, .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters,
                                          .RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False, .CreateNoWindow = True})
         Dim s As IO.StreamReader = p.StandardOutput
         While Not p.HasExited
@@ -91,8 +91,8 @@ Public Class ClassLibConverterPix
                     End If
                     ' The model is named relative to the base folder, with a leading slash and no
                     ' extension.
-                    Dim Parameters As String = "-b " & FolderMyProfile & " -e " & FolderMyProfile & " -m /" & BaseFilenameNoPath
-                    Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = Chr(34) & CommandLine & Chr(34), .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters})
+                    Dim Parameters As String = "-b """ & FolderMyProfile.TrimEnd("\"c) & """ -e """ & FolderMyProfile.TrimEnd("\"c) & """ -m /" & BaseFilenameNoPath
+                    Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = CommandLine, .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters})
                     ' Waits for the converter with the UI still pumping. There is no cancel check
                     ' in this loop.
                     While Not p.HasExited
@@ -132,8 +132,8 @@ Public Class ClassLibConverterPix
                 If System.IO.File.Exists(CommandLine) Then
                     Dim DestFilename As String = FolderMyProfile & BaseFilenameNoPath & ".pmg"
                     DestFilename.Replace("\", "/")
-                    Dim Parameters As String = "-b " & FolderMyProfile & " -e " & FolderMyProfile & " -m /" & BaseFilenameNoPath
-                    Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = Chr(34) & CommandLine & Chr(34), .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters})
+                    Dim Parameters As String = "-b """ & FolderMyProfile.TrimEnd("\"c) & """ -e """ & FolderMyProfile.TrimEnd("\"c) & """ -m /" & BaseFilenameNoPath
+                    Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = CommandLine, .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters})
                     While Not p.HasExited
                         Application.DoEvents()
                     End While

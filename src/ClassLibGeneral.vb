@@ -105,12 +105,12 @@ Public Class ClassLibGeneral
         Dim TempDistance As Double = 0
         For Each KVP As KeyValuePair(Of String, Double) In TempValues
             If IsFirst Then
-                TempDistance = Math.Abs(TempValueToFind - KVP.Value)
+                TempDistance = System.Math.Abs(TempValueToFind - KVP.Value)
                 TheKey = KVP.Key
                 IsFirst = False
             End If
-            If Math.Abs(TempValueToFind - KVP.Value) < TempDistance Then
-                TempDistance = Math.Abs(TempValueToFind - KVP.Value)
+            If System.Math.Abs(TempValueToFind - KVP.Value) < TempDistance Then
+                TempDistance = System.Math.Abs(TempValueToFind - KVP.Value)
                 TheKey = KVP.Key
             End If
         Next

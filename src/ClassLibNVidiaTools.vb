@@ -6,9 +6,8 @@ Public Class ClassLibNVidiaTools
 
     Public ReadOnly Property Path As String
         Get
-            ' Keeps the trailing backslash of the executable's folder, so the result always ends
-            ' in "\" and tool names can be appended directly.
-            Return Application.ExecutablePath.Substring(0, Application.ExecutablePath.LastIndexOf("\") + 1) & "Resources\Tools\NVidia\"
+            ' The result always ends in "\", so tool names can be appended directly.
+            Return Application.StartupPath & "\Resources\Tools\NVidia\"
 
         End Get
     End Property
@@ -23,7 +22,7 @@ Public Class ClassLibNVidiaTools
             If IO.File.Exists(FileNvCompress) Then
 
                 Dim StartInfo As New ProcessStartInfo With {
-                    .FileName = ControlChars.Quote & FileNvCompress & ControlChars.Quote,
+                    .FileName = FileNvCompress,
                     .WindowStyle = ProcessWindowStyle.Hidden,
                     .Arguments = " " & TempCompression & " " & ControlChars.Quote & TempSourceFilename & ControlChars.Quote & " " & ControlChars.Quote & TempDDSFile & ControlChars.Quote
                 }
@@ -55,7 +54,7 @@ Public Class ClassLibNVidiaTools
         Try
             Dim FileNvDecompress As String = Path & "nvdecompress.exe"
             If IO.File.Exists(FileNvDecompress) Then
-                Dim TempFolder As String = MyCode.Main.TempFolder
+                Dim TempFolder As String = MyCode.Main.TempFolder(True)
                 Dim TempCopiedFilename As String = TempSourceFilename.Substring(TempSourceFilename.LastIndexOf("\") + 1)
                 Dim TempNoExt As String = TempCopiedFilename.Substring(0, TempCopiedFilename.LastIndexOf("."))
                 Dim TempOutputNoPath As String = TempOutputFilename.Substring(TempOutputFilename.LastIndexOf("\") + 1)
@@ -66,7 +65,7 @@ Public Class ClassLibNVidiaTools
                 IO.File.Copy(TempSourceFilename, TempFolder & "Temp" & TempCopiedFilename)
 
                 Dim StartInfo As New ProcessStartInfo With {
-                    .FileName = ControlChars.Quote & FileNvDecompress & ControlChars.Quote,
+                    .FileName = FileNvDecompress,
                     .WindowStyle = ProcessWindowStyle.Hidden,
                     .Arguments = ControlChars.Quote & TempFolder & "Temp" & TempCopiedFilename & ControlChars.Quote
                 }

@@ -38,7 +38,7 @@ Public Class ClassLibSCS
         '==============================================================
         Dim TempSIIFile As New ClassSCSSIIFile
         '==============================================================
-        Dim TempBase As New ClassSCSBaseFiles.ClassSCSBaseFile
+        Dim TempBase As ClassSCSBaseFile
         TempBase = MyData.SCS.BaseFiles.GetSCSBaseFile(MyData.SCS.GameFolder(ClassSCS.EGame.NotSet, True) & TempBaseFilename)
         TempSIIFile.LoadFromEntry(TempItemName)
         Return TempSIIFile
@@ -160,7 +160,7 @@ Public Class ClassLibSCS
         ' give an empty list.
         Do Until NewValue = ""
             If NewValue.StartsWith("&") Then
-                NewFloats.Add(Math.GetSingleFromHexFloat(NewValue))
+                NewFloats.Add(MyLibs.Math.GetSingleFromHexFloat(NewValue))
             Else
                 MsgBox("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
                 End
@@ -190,7 +190,7 @@ Public Class ClassLibSCS
         Dim NewValue As String = GetNextValue(TempValues)
         Do Until NewValue = ""
             If NewValue.StartsWith("&") Then
-                NewFloats.Add(Math.GetSingleFromHexFloat(NewValue))
+                NewFloats.Add(MyLibs.Math.GetSingleFromHexFloat(NewValue))
             Else
                 MsgBox("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
                 End

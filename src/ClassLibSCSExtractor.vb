@@ -6,7 +6,7 @@ Public Class ClassLibSCSExtractor
 
     Public ReadOnly Property Path As String
         Get
-            Return Application.ExecutablePath.Substring(0, Application.ExecutablePath.LastIndexOf("\") + 1) & "Resources\Tools\SCS\"
+            Return Application.StartupPath & "\Resources\Tools\SCS\"
         End Get
     End Property
 
@@ -42,7 +42,7 @@ Public Class ClassLibSCSExtractor
                     Dim TempParams As String = ControlChars.Quote & TempSCSFile & ControlChars.Quote & " " & ControlChars.Quote & TempBasePath & ControlChars.Quote
                     'Run tool
                     Dim StartInfo As New ProcessStartInfo With {
-                        .FileName = ControlChars.Quote & FileExe & ControlChars.Quote,
+                        .FileName = FileExe,
                         .WindowStyle = ProcessWindowStyle.Hidden,
                         .Arguments = TempParams,
                         .RedirectStandardOutput = True,

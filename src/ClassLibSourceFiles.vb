@@ -106,6 +106,13 @@ Public Class ClassLibSourceFiles
 
     End Function
 
+    ''' <summary>
+    ''' True when a saved copy of the listed entry under Path overrides the embedded resource.
+    ''' </summary>
+    Public Function IsSourceFileLocal(TempName As String) As Boolean
+        Return IO.File.Exists(Path & GetSourceFileByName(TempName).FolderAndFilename)
+    End Function
+
     Public Function GetSourceFileByName(TempName As String) As ClassSourceFile
         '=============================================================
         Dim TempSourceFile As ClassSourceFile = Nothing

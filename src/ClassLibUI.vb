@@ -57,7 +57,7 @@ Public Class ClassLibUI
     ''' Resets progress and the cancel flag for a new run. The cancel handler is added here and
     ''' removed in EndWorkingPanel, so each start needs a matching end.
     ''' </summary>
-    Public Sub StartWorkingPanel(TempWorkProgressTotal As Integer, Optional TempShowCancel As Boolean = True, Optional ByRef TempForm As Form = Nothing, Optional TempUseTimer As Boolean = True)
+    Public Sub StartWorkingPanel(Optional TempWorkProgressTotal As Integer = 0, Optional TempShowCancel As Boolean = True, Optional ByRef TempForm As Form = Nothing, Optional TempUseTimer As Boolean = True)
         WorkProgressTotal = TempWorkProgressTotal
         WorkProgressValue = 0
         WorkCanceled = False

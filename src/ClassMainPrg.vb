@@ -12,7 +12,7 @@ Public Class ClassMainPrg
     Default Public ReadOnly Property TempFolder(ByVal TempCreateFolder As Boolean) As String
         Get
             If TempCreateFolder Then CreateTempFolder()
-            Return "C:\BensEasyModderBEMTempFolder\"
+            Return If(Environment.OSVersion.Platform = PlatformID.Unix, IO.Path.GetTempPath, "C:\") & "BensEasyModderBEMTempFolder\"
         End Get
     End Property
     ''' <summary>

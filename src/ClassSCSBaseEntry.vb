@@ -83,6 +83,7 @@ Public Class ClassSCSBaseEntry
 
         Sii = 5
         Other = 6
+        Sui = 7
     End Enum
 
     Public BaseFileName As String = ""

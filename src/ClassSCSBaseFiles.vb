@@ -25,6 +25,14 @@ Public Class ClassSCSBaseFiles
         End If
     End Sub
 
+    ''' <summary>
+    ''' Loads base.scs and the map DLC archives, so GetEntry finds the game's map sectors.
+    ''' </summary>
+    Public Sub LoadAllSCSMapFiles()
+        GetSCSBaseFile(MyData.SCS.GameFolder(ClassSCS.EGame.NotSet, True) & "base.scs")
+        GetMapDLCs(True)
+    End Sub
+
     Public Function GetSCSBaseFile(ByVal TempFileName As String) As ClassSCSBaseFile
         GetSCSBaseFile = Nothing
         If File.Exists(TempFileName) Then

@@ -96,7 +96,7 @@ Public Class ClassSCSDataPaintJob
         MyLibs.UI.IncreaseWorkProgressValue(1)
         Dim MyIconImage As Image = IconImage
         Dim MyPlayerLogoBitmap As New Bitmap(256, 64)
-        Dim MyGraphics As Graphics = Graphics.FromImage(MyPlayerLogoBitmap)
+        Dim MyGraphics As Graphics = System.Drawing.Graphics.FromImage(MyPlayerLogoBitmap)
         MyLibs.Graphics.SetGraphicsQuality(MyGraphics)
         MyGraphics.Clear(Color.Transparent)
         ' The colour fill is drawn first so that transparent parts of the icon show BaseColor. The

@@ -27,7 +27,7 @@ Public Class ClassSCSDataPlayerLogo
             Directory.CreateDirectory(MyBasePath)
         End If
         Dim PlayerLogoBitmap As New Bitmap(128, 128)
-        Dim PlayerLogoGraphics As Graphics = Graphics.FromImage(PlayerLogoBitmap)
+        Dim PlayerLogoGraphics As Graphics = System.Drawing.Graphics.FromImage(PlayerLogoBitmap)
         MyLibs.Graphics.SetGraphicsQuality(PlayerLogoGraphics)
         PlayerLogoGraphics.Clear(Color.Transparent)
         ' The logo is scaled to 96 pixels wide with its aspect ratio kept and centred vertically

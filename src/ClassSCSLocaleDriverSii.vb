@@ -26,7 +26,7 @@ Public Class ClassSCSLocaleDriverSii
         Dim TempResult As New List(Of String)
         Dim TempSII As New ClassSCSSIIFile
         ' The entry is looked up in locale.scs by a fixed numeric id.
-        Dim TempEntry As ClassSCSBaseEntry = SCS.BaseFiles.GetEntry(SCS.GameFolder(ClassSCS.EGame.NotSet, True) & "locale.scs", 6501576069818305187)
+        Dim TempEntry As ClassSCSBaseEntry = MyData.SCS.BaseFiles.GetEntry(MyData.SCS.GameFolder(ClassSCS.EGame.NotSet, True) & "locale.scs", 6501576069818305187UL)
         If TempEntry IsNot Nothing Then
             TempSII.LoadFromText(TempEntry.GetExtractedDataAsString, "")
             ' Collects the values of all name[...] keys. If the entry is missing, an error is

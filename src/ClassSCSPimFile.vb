@@ -240,7 +240,7 @@ Public Class ClassSCSPimFile
         'GRAPHICS
         Dim TempQualitySize As New Size(CInt(TempSize.Width * TempQualityMultiplier), CInt(TempSize.Height * TempQualityMultiplier))
         Dim TempBitmap As New Bitmap(TempQualitySize.Width, TempQualitySize.Height, Imaging.PixelFormat.Format32bppArgb)
-        Dim TempGraphics As Graphics = Graphics.FromImage(TempBitmap)
+        Dim TempGraphics As Graphics = System.Drawing.Graphics.FromImage(TempBitmap)
         MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
         TempGraphics.Clear(BackgroundColor)
         Dim TempBrush As New SolidBrush(FillColor)
@@ -279,7 +279,7 @@ Public Class ClassSCSPimFile
         Next
         TempGraphics.Dispose() : TempGraphics = Nothing
         Dim TempCorrectedBitmap As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
-        Dim TempCorrectedGraphics As Graphics = Graphics.FromImage(TempCorrectedBitmap)
+        Dim TempCorrectedGraphics As Graphics = System.Drawing.Graphics.FromImage(TempCorrectedBitmap)
         MyLibs.Graphics.SetGraphicsQuality(TempCorrectedGraphics)
         TempCorrectedGraphics.DrawImage(TempBitmap, New Rectangle(0, 0, TempCorrectedBitmap.Width, TempCorrectedBitmap.Height), New Rectangle(0, 0, TempQualitySize.Width, TempQualitySize.Height), GraphicsUnit.Pixel)
         ' Returns a new bitmap, so all the local bitmaps can be disposed below. The caller owns

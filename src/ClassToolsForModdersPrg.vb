@@ -52,7 +52,7 @@ Public Class ClassToolsForModdersPrg
     ''' its earlier value.
     ''' </summary>
     Private Sub ModTypeChosen(TempModType As ClassDataMods.EModType)
-        If MyData.Config.SoftwareLicense = MyData.ESoftwareLicense.Free Then
+        If MyData.Config.SoftwareLicense = ClassConfig.ESoftwareLicense.Free Then
             MyLibs.License.ShowOnlyAvailableInPro()
             Exit Sub
         End If

@@ -63,7 +63,7 @@ Public Class FModelViewer
         FileD.Filter = "SCS Model Files|*.pmg;*.pim"
         FileD.Multiselect = False
         FileD.Title = "Open Model File"
-        FileD.InitialDirectory = Config.GetData(SCS.CurrentGame.ToString & ".FModelViewer.FileOpenModelPath", "")
+        FileD.InitialDirectory = Config.GetData(MyData.SCS.CurrentGame.ToString & ".FModelViewer.FileOpenModelPath", "")
 
         If FileD.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -72,7 +72,7 @@ Public Class FModelViewer
             ' the same base path, which is also the key in SCSModelFiles.
             Dim TempFile As String = SCSModelPath.Substring(0, SCSModelPath.LastIndexOf("."))
 
-            Config.SetData(SCS.CurrentGame.ToString & ".FModelViewer.FileOpenModelPath", SCSModelPath.Substring(0, SCSModelPath.LastIndexOf("\")))
+            Config.SetData(MyData.SCS.CurrentGame.ToString & ".FModelViewer.FileOpenModelPath", SCSModelPath.Substring(0, SCSModelPath.LastIndexOf("\")))
             Text = "Model Viewer - " & SCSModelPath
 
             ' Handlers are removed before Dispose so the old scene no longer calls into the form
@@ -314,11 +314,11 @@ Public Class FModelViewer
         FileD.Filter = "Image Files|*.dds;*.jpg;*.png;*.tga;*.psd"
         FileD.Multiselect = False
         FileD.Title = "Open Image File"
-        FileD.InitialDirectory = Config.GetData(SCS.CurrentGame.ToString & ".FModelViewer.FileOpenImagePath", "")
+        FileD.InitialDirectory = Config.GetData(MyData.SCS.CurrentGame.ToString & ".FModelViewer.FileOpenImagePath", "")
 
         If FileD.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-            Config.SetData(SCS.CurrentGame.ToString & ".FModelViewer.FileOpenImagePath", FileD.FileName.Substring(0, FileD.FileName.LastIndexOf("\")))
+            Config.SetData(MyData.SCS.CurrentGame.ToString & ".FModelViewer.FileOpenImagePath", FileD.FileName.Substring(0, FileD.FileName.LastIndexOf("\")))
 
             Dim TempFile As String = FileD.FileName
 

@@ -20,7 +20,7 @@ Public Class FPhotoEditor
 
     Public ReadOnly Property OutputImage() As Image
         Get
-            Return SourceImage.Image(OutputSize)
+            Return SourceImage.CroppedImageToSize(OutputSize)
         End Get
     End Property
 

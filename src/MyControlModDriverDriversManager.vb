@@ -61,7 +61,7 @@ Public Class MyControlModDriverDriversManager
         ' Shows, for example, "Drivers: 12 / 40", with the mod's count over
         ' GetOriginalDriversCount.
         LTotalDrivers.Text = "Drivers: " & CurrentMod.Drivers.Count.ToString & " / " & ClassSCSLocaleDriverSii.GetOriginalDriversCount.ToString
-        LOverMax.Visible = If(CurrentMod.Drivers.Count > MyData.SCS(ClassSCS.EGame.NotSet), True, False)
+        LOverMax.Visible = If(CurrentMod.Drivers.Count > MyData.SCS.MaxDrivers(ClassSCS.EGame.NotSet), True, False)
     End Sub
 
     Private Sub ShowMods()

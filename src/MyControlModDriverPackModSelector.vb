@@ -7,7 +7,7 @@ Public Class MyControlModDriverPackModSelector
     Private Sub ShowMods()
         ComboMods.Items.Clear()
 
-        For Each Entry As ClassDataModsDriversMod In MyData.Mods.Drivers.AllMods.Mods()
+        For Each Entry As ClassDataModsDriversMod In MyData.Mods.Drivers.AllMods.Mods
             ComboMods.Items.Add(Entry.Name)
         Next
 

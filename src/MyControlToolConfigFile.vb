@@ -44,8 +44,8 @@ Public Class MyControlToolConfigFile
 
     Private Sub BSave_Click(sender As Object, e As EventArgs) Handles BSave.Click
         ' CInt(True) is -1 in VB, so Abs turns the box into the "1" or "0" the file stores.
-        ConfigData.Data("g_save_indicator").NewValue = Math.Abs(CInt(Ch_g_save_indicator.Checked)).ToString
-        ConfigData.Data("g_pedestrian").NewValue = Math.Abs(CInt(Ch_g_pedestrian.Checked)).ToString
+        ConfigData.Data("g_save_indicator").NewValue = System.Math.Abs(CInt(Ch_g_save_indicator.Checked)).ToString
+        ConfigData.Data("g_pedestrian").NewValue = System.Math.Abs(CInt(Ch_g_pedestrian.Checked)).ToString
         ConfigData.Data("g_traffic").NewValue = Num_g_traffic.Value.ToString
         ConfigData.Save()
         MsgBox("Saved.")

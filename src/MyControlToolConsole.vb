@@ -37,9 +37,9 @@ Public Class MyControlToolConsole
 
     Private Sub BSave_Click(sender As Object, e As EventArgs) Handles BSave.Click
         'If one of these is set to true, g_developer will also be set to true.
-        ConfigData.Data("g_console").NewValue = Math.Abs((CInt(ChActivateConsole.Checked))).ToString
+        ConfigData.Data("g_console").NewValue = System.Math.Abs((CInt(ChActivateConsole.Checked))).ToString
         ' CInt(True) is -1 in VB, so Abs gives "1" for checked and "0" for cleared.
-        ConfigData.Data("g_minicon").NewValue = Math.Abs(CInt(ChActivateMiniConsole.Checked)).ToString
+        ConfigData.Data("g_minicon").NewValue = System.Math.Abs(CInt(ChActivateMiniConsole.Checked)).ToString
         If ChActivateConsole.Checked = True Or ChActivateMiniConsole.Checked = True Then
             ConfigData.Data("g_developer").NewValue = "1"
         Else

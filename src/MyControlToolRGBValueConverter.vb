@@ -36,7 +36,7 @@ Public Class MyControlToolRGBValueConverter
                 If Value.Contains(".") Then
                     ' Cuts rather than rounds, keeping "0." plus NumDecimals digits, e.g. 128 /
                     ' 255 = 0.50196... gives "0.5019" with 4 decimals.
-                    Value = Value.Substring(0, Math.Min(Value.Length, CInt(NumDecimals.Value + 2)))
+                    Value = Value.Substring(0, System.Math.Min(Value.Length, CInt(NumDecimals.Value + 2)))
                 End If
 
                 TGameValue.Text = Value.ToString

@@ -77,7 +77,7 @@ Public Class MyControlUIPack
         MyData.Config.SetData("MyControlUIPack.IncludeRouteAdviserMapNavigationColor", CInt(ChIncludeRouteAdviserMap.Checked).ToString)
 
         ' Pack!
-        If MyData.SCS.CurrentGame = ClassDataSCS.EGame.ATS Then MyModInfo.Compatibility = ClassModInfo.ECompatibility.ATS Else MyModInfo.Compatibility = ClassModInfo.ECompatibility.ETS2
+        If MyData.SCS.CurrentGame = ClassSCS.EGame.ATS Then MyModInfo.Compatibility = ClassModInfo.ECompatibility.ATS Else MyModInfo.Compatibility = ClassModInfo.ECompatibility.ETS2
         MyModInfo.DefaultModImage = My.Resources.UIModBack
         ' If mod is valid...
         Dim MyRes As String = MyModInfo.ValidateMod

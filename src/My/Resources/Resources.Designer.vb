@@ -690,6 +690,16 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property MergedModBack() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("MergedModBack", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property metallicflakedensity_0() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("metallicflakedensity_0", resourceCulture)
@@ -1322,6 +1332,16 @@ Namespace My.Resources
         Friend ReadOnly Property ReleaseInfo() As String
             Get
                 Return ResourceManager.GetString("ReleaseInfo", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property RGBValueConverterIcon() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("RGBValueConverterIcon", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
 
