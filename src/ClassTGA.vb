@@ -110,24 +110,17 @@ Public Class ClassTGA
     End Function
 
     ''' <summary>
-    ''' Converts the image to 24bpp, round-trips it through a temporary BMP, and drops the 54-byte
-    ''' BMP header (14 file + 40 info). The remaining pixel data is in BMP order: rows bottom-up,
-    ''' bytes blue, green, red.
+    ''' Converts the image to 24bpp and copies its pixel data in BMP order: rows bottom-up, each
+    ''' padded to 4 bytes, bytes blue, green, red. (Mono writes 24bpp BMP files with 32 bits per
+    ''' pixel, so the data is read from the bitmap itself, not from a saved BMP.)
     ''' </summary>
     Private Function GetBytesFromBMP(ByVal TempImage As Image) As Byte()
-        Dim OutPut(0) As Byte
-        TempImage = MyLibs.Graphics.ConvertPixelFormat(TempImage, Imaging.PixelFormat.Format24bppRgb) ' Make scale 1:1
-
-        Dim TempFileName As String = My.Computer.FileSystem.GetTempFileName
-        TempImage.Save(TempFileName, Imaging.ImageFormat.Bmp)
-        Dim Temp2() As Byte = IO.File.ReadAllBytes(TempFileName)
-
-        'Remove the header from the BMP file.
-        ReDim Preserve OutPut(Temp2.Length - 54 - 1)
-        Array.Copy(Temp2, 54, OutPut, 0, Temp2.Length - 54)
-
-        'Remove temp file.
-        IO.File.Delete(TempFileName)
+        Dim TempBitmap As Bitmap = MyLibs.Graphics.ConvertPixelFormat(TempImage, Imaging.PixelFormat.Format24bppRgb) ' Make scale 1:1
+        TempBitmap.RotateFlip(RotateFlipType.RotateNoneFlipY)
+        Dim TempData As Imaging.BitmapData = TempBitmap.LockBits(New Rectangle(0, 0, TempBitmap.Width, TempBitmap.Height), Imaging.ImageLockMode.ReadOnly, Imaging.PixelFormat.Format24bppRgb)
+        Dim OutPut(TempData.Stride * TempBitmap.Height - 1) As Byte
+        Marshal.Copy(TempData.Scan0, OutPut, 0, OutPut.Length)
+        TempBitmap.UnlockBits(TempData)
 
         Return OutPut
 

@@ -1,0 +1,96 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once per test run, as a user starts it: the stand-in game is prepared under HOME (set by
+''' tests/run.sh to a fresh folder), then FMain is shown on its own UI thread. Tests run program code on that thread.
+''' </summary>
+Public Module TestProgram
+    Private UIThread As Thread = Nothing
+    Private MainForm As FMain = Nothing
+
+    Public ReadOnly Property Home As String
+        Get
+            Return Environment.GetEnvironmentVariable("HOME")
+        End Get
+    End Property
+
+    Public ReadOnly Property Main As FMain
+        Get
+            EnsureStarted()
+            Return MainForm
+        End Get
+    End Property
+
+    Public Sub EnsureStarted()
+        If UIThread IsNot Nothing Then Exit Sub
+        GameStandIn.Prepare(Home)
+        Dim TempReady As New ManualResetEvent(False)
+        UIThread = New Thread(Sub()
+                                  MainForm = LordeTra.My.MyProject.Forms.FMain
+                                  MainForm.Show()
+                                  TempReady.Set()
+                                  Application.Run()
+                              End Sub) With {.IsBackground = True}
+        UIThread.SetApartmentState(ApartmentState.STA)
+        UIThread.Start()
+        TempReady.WaitOne()
+    End Sub
+
+    Public Sub OnUI(TempAction As Action)
+        EnsureStarted()
+        MainForm.Invoke(TempAction)
+    End Sub
+
+    Public Function OnUI(Of T)(TempFunction As Func(Of T)) As T
+        Dim TempResult As T = Nothing
+        OnUI(Sub() TempResult = TempFunction())
+        Return TempResult
+    End Function
+
+    ''' <summary>
+    ''' Runs an action that opens a modal dialog, and returns the first open form of type T once it shows.
+    ''' </summary>
+    Public Function OpenDialog(Of T As Form)(TempAction As Action) As T
+        EnsureStarted()
+        MainForm.BeginInvoke(TempAction)
+        For TempTry As Integer = 1 To 200
+            Dim TempForm As T = OnUI(Function() Application.OpenForms.OfType(Of T).FirstOrDefault)
+            If TempForm IsNot Nothing Then Return TempForm
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException(GetType(T).Name & " did not open.")
+    End Function
+
+    ''' <summary>
+    ''' The control on FMain's main panel.
+    ''' </summary>
+    Public Function Screen() As Control
+        Return OnUI(Function() Main.PanelMain.Controls(0))
+    End Function
+
+    ''' <summary>
+    ''' Returns to the game chooser and clicks the game's button, as a user does; the main menu then shows.
+    ''' </summary>
+    Public Sub ChooseGame(TempGame As ClassSCS.EGame)
+        OnUI(Sub()
+                 MyCode.Main.ShowMainMenu()
+                 Dim TempChooser As MyControlGameChooser = Main.PanelMain.Controls(0)
+                 If TempGame = ClassSCS.EGame.ATS Then TempChooser.BSelectGameATS.PerformClick() Else TempChooser.BSelectGameETS2.PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the game, then clicks the main menu's button of the job; returns the screen it opens.
+    ''' </summary>
+    Public Function OpenJob(TempGame As ClassSCS.EGame, TempModType As ClassDataMods.EModType) As Control
+        ChooseGame(TempGame)
+        OnUI(Sub() MenuButtons().First(Function(TempButton) TempButton.MyModType = TempModType).BSelector.PerformClick())
+        Return Screen()
+    End Function
+
+    Public Function MenuButtons() As List(Of MyControlModOrToolSelector)
+        Return OnUI(Function() CType(Screen(), MyControlModTypeChooser).FlowButtons.Controls.OfType(Of MyControlModOrToolSelector).ToList)
+    End Function
+End Module
