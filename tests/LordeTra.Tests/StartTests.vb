@@ -15,5 +15,6 @@ Public Class StartTests
         Assert.Contains(ClassDataMods.EModType.Drivers, TempTypes)
         Assert.Contains(ClassDataMods.EModType.Console, TempTypes)
         Assert.Contains(ClassDataMods.EModType.SCSFileManager, TempTypes)
+        Assert.Empty(TakeErrors())
     End Sub
 End Class

@@ -93,4 +93,18 @@ Public Module TestProgram
     Public Function MenuButtons() As List(Of MyControlModOrToolSelector)
         Return OnUI(Function() CType(Screen(), MyControlModTypeChooser).FlowButtons.Controls.OfType(Of MyControlModOrToolSelector).ToList)
     End Function
+
+    ''' <summary>
+    ''' The errors MyLibs.UI.ShowError has listed since the last call; the list is emptied.
+    ''' </summary>
+    Public Function TakeErrors() As List(Of String)
+        Return OnUI(Function()
+                        Dim TempErrors As New List(Of String)
+                        For Each TempForm In Application.OpenForms.OfType(Of FErrors).ToList
+                            TempErrors.AddRange(TempForm.ListErrors.Items.Cast(Of String))
+                            TempForm.ListErrors.Items.Clear()
+                        Next
+                        Return TempErrors
+                    End Function)
+    End Function
 End Module
