@@ -182,6 +182,7 @@ Public Class FMain
         If FMainLocation <> "" Then
             ' The setting is stored as "X,Y". Val stops at the comma, so "120,45" gives 120 and
             ' then 45. Without a comma, both parts come from the whole string.
+            StartPosition = FormStartPosition.Manual
             Location = New Point(Val(FMainLocation), Val(FMainLocation.Substring(FMainLocation.IndexOf(",") + 1)))
         End If
         Dim FMainSize As String = MyData.Config.GetData("FMain.Size", "")

@@ -9,6 +9,9 @@ Imports System.Threading
 Public Module TestProgram
     Private UIThread As Thread = Nothing
     Private MainForm As FMain = Nothing
+    Public StartScreen As Control = Nothing
+    Public UpdateServer As Process = Nothing
+    Private LastAction As IAsyncResult = Nothing
 
     Public ReadOnly Property Home As String
         Get
@@ -26,16 +29,27 @@ Public Module TestProgram
     Public Sub EnsureStarted()
         If UIThread IsNot Nothing Then Exit Sub
         GameStandIn.Prepare(Home)
+        StartUpdateServer()
         Dim TempReady As New ManualResetEvent(False)
         UIThread = New Thread(Sub()
                                   MainForm = LordeTra.My.MyProject.Forms.FMain
                                   MainForm.Show()
+                                  StartScreen = MainForm.PanelMain.Controls(0)
                                   TempReady.Set()
                                   Application.Run()
                               End Sub) With {.IsBackground = True}
         UIThread.SetApartmentState(ApartmentState.STA)
         UIThread.Start()
         TempReady.WaitOne()
+    End Sub
+
+    ''' <summary>
+    ''' The update server stand-in, as the start command runs it; it is stopped when the test run ends.
+    ''' </summary>
+    Public Sub StartUpdateServer()
+        UpdateServer = Process.Start(New ProcessStartInfo("mono", "UpdateServer.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not UpdateServer.HasExited Then UpdateServer.Kill()
+        Thread.Sleep(1500)
     End Sub
 
     Public Sub OnUI(TempAction As Action)
@@ -54,9 +68,9 @@ Public Module TestProgram
     ''' </summary>
     Public Function OpenDialog(Of T As Form)(TempAction As Action) As T
         EnsureStarted()
-        MainForm.BeginInvoke(TempAction)
+        LastAction = MainForm.BeginInvoke(TempAction)
         For TempTry As Integer = 1 To 200
-            Dim TempForm As T = OnUI(Function() Application.OpenForms.OfType(Of T).FirstOrDefault)
+            Dim TempForm As T = OnUI(Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(TempOpen) TempOpen.Visible))
             If TempForm IsNot Nothing Then Return TempForm
             Thread.Sleep(50)
         Next
@@ -66,6 +80,26 @@ Public Module TestProgram
     ''' <summary>
     ''' The control on FMain's main panel.
     ''' </summary>
+    ''' <summary>
+    ''' Waits for an open form that fits (a message box, a dialog opened by OpenDialog's action...).
+    ''' </summary>
+    Public Function WaitForForm(TempFits As Func(Of Form, Boolean)) As Form
+        For TempTry As Integer = 1 To 200
+            Dim TempForm As Form = OnUI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(TempOpen) TempOpen.Visible AndAlso TempFits(TempOpen)))
+            If TempForm IsNot Nothing Then Return TempForm
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException("The form did not open.")
+    End Function
+
+    ''' <summary>
+    ''' Clicks a button that closes a dialog OpenDialog opened, and waits until the action that opened it has finished.
+    ''' </summary>
+    Public Sub CloseDialog(TempButton As Button)
+        OnUI(Sub() TempButton.PerformClick())
+        If Not LastAction.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("The dialog's caller did not finish.")
+    End Sub
+
     Public Function Screen() As Control
         Return OnUI(Function() Main.PanelMain.Controls(0))
     End Function
