@@ -153,13 +153,14 @@ Public Class FUVViewer
         Next
     End Sub
     ''' <summary>
-    ''' CInt turns the "d3" list text back into the piece index, so "007" becomes 7.
+    ''' CInt turns the "d3" list text back into the piece index, so "007" becomes 7, and the piece
+    ''' with that index gives its position in the model's pieces, which GetUVImage takes.
     ''' </summary>
     Private Function GetSelectedPieces() As Generic.List(Of Integer)
         Dim Pieces As New Generic.List(Of Integer)
         Dim Piece As Object
         For Each Piece In ListPieces.SelectedItems
-            Pieces.Add(CInt(Piece))
+            Pieces.Add(MySCSPimFile.Pieces.FindIndex(Function(TempPiece) TempPiece.Index = CInt(Piece)))
         Next
         Return Pieces
     End Function
@@ -208,8 +209,8 @@ Public Class FUVViewer
             PanelOptions.Enabled = False
             MyLibs.General.SetWaitCursor()
             PicUV.Image = New Bitmap(PicUV.Width, PicUV.Height)
-            ' The directory is everything before the last backslash of the chosen file.
-            MyData.Config.SetData(MyData.SCS.CurrentGame.ToString & ".ClassUVViewerModderToolMainPrg.LastOpenDirectory", OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\")))
+            ' The directory is everything before the last backslash (or slash) of the chosen file.
+            MyData.Config.SetData(MyData.SCS.CurrentGame.ToString & ".ClassUVViewerModderToolMainPrg.LastOpenDirectory", OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny({"\"c, "/"c})))
             MyLibs.General.SetWaitCursor()
             MySCSPimFile = MyLibs.SCS.GetPMGFileData(Filename)
             ' After a cancel the options panel stays disabled and nothing is shown.
@@ -250,7 +251,7 @@ Public Class FUVViewer
         ' The whole progress total is added before any thumbnail is drawn, so the working panel
         ' shows one bar for all pieces.
         For TempLoopValue = 0 To PieceIndexes.Count - 1
-            MyLibs.UI.AddToWorkProgressTotal(MySCSPimFile.GetWorkCount(New Generic.List(Of Integer) From {PieceIndexes(TempLoopValue).Index}))
+            MyLibs.UI.AddToWorkProgressTotal(MySCSPimFile.GetWorkCount(New Generic.List(Of Integer) From {MySCSPimFile.Pieces.IndexOf(PieceIndexes(TempLoopValue))}))
         Next
         FlowUVThumbs.Controls.Clear()
         If ComboUVs.SelectedIndex > -1 Then
@@ -258,7 +259,7 @@ Public Class FUVViewer
             TempValue = 0
             For Each Piece As ClassSCSPimPiece In PieceIndexes
                 Dim Bmp As New Bitmap(100, 100)
-                Bmp = MySCSPimFile.GetUVImage(New Generic.List(Of Integer) From {Piece.Index}, CInt(ComboUVs.SelectedItem.ToString.Substring(2)), New System.Drawing.Size(100, 100), 1, 1).Clone
+                Bmp = MySCSPimFile.GetUVImage(New Generic.List(Of Integer) From {MySCSPimFile.Pieces.IndexOf(Piece)}, CInt(ComboUVs.SelectedItem.ToString.Substring(2)), New System.Drawing.Size(100, 100), 1, 1).Clone
                 Dim Thumbnail As New MyControlUVThumbnail(Piece.Index, Bmp, Piece.Index.ToString("d3"))
                 AddHandler Thumbnail.UVClicked, AddressOf UVThumbnailClicked_EventHandler
                 UVThumbnails.Add(TempValue, Thumbnail)
@@ -340,7 +341,7 @@ Public Class FUVViewer
                     End With
 
                     If SaveDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                        MyData.Config.SetData("FUVViewer.LastSavedDirectory", SaveDialog1.FileName.Substring(0, SaveDialog1.FileName.LastIndexOf("\")))
+                        MyData.Config.SetData("FUVViewer.LastSavedDirectory", SaveDialog1.FileName.Substring(0, SaveDialog1.FileName.LastIndexOfAny({"\"c, "/"c})))
                         MyLibs.General.SetWaitCursor()
                         Dim Size As Drawing.Size = New Size(DOptions.SelectedWidth, DOptions.SelectedHeight)
                         MyLibs.UI.StartWorkingPanel(0, True, Me, True)
