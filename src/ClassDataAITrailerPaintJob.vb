@@ -69,6 +69,9 @@ Public Class ClassDataAITrailerPaintJob
         Next
     End Sub
     Public Sub Rename(TempNewName As String)
+        ' The trailers are keyed by Name, so the trailer is filed again under the new name.
+        MyData.Mods.AITrailersPaintJob.Trailers.Remove(Name)
+        MyData.Mods.AITrailersPaintJob.Trailers.Add(TempNewName, Me)
         Name = TempNewName
         For Each TempImage As KeyValuePair(Of String, ClassImagesLibraryItem) In LocationData
             ' Every location value must be non-null.

@@ -83,7 +83,7 @@ Public Class ClassDataCompanyLogo
         If _MyImage IsNot Nothing Then
             If System.IO.File.Exists(Path & "Company Logo.png") = True Then System.IO.File.Delete(Path & "Company Logo.png")
             Dim NewBmp As New Bitmap(_MyImage)
-            NewBmp.Save(Path & "Company Logo.png", System.Drawing.Imaging.ImageFormat.Png)
+            NewBmp.Save((Path & "Company Logo.png").Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             NewBmp.Dispose()
         End If
 
@@ -183,7 +183,7 @@ Public Class ClassDataCompanyLogo
         If _MyImage IsNot Nothing Then
             returnimage = _MyImage
         ElseIf System.IO.File.Exists(Path & "Company Logo" & ".png") = True Then
-            Dim TempImage As Bitmap = New Bitmap(Path & "Company Logo" & ".png")
+            Dim TempImage As Bitmap = New Bitmap((Path & "Company Logo" & ".png").Replace("\", IO.Path.DirectorySeparatorChar))
             ' The image is copied and the file bitmap disposed so the PNG is not held open, which
             ' lets Save delete and rewrite it.
             _MyImage = CType(New Bitmap(TempImage).Clone, Image)

@@ -105,7 +105,7 @@ Public Class ClassImagesLibraryItem
                 Case ClassOriginalImage.EImageType.Jpg
                     MyLibs.Files.SaveAsJpeg(EditedImage, FileNameEditedImage, 100)
                 Case ClassOriginalImage.EImageType.Png
-                    EditedImage.Save(FileNameEditedImage)
+                    EditedImage.Save(FileNameEditedImage.Replace("\", IO.Path.DirectorySeparatorChar))
                 Case Else
                     ' Reached only if EImageType gains a member; the edited image is then not
                     ' written.

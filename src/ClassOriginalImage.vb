@@ -126,7 +126,7 @@ Public Class ClassOriginalImage
                     Case EImageType.Jpg
                         MyLibs.Files.SaveAsJpeg(_MyImage, ImageFilename, 100)
                     Case Else
-                        _MyImage.Save(ImageFilename, System.Drawing.Imaging.ImageFormat.Png)
+                        _MyImage.Save(ImageFilename.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                 End Select
             End If
             MyImageChanged = False

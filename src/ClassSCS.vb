@@ -35,6 +35,8 @@ Public Class ClassSCS
             Return _CurrentGame
         End Get
         Set(ByVal TempGame As EGame)
+            ' The loaded archives belong to one game's install folder.
+            If TempGame <> _CurrentGame Then BaseFiles = New ClassSCSBaseFiles
             _CurrentGame = TempGame
         End Set
     End Property

@@ -108,7 +108,7 @@ Public Class ClassSCSDataMetallicPaint
                 End If
                 ' A new Bitmap copy of the image is what gets saved.
                 Dim MyClonedImage = New Bitmap(_FlakeImage)
-                MyClonedImage.Save(Path & ImageFilename, System.Drawing.Imaging.ImageFormat.Png)
+                MyClonedImage.Save((Path & ImageFilename).Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                 MyClonedImage.Dispose()
             ElseIf File.Exists(Path & ImageFilename) Then
                 File.Delete(Path & ImageFilename)
