@@ -121,8 +121,8 @@ Public Class ClassSCSSIIFile
     Private Function GetLinesFromText(ByVal TempText As String) As List(Of String)
         Dim TempLines As New List(Of String)
         If TempText <> "" Then
-            TempText = TempText.Replace(vbLf, vbCr).Replace(vbCrLf, vbCr)
-            ' Every LF becomes CR before the split on CR.
+            TempText = TempText.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
+            ' CRLF, then any lone LF, becomes one CR before the split on CR.
             TempLines = TempText.Split(vbCr).ToList
         End If
         Return TempLines
