@@ -11,7 +11,7 @@ Public Class ClassToolSCSFileManagerConvert3DFilePrg
         Dim DialogResult As DialogResult = OpenFileDialog.ShowDialog
         If DialogResult = DialogResult.OK Then
             Dim FolderBrowserDialog As New FolderBrowserDialog With {.Description = "Choose the output folder",
-                  .SelectedPath = OpenFileDialog.FileName.Substring(0, OpenFileDialog.FileName.LastIndexOf("\")),
+                  .SelectedPath = OpenFileDialog.FileName.Substring(0, OpenFileDialog.FileName.LastIndexOfAny({"\"c, "/"c})),
                   .ShowNewFolderButton = True}
             Dim DialogResult2 As DialogResult = FolderBrowserDialog.ShowDialog
             If DialogResult2 = DialogResult.OK Then
@@ -23,7 +23,7 @@ Public Class ClassToolSCSFileManagerConvert3DFilePrg
                 MyLibs.Files.ConverterPix.ConvertFile(OpenFileDialog.FileName, OutputFolder)
                 MyLibs.UI.EndWorkingPanel()
                 Dim TempFileName As String = OpenFileDialog.FileName
-                TempFileName = TempFileName.Substring(TempFileName.LastIndexOf("\") + 1)
+                TempFileName = TempFileName.Substring(TempFileName.LastIndexOfAny({"\"c, "/"c}) + 1)
                 TempFileName = TempFileName.Substring(0, TempFileName.LastIndexOf("."))
                 If IO.File.Exists(OutputFolder & TempFileName & ".pim") Then
                     MsgBox("Done.")

@@ -19,7 +19,7 @@ Public Class FTobjFileEditor
             ' rejected and the current file stays loaded.
             If MyLibs.Files.ReadBytesFromFile(FileName, 0, 1, Nothing)(0) = 1 Then
                 ' File is probably in binary format
-                MyData.Config.SetData(MyData.SCS.CurrentGame.ToString & ".DTobjFileEditor.LastOpenDirectory" & MyData.SCS.CurrentGame.ToString, FileName.Substring(0, FileName.LastIndexOf("\")))
+                MyData.Config.SetData(MyData.SCS.CurrentGame.ToString & ".DTobjFileEditor.LastOpenDirectory" & MyData.SCS.CurrentGame.ToString, FileName.Substring(0, FileName.LastIndexOfAny({"\"c, "/"c})))
                 TobjFile = New ClassSCSTobjFile
                 TobjFile.Load(FileName)
                 Me.Text = "tobj File Editor - " & FileName
