@@ -1,6 +1,6 @@
 Imports System.IO
 ''' <summary>
-''' Config.cfg keyed by setting name; each line keeps its original text so unchanged settings are
+''' config.cfg keyed by setting name; each line keeps its original text so unchanged settings are
 ''' written back as they were.
 ''' </summary>
 Public Class ClassSCSConfig
@@ -8,7 +8,7 @@ Public Class ClassSCSConfig
     Public ReadOnly Property ConfigFile As String
         Get
             ' Plain concatenation, so DataFolder must end with a path separator.
-            Return MyData.SCS.DataFolder & "Config.cfg"
+            Return MyData.SCS.DataFolder & "config.cfg"
         End Get
     End Property
     Public Function Load() As Boolean

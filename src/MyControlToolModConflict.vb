@@ -133,9 +133,6 @@ Public Class MyControlToolModConflict
             End If
         End If
 
-        For Each mod0 In Mods
-            mod0.CloseFile()
-        Next
         Mods.Clear()
     End Sub
 
