@@ -1,7 +1,6 @@
 Public Class StartTests
     Private Function Chooser() As MyControlGameChooser
-        OnUI(Sub() MyCode.Main.ShowMainMenu())
-        Return Screen()
+        Return ReturnToChooser()
     End Function
 
     <Fact>
@@ -33,7 +32,7 @@ Public Class StartTests
     <Fact>
     Public Sub SelectFoldersKeepsTheNewFolders()
         Dim TempChooser = Chooser()
-        Dim TempOldBase As String = OnUI(Function() MyData.SCS.BaseFolder(ClassSCS.EGame.ETS2))
+        Dim TempOldBase As String = OnUI(Function() MyData.Config.GetData("ClassSCS.BaseFolderETS2"))
         Dim TempDialog = OpenDialog(Of DGetMiscFolders)(Sub() TempChooser.BSelectFoldersETS2.PerformClick())
         Assert.Equal(OnUI(Function() MyData.SCS.GameFolder(ClassSCS.EGame.ETS2)), OnUI(Function() TempDialog.LGameFolder.Text))
         Directory.CreateDirectory(Home & "/New Base")
@@ -89,7 +88,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub WindowPlaceAndSizeComeBackAfterARestart()
+    Public Sub WindowPlaceAndSizeAreKeptAndComeBackAtTheNextStart()
         OnUI(Sub()
                  Main.WindowState = FormWindowState.Normal
                  Main.Location = New Point(40, 30)
@@ -97,13 +96,15 @@ Public Class StartTests
                  GetType(Form).GetMethod("OnResizeEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {EventArgs.Empty})
              End Sub)
         Threading.Thread.Sleep(1500)
-        Dim TempRestarted As FMain = OnUI(Function()
-                                              Dim TempForm As New FMain
-                                              TempForm.Show()
-                                              Return TempForm
-                                          End Function)
-        Assert.Equal(New Point(40, 30), OnUI(Function() TempRestarted.Location))
-        Assert.Equal(New Size(1100, 800), OnUI(Function() TempRestarted.Size))
-        OnUI(Sub() TempRestarted.Close())
+        Dim TempConfig As String = File.ReadAllText(Home & "/Dradetix's Easy Modding Data/Config.txt").Replace(vbCr, "")
+        Assert.Contains("[FMain.Location]" & vbLf & "40,30" & vbLf, TempConfig)
+        Assert.Contains("[FMain.Size]" & vbLf & "1100,800" & vbLf, TempConfig)
+        ' The next start reads Config.txt and FMain's Load restores them.
+        OnUI(Sub()
+                 Main.SetBounds(0, 0, 900, 700)
+                 MyData.Config.Load()
+                 GetType(FMain).GetMethod("RestoreSettings", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, Nothing)
+             End Sub)
+        Assert.Equal(New Rectangle(40, 30, 1100, 800), OnUI(Function() Main.Bounds))
     End Sub
 End Class

@@ -108,12 +108,23 @@ Public Module TestProgram
     ''' Returns to the game chooser and clicks the game's button, as a user does; the main menu then shows.
     ''' </summary>
     Public Sub ChooseGame(TempGame As ClassSCS.EGame)
+        ReturnToChooser()
         OnUI(Sub()
-                 MyCode.Main.ShowMainMenu()
                  Dim TempChooser As MyControlGameChooser = Main.PanelMain.Controls(0)
                  If TempGame = ClassSCS.EGame.ATS Then TempChooser.BSelectGameATS.PerformClick() Else TempChooser.BSelectGameETS2.PerformClick()
              End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Clicks the "&amp;Main Menu" button, as a user returns to the game chooser (it closes the screens' menu buttons).
+    ''' </summary>
+    Public Function ReturnToChooser() As MyControlGameChooser
+        OnUI(Sub()
+                 Dim TempButton = Main.PanelMenuButtons.Controls.OfType(Of MyControlMenuButton).First(Function(TempMenu) TempMenu.BMenuButton.Text = "&Main Menu")
+                 If TempButton.Visible Then TempButton.BMenuButton.PerformClick() Else MyCode.Main.ShowMainMenu()
+             End Sub)
+        Return Screen()
+    End Function
 
     ''' <summary>
     ''' Chooses the game, then clicks the main menu's button of the job; returns the screen it opens.
