@@ -96,7 +96,7 @@ Public Class ClassDataModsDriversDriver
         Dim TempName As String = TempFileName.Substring(TempFileName.IndexOf(".") + 1, TempFileName.LastIndexOf(".") - TempFileName.IndexOf(".") - 1)
         ' The photo is copied and the bitmap built from the file disposed, so the file is not left
         ' locked by GDI+.
-        Dim BMP As New Bitmap(TempFile)
+        Dim BMP As New Bitmap(TempFile.Replace("\", IO.Path.DirectorySeparatorChar))
         Photo = CType((New Bitmap(BMP).Clone), Image)
         BMP.Dispose()
         Me.Name = TempName
@@ -112,7 +112,7 @@ Public Class ClassDataModsDriversDriver
             End If
             MyData.Mods.Drivers.AllLibraries.EraseDriverFileByUID(UID)
             Dim PhotoClone As Image = CType(Photo.Clone, Image)
-            PhotoClone.Save(TempFilename, Imaging.ImageFormat.Png)
+            PhotoClone.Save(TempFilename.Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Png)
             PhotoClone.Dispose()
         End If
         ' The original image is saved even when the portrait was not modified, then released.

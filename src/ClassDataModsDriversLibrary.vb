@@ -103,7 +103,6 @@ Public Class ClassDataModsDriversLibrary
                 TempDriver.UID = MyData.Mods.Drivers.GetNewDriverUID
             End If
             Drivers.Add(TempDriver)
-            AddHandler TempDriver.DriverChangedLibrary, AddressOf DriverChangedLibrary_EventHandler
         End If
     End Sub
     ''' <summary>
@@ -113,7 +112,6 @@ Public Class ClassDataModsDriversLibrary
         If Drivers.Contains(TempDriver) = True Then
             Drivers.Remove(TempDriver)
             DeletedDrivers.Add(TempDriver)
-            RemoveHandler TempDriver.DriverChangedLibrary, AddressOf DriverChangedLibrary_EventHandler
         End If
     End Sub
     Public Sub ReorderDrivers(ByRef TempDrivers As List(Of ClassDataModsDriversDriver))
@@ -130,15 +128,4 @@ Public Class ClassDataModsDriversLibrary
     Public Function GetDriverByUID(ByVal TempUID As Integer) As ClassDataModsDriversDriver
         Return Drivers.Find(Function(TempDriver) TempDriver.UID = TempUID)
     End Function
-    ''' <summary>
-    ''' A driver given another library in the driver editor moves to that library's list, which
-    ''' then saves it into its own folder. Setting Library to Nothing is handled by RemoveDriver.
-    ''' </summary>
-    Private Sub DriverChangedLibrary_EventHandler(ByRef TempDriver As ClassDataModsDriversDriver)
-        If TempDriver.Library IsNot Nothing And TempDriver.Library IsNot Me Then
-            Drivers.Remove(TempDriver)
-            RemoveHandler TempDriver.DriverChangedLibrary, AddressOf DriverChangedLibrary_EventHandler
-            TempDriver.Library.AddDriver(TempDriver)
-        End If
-    End Sub
 End Class

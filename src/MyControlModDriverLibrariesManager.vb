@@ -53,7 +53,7 @@ Public Class MyControlModDriverLibrariesManager
 
         ' The progress maximum is the selected library's driver count, and the loop below adds 1
         ' per driver.
-        Call MyLibs.UI.StartWorkingPanel(MyData.Mods.Drivers.AllLibraries.FindLibraryByName(ComboLibraries.SelectedItem.ToString).Drivers.Count, False, Nothing, True)
+        Call MyLibs.UI.StartWorkingPanel(If(CurrentLibrary IsNot Nothing, CurrentLibrary.Drivers.Count, 0), False, Nothing, True)
         FlowDrivers.SuspendLayout()
         FlowDrivers.Controls.Clear()
 
@@ -104,13 +104,13 @@ Public Class MyControlModDriverLibrariesManager
 
         ' Walks backwards so RemoveAt never shifts an index still to be visited. Each match
         ' overwrites HighestIndex, so it ends as the lowest index that was removed.
-        Do
+        Do While LastIndex > -1
             If CType(FlowDrivers.Controls(LastIndex), MyControlDriverInLibrary).MyDriver Is TempDriver Then
                 FlowDrivers.Controls.RemoveAt(LastIndex)
                 HighestIndex = LastIndex
             End If
             LastIndex -= 1
-        Loop Until LastIndex = -1
+        Loop
 
         ' Clamps to the new last index. Example: with 5 controls and a match at index 4, 4
         ' controls remain and the index becomes 3.
@@ -186,6 +186,8 @@ Public Class MyControlModDriverLibrariesManager
             ' still matches the shown library.
             If MyData.Mods.Drivers.AllLibraries.FindLibraryByName(ComboLibraries.SelectedItem.ToString) Is TempDriver.Library Then
                 Dim NewControl As New MyControlDriverInLibrary With {.MyDriver = TempDriver}
+                AddHandler TempDriver.DriverDeleted, AddressOf DriverDeleted_EventHandler
+                AddHandler TempDriver.DriverChangedLibrary, AddressOf DriverChangedLibrary_EventHandler
                 FlowDrivers.Controls.Add(NewControl)
                 FlowDrivers.ScrollControlIntoView(NewControl)
             End If

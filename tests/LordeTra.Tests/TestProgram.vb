@@ -1,6 +1,18 @@
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("LordeTra.Tests.TestClassesByName", "LordeTra.Tests")>
+
+''' <summary>
+''' The test classes share one running program, so they run in one fixed order (by name).
+''' </summary>
+Public Class TestClassesByName
+    Implements ITestCollectionOrderer
+
+    Public Function OrderTestCollections(TempCollections As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return TempCollections.OrderBy(Function(TempCollection) TempCollection.DisplayName)
+    End Function
+End Class
 
 ''' <summary>
 ''' Starts the program once per test run, as a user starts it: the stand-in game is prepared under HOME (set by
@@ -44,17 +56,42 @@ Public Module TestProgram
     End Sub
 
     ''' <summary>
-    ''' The update server stand-in, as the start command runs it; it is stopped when the test run ends.
+    ''' The update server stand-in, as the start command runs it (waited for until it answers); it is stopped when the
+    ''' test run ends.
     ''' </summary>
     Public Sub StartUpdateServer()
         UpdateServer = Process.Start(New ProcessStartInfo("mono", "UpdateServer.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not UpdateServer.HasExited Then UpdateServer.Kill()
-        Thread.Sleep(1500)
+        For TempTry As Integer = 1 To 50
+            Try
+                Call New Net.WebClient().DownloadString("http://localhost/bem/remote.php?Command=GetSoftwareInfo")
+                Exit For
+            Catch ex As Net.WebException
+                Thread.Sleep(200)
+            End Try
+        Next
     End Sub
 
+    ''' <summary>
+    ''' Runs the action on the UI thread and waits for it; an action that stays blocked (a box left open) fails the test
+    ''' with the open forms named, instead of stopping the run.
+    ''' </summary>
     Public Sub OnUI(TempAction As Action)
         EnsureStarted()
-        MainForm.Invoke(TempAction)
+        If Not MainForm.InvokeRequired Then
+            TempAction()
+            Exit Sub
+        End If
+        Dim TempError As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim TempCall As IAsyncResult = MainForm.BeginInvoke(New Action(Sub()
+                                                                           Try
+                                                                               TempAction()
+                                                                           Catch TempException As Exception
+                                                                               TempError = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(TempException)
+                                                                           End Try
+                                                                       End Sub))
+        If Not TempCall.AsyncWaitHandle.WaitOne(120000) Then Throw New TimeoutException("Blocked with open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(TempForm) TempForm.GetType.Name & " """ & TempForm.Text & """")))
+        If TempError IsNot Nothing Then TempError.Throw()
     End Sub
 
     Public Function OnUI(Of T)(TempFunction As Func(Of T)) As T
