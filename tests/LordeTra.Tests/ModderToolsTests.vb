@@ -8,66 +8,6 @@ Imports System.Threading
 Public Class ModderToolsTests
 
     ''' <summary>
-    ''' Runs TempAction on the UI thread and answers each modal box it opens, in turn, as a user would: an input box, a
-    ''' file or folder dialog and a Yes/No box take the next answer (a file dialog's files split on "|"); other boxes
-    ''' are closed with OK. Returns what each box showed: a message box's text, another dialog's text boxes.
-    ''' </summary>
-    Private Shared Function Answer(TempAction As Action, ParamArray TempAnswers As String()) As List(Of String)
-        Dim TempShown As New List(Of String), TempSeen As New HashSet(Of Form), TempNext As Integer = 0
-        Dim TempDone As Boolean = False, TempError As Exception = Nothing
-        Main.BeginInvoke(Sub()
-                             Try
-                                 TempAction()
-                             Catch ex As Exception
-                                 TempError = ex
-                             End Try
-                             TempDone = True
-                         End Sub)
-        Dim TempFlags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        For TempTry As Integer = 1 To 1200
-            If TempDone Then Exit For
-            OnUI(Sub()
-                     Dim TempBox As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible AndAlso Not TempSeen.Contains(F))
-                     If TempBox Is Nothing Then Exit Sub
-                     TempSeen.Add(TempBox)
-                     Dim TempType As Type = TempBox.GetType
-                     Dim TempDialogForm As Type = GetType(CommonDialog).GetNestedType("DialogForm", BindingFlags.NonPublic)
-                     If TempType.Name = "MessageBoxForm" Then
-                         TempShown.Add(TempType.GetField("msgbox_text", TempFlags).GetValue(TempBox))
-                         If TempType.GetField("msgbox_buttons", TempFlags).GetValue(TempBox) = MessageBoxButtons.YesNo Then
-                             TempBox.DialogResult = [Enum].Parse(GetType(DialogResult), TempAnswers(TempNext))
-                             TempNext += 1
-                             Exit Sub
-                         End If
-                     ElseIf TempType Is GetType(Form) Then
-                         TempBox.Controls.OfType(Of TextBox).First.Text = TempAnswers(TempNext)
-                         TempNext += 1
-                     ElseIf TempDialogForm.IsInstanceOfType(TempBox) Then
-                         Dim TempDialog As Object = TempDialogForm.GetField("owner", TempFlags).GetValue(TempBox)
-                         Dim TempAnswer As String = TempAnswers(TempNext)
-                         TempNext += 1
-                         If TypeOf TempDialog Is FolderBrowserDialog Then
-                             TempDialog.SelectedPath = TempAnswer
-                         Else
-                             ' A file dialog takes the files as typed in its name box, and closes through its Open button.
-                             Dim TempFiles As String() = TempAnswer.Split("|"c)
-                             CType(GetType(FileDialog).GetField("fileNameComboBox", TempFlags).GetValue(TempDialog), ComboBox).Text = If(TempFiles.Length = 1, TempAnswer, """" & String.Join(""" """, TempFiles) & """")
-                             CType(GetType(FileDialog).GetField("openSaveButton", TempFlags).GetValue(TempDialog), Button).PerformClick()
-                             Exit Sub
-                         End If
-                     Else
-                         TempShown.Add(String.Join(vbLf, TempBox.Controls.Find("TText", True).Select(Function(C) C.Text)))
-                     End If
-                     TempBox.DialogResult = DialogResult.OK
-                 End Sub)
-            Thread.Sleep(50)
-        Next
-        If TempError IsNot Nothing Then Throw New Exception("The action failed.", TempError)
-        Assert.True(TempDone, "The action did not end; boxes seen: " & String.Join(" / ", TempShown))
-        Return TempShown
-    End Function
-
-    ''' <summary>
     ''' The relative paths of every file under a folder, with "/", sorted.
     ''' </summary>
     Private Shared Function FilesUnder(TempFolder As String) As List(Of String)

@@ -107,4 +107,18 @@ Public Class StartTests
              End Sub)
         Assert.Equal(New Rectangle(40, 30, 1100, 800), OnUI(Function() Main.Bounds))
     End Sub
+    <Fact>
+    Public Sub AGameFolderWithoutBaseScsIsRefused()
+        Dim TempGameFolder As String = OnUI(Function() MyData.Config.GetData("ClassSCS.GameFolderETS2"))
+        Directory.CreateDirectory(Home & "/No Game")
+        OnUI(Sub() MyData.Config.SetData("ClassSCS.GameFolderETS2", Home & "/Moved Game\"))
+        Dim TempFound As String = Nothing
+        Dim TempDialog = OpenDialog(Of DGetGameFolder)(Sub() TempFound = MyData.SCS.GameFolder(ClassSCS.EGame.ETS2))
+        Assert.Contains("This does not seem to be the game's folder. The file 'base.scs' could not be found in the folder.", Answer(Sub() TempDialog.BBrowse.PerformClick(), Home & "/No Game"))
+        Assert.False(OnUI(Function() TempDialog.OK_Button.Enabled))
+        Answer(Sub() TempDialog.BBrowse.PerformClick(), TempGameFolder.TrimEnd("\"c))
+        CloseDialog(TempDialog.OK_Button)
+        Assert.Equal(TempGameFolder, TempFound)
+        OnUI(Sub() MyData.Config.SetData("ClassSCS.GameFolderETS2", TempGameFolder))
+    End Sub
 End Class
