@@ -86,7 +86,7 @@ Public Class ClassDataModsDriversDriver
     ''' and last dots, so "+3.J.R.Png" gives UID 3 and name "J.R".
     ''' </summary>
     Public Sub Load(ByVal TempFile As String)
-        Dim TempFileName As String = TempFile.Substring(TempFile.LastIndexOfAny({"\"c, "/"c}) + 1)
+        Dim TempFileName As String = MyLibs.Files.GetFileNoPath(TempFile)
         If TempFileName.Substring(0, 1) = "+" Then
             Sex = ESex.Female
         Else

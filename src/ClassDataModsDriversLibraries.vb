@@ -25,7 +25,7 @@ Public Class ClassDataModsDriversLibraries
             ' Each subfolder of "Libraries\" is one library, and its folder name becomes Folder.
             For Each TempPath As String In System.IO.Directory.GetDirectories(Path)
                 Dim TempLibrary As New ClassDataModsDriversLibrary
-                TempLibrary.Folder = TempPath.Substring(TempPath.LastIndexOfAny({"\"c, "/"c}) + 1)
+                TempLibrary.Folder = MyLibs.Files.GetFileNoPath(TempPath)
                 Libraries.Add(TempLibrary)
 
                 TempLibrary.Load()
@@ -118,7 +118,7 @@ Public Class ClassDataModsDriversLibraries
         For Each TempLibrary As ClassDataModsDriversLibrary In Libraries
             If IO.Directory.Exists(TempLibrary.PathOnDrive) Then
                 For Each TempFile As String In IO.Directory.GetFiles(TempLibrary.PathOnDrive)
-                    Dim TempFilename As String = TempFile.Substring(TempFile.LastIndexOfAny({"\"c, "/"c}) + 1)
+                    Dim TempFilename As String = MyLibs.Files.GetFileNoPath(TempFile)
 
                     ' Every file must have a dot after its first character, or Substring throws.
                     ' The UID is the text between them: "x12.png" gives Val("12") = 12, and

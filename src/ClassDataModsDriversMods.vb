@@ -39,7 +39,7 @@ Public Class ClassDataModsDriversMods
             'Check Directories
             For Each Item As String In Dirs
                 'Create Object
-                ModName = Item.Substring(Item.LastIndexOfAny({"\"c, "/"c}) + 1)
+                ModName = MyLibs.Files.GetFileNoPath(Item)
                 ' The mod is identified by its folder name, the last segment of the directory
                 ' path.
                 Dim ModObject As New ClassDataModsDriversMod

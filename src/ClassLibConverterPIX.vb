@@ -72,7 +72,7 @@ Public Class ClassLibConverterPix
             ' TempFilename must contain a dot. The extension is dropped so the .pmd/.pmg pair
             ' beside it can be found.
             Dim BaseFilename As String = TempFilename.Substring(0, TempFilename.LastIndexOf("."))
-            Dim BaseFilenameNoPath As String = BaseFilename.Substring(BaseFilename.LastIndexOfAny({"\"c, "/"c}) + 1)
+            Dim BaseFilenameNoPath As String = MyLibs.Files.GetFileNoPath(BaseFilename)
             ' Both model files are required. If either is missing, nothing happens and no error is
             ' shown.
             If System.IO.File.Exists(BaseFilename & ".pmg") And System.IO.File.Exists(BaseFilename & ".pmd") Then
@@ -125,7 +125,7 @@ Public Class ClassLibConverterPix
             Dim CommandLine As String = Path & FileExe
             Dim FolderMyProfile As String = MyCode.Main(True)
             Dim BaseFilename As String = TempFilename.Substring(0, TempFilename.LastIndexOf("."))
-            Dim BaseFilenameNoPath As String = BaseFilename.Substring(BaseFilename.LastIndexOfAny({"\"c, "/"c}) + 1)
+            Dim BaseFilenameNoPath As String = MyLibs.Files.GetFileNoPath(BaseFilename)
             If System.IO.File.Exists(BaseFilename & ".pmg") And System.IO.File.Exists(BaseFilename & ".pmd") Then
                 IO.File.Copy(BaseFilename & ".pmd", FolderMyProfile & BaseFilenameNoPath & ".pmd", True)
                 IO.File.Copy(BaseFilename & ".pmg", FolderMyProfile & BaseFilenameNoPath & ".pmg", True)

@@ -55,7 +55,7 @@ Public Class ClassLibNVidiaTools
             Dim FileNvDecompress As String = Path & "nvdecompress.exe"
             If IO.File.Exists(FileNvDecompress) Then
                 Dim TempFolder As String = MyCode.Main.TempFolder(True)
-                Dim TempCopiedFilename As String = TempSourceFilename.Substring(TempSourceFilename.LastIndexOfAny({"\"c, "/"c}) + 1)
+                Dim TempCopiedFilename As String = MyLibs.Files.GetFileNoPath(TempSourceFilename)
                 Dim TempNoExt As String = TempCopiedFilename.Substring(0, TempCopiedFilename.LastIndexOf("."))
                 Dim TempOutputNoPath As String = TempOutputFilename.Substring(TempOutputFilename.LastIndexOf("\") + 1)
                 TempOutputNoPath = TempOutputNoPath.Substring(0, TempOutputNoPath.LastIndexOf("."))

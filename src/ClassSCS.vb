@@ -211,7 +211,7 @@ Public Class ClassSCS
 
                 ' The folder name after the last backslash is the profile's hex name. Folders that
                 ' the profile flags with ErrorInName are left out.
-                TempProfile.HexadecimalName = TempFolder.Substring(TempFolder.LastIndexOfAny({"\"c, "/"c}) + 1)
+                TempProfile.HexadecimalName = MyLibs.Files.GetFileNoPath(TempFolder)
 
                 If TempProfile.ErrorInName = False Then
                     RetVal.Add(TempProfile)

@@ -540,7 +540,7 @@ Public Class ClassSCSBaseFile
         Dim TempResult As Boolean = False
         ' Example: "C:\mods\mymap.scs" gives "mymap" and the lookup "mymap.manifest.sii". The last
         ' four characters are always cut, so a file name shorter than that throws.
-        Dim MyFileName As String = FileName.Substring(FileName.LastIndexOfAny({"\"c, "/"c}) + 1)
+        Dim MyFileName As String = MyLibs.Files.GetFileNoPath(FileName)
         Dim MyMapName As String = MyFileName.Substring(0, MyFileName.Length - ".scs".Length)
         Dim MyEntry As ClassSCSBaseEntry = GetEntry(MyMapName & ".manifest.sii")
         If MyEntry IsNot Nothing Then

@@ -31,7 +31,7 @@ Public Class ClassSCSProfile
         Dim TempFiles As List(Of String) = IO.Directory.GetFiles(MyData.SCS.ProfilesFolder & HexadecimalName).ToList
         Dim TempFilenames As New List(Of String)
         For Each TempFile As String In TempFiles
-            TempFilenames.Add(TempFile.Substring(TempFile.LastIndexOfAny({"\"c, "/"c}) + 1))
+            TempFilenames.Add(MyLibs.Files.GetFileNoPath(TempFile))
         Next
         If TempFilenames.Contains("profile.sii") Then TempFilenames.Remove("profile.sii")
         If TempFilenames.Contains("profile.bak.sii") Then TempFilenames.Remove("profile.bak.sii")

@@ -60,7 +60,7 @@ Public Class ClassTextureManagerToolConvertImageFilesToDDSPrg
         Else
             Dim TempNewFilename As String = TempSourceFilename
             TempNewFilename = TempNewFilename.Substring(0, TempNewFilename.LastIndexOf("."))
-            TempNewFilename = TempNewFilename.Substring(TempNewFilename.LastIndexOfAny({"\"c, "/"c}) + 1)
+            TempNewFilename = MyLibs.Files.GetFileNoPath(TempNewFilename)
             TempNewFile = TempDestinationFolder & TempNewFilename & ".dds"
         End If
         Return TempNewFile

@@ -38,7 +38,7 @@ Public Class ClassTextureManagerToolTobjCreatorPrg
                 ' The original tobj is looked up in TempTobjBasePath by the source's file name.
                 ' For example, C:\tex\a.tobj with base C:\base\ gives C:\base\a.tobj, so the base
                 ' path must end with "\".
-                Dim TempOriginalTobjFile As String = TempTobjBasePath & TempSourceFile.Substring(TempSourceFile.LastIndexOfAny({"\"c, "/"c}) + 1)
+                Dim TempOriginalTobjFile As String = TempTobjBasePath & MyLibs.Files.GetFileNoPath(TempSourceFile)
                 Dim TempNewTobjWithHeader As Byte() = MyLibs.SCS.GetTobjFileWithHeader(TempOriginalTobjFile, TempTobjHeader)
                 File.WriteAllBytes(TempNewFile, TempNewTobjWithHeader)
 

@@ -23,7 +23,7 @@ Public Class ClassToolSCSFileManagerConvert3DFilePrg
                 MyLibs.Files.ConverterPix.ConvertFile(OpenFileDialog.FileName, OutputFolder)
                 MyLibs.UI.EndWorkingPanel()
                 Dim TempFileName As String = OpenFileDialog.FileName
-                TempFileName = TempFileName.Substring(TempFileName.LastIndexOfAny({"\"c, "/"c}) + 1)
+                TempFileName = MyLibs.Files.GetFileNoPath(TempFileName)
                 TempFileName = TempFileName.Substring(0, TempFileName.LastIndexOf("."))
                 If IO.File.Exists(OutputFolder & TempFileName & ".pim") Then
                     MsgBox("Done.")

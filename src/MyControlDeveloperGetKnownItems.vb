@@ -78,7 +78,7 @@ Public Class MyControlDeveloperGetKnownItems
             ' Per archive, the output has the archive name, then the item count, then each path
             ' relative to the extract folder with forward slashes. For example,
             ' "Extract\def\city.sii" becomes "def/city.sii".
-            TempResultKnownItems.Add(TempBaseFile.Substring(TempBaseFile.LastIndexOfAny({"\"c, "/"c}) + 1))
+            TempResultKnownItems.Add(MyLibs.Files.GetFileNoPath(TempBaseFile))
             Dim TempList As List(Of String) = MyLibs.Files.GetAllFileNames(TempExtractFolder, False)
             TempResultKnownItems.Add(TempList.Count.ToString)
             For Each TempText As String In TempList
