@@ -57,7 +57,7 @@ Public Class ClassLibNVidiaTools
                 Dim TempFolder As String = MyCode.Main.TempFolder(True)
                 Dim TempCopiedFilename As String = MyLibs.Files.GetFileNoPath(TempSourceFilename)
                 Dim TempNoExt As String = TempCopiedFilename.Substring(0, TempCopiedFilename.LastIndexOf("."))
-                Dim TempOutputNoPath As String = TempOutputFilename.Substring(TempOutputFilename.LastIndexOf("\") + 1)
+                Dim TempOutputNoPath As String = MyLibs.Files.GetFileNoPath(TempOutputFilename)
                 TempOutputNoPath = TempOutputNoPath.Substring(0, TempOutputNoPath.LastIndexOf("."))
                 ' Example: C:\a\road.dds is copied to TempFolder\Temproad.dds, and the tool writes
                 ' Temproad.tga beside it, which is the name checked below. File.Copy throws if

@@ -79,6 +79,9 @@ Public Class ClassSCSConfig
                                 ' prefix the original line had; NewValue is inserted as is between
                                 ' quotes.
                                 NewFileData.Add("uset " & TempPair.Key & " """ & TempPair.Value.NewValue & """")
+                                ' The saved line becomes the original, so the next Save compares with what is on file.
+                                TempPair.Value.OriginalLine = NewFileData.Last
+                                TempPair.Value.OriginalValue = TempPair.Value.NewValue
                             Else
                                 NewFileData.Add(TempPair.Value.OriginalLine)
                             End If

@@ -27,7 +27,7 @@ Public Class ClassTextureManagerToolConvertDDSFilesToImagesPrg
         Else
             Dim TempNewFilename As String = TempSourceFilename
             TempNewFilename = TempNewFilename.Substring(0, TempNewFilename.LastIndexOf("."))
-            TempNewFilename = TempNewFilename.Substring(TempNewFilename.LastIndexOf("\") + 1)
+            TempNewFilename = MyLibs.Files.GetFileNoPath(TempNewFilename)
             TempNewFile = TempDestinationFolder & TempNewFilename & "." & TempFileExtension
         End If
         Return TempNewFile

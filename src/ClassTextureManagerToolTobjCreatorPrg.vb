@@ -22,7 +22,7 @@ Public Class ClassTextureManagerToolTobjCreatorPrg
         Else
             Dim TempNewFilename As String = TempSourceFilename
             TempNewFilename = TempNewFilename.Substring(0, TempNewFilename.LastIndexOf("."))
-            TempNewFilename = TempNewFilename.Substring(TempNewFilename.LastIndexOf("\") + 1)
+            TempNewFilename = MyLibs.Files.GetFileNoPath(TempNewFilename)
             TempNewFile = TempDestinationFolder & TempNewFilename & ".tobj"
         End If
         Return TempNewFile

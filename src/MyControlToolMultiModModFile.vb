@@ -84,9 +84,9 @@ Public Class MyControlToolMultiModModFile
 		ModDisplayName = TempDisplayName
 		PicModIcon.Image = TempModIcon
 		Filename = TempFilename
-		' Keeps only the part after the last backslash. With no backslash, LastIndexOf gives -1,
+		' Keeps only the part after the last separator. With none, LastIndexOf gives -1,
 		' so the whole name shows.
-		LFilename.Text = TempFilename.Substring(TempFilename.LastIndexOf("\") + 1)
+		LFilename.Text = MyLibs.Files.GetFileNoPath(TempFilename)
 		LVersion.Text = TempVersion
 		Version = TempVersion
 		' 1234567 shows as "1,234,567 bytes", and the final 0 makes zero show as "0 bytes".

@@ -9,7 +9,7 @@ Public Class MyControlToolSCSFilesManagerExtractSCSFiles
             For Each filepath As String In IO.Directory.GetFiles(GameFolder, "*.scs")
                 ' Only the file name is listed. GetSelectedFiles rebuilds the full path from
                 ' GameFolder.
-                ListSCSFiles.Items.Add(filepath.Substring(filepath.LastIndexOf("\") + 1))
+                ListSCSFiles.Items.Add(MyLibs.Files.GetFileNoPath(filepath))
             Next
         End If
         ' Every listed archive starts selected, so Extract with no change by the user unpacks all

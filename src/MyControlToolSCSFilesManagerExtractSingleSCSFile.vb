@@ -6,7 +6,7 @@ Public Class MyControlToolSCSFilesManagerExtractSingleSCSFile
             For Each TempSCSFile As String In System.IO.Directory.GetFiles(GameFolder, "*.scs")
                 ' Only the file name is listed, e.g. "C:\Game\base.scs" becomes "base.scs".
                 ' GameFolder & name rebuilds the full path later.
-                ListSCSFiles.Items.Add(TempSCSFile.Substring(TempSCSFile.LastIndexOf("\") + 1))
+                ListSCSFiles.Items.Add(MyLibs.Files.GetFileNoPath(TempSCSFile))
             Next
         End If
         If (ListSCSFiles.Items.Count > 0) Then
@@ -208,7 +208,7 @@ Public Class MyControlToolSCSFilesManagerExtractSingleSCSFile
                     ' Keys can be full paths. They are cut to the file name for display, e.g.
                     ' "base.scs: def/cargo.sii".
                     If (SmallerFileName.Contains("\")) Then
-                        SmallerFileName = SmallerFileName.Substring(SmallerFileName.LastIndexOf("\") + 1)
+                        SmallerFileName = MyLibs.Files.GetFileNoPath(SmallerFileName)
                     End If
                     TotalResults &= SmallerFileName & ": " & TempItem & vbNewLine
                     TotalFound = TotalFound + 1

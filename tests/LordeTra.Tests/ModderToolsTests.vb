@@ -198,6 +198,11 @@ Public Class ModderToolsTests
             Assert.Equal({"Done."}, Answer(Sub() TempFromDDS.BConvert.PerformClick()))
             Assert.Equal(New Size(16, 8), OnUI(Function() MyLibs.Files.LoadImage(Path.Combine(TempDDS, "logo." & TempFormat)).Size))
         Next
+        ' And into a chosen folder, where the tobj files go too.
+        Dim TempOutput As String = Directory.CreateDirectory(Path.Combine(Home, "Textures Out")).FullName
+        Answer(Sub() TempFromDDS.RadioOutputPath.Checked = True, TempOutput)
+        Assert.Equal({"Done."}, Answer(Sub() TempFromDDS.BConvert.PerformClick()))
+        Assert.Equal({"logo.jpg"}, FilesUnder(TempOutput))
         ' A tobj per DDS: the chosen header, then the texture's path in the game.
         Dim TempTobj = OpenTextureTool(Of MyControlToolTextureManagerTobjCreator)(Function(M) M.BCreateTobjFiles)
         Answer(Sub() TempTobj.BAddFiles.PerformClick(), Path.Combine(TempDDS, "logo.dds") & "|" & Path.Combine(TempDDS, "photo.dds"))
@@ -205,17 +210,18 @@ Public Class ModderToolsTests
                  TempTobj.ComboHeaders.SelectedItem = "Truck Skin"
                  TempTobj.TTobjBasePath.Text = "/vehicle/truck/upgrade/"
              End Sub)
+        Answer(Sub() TempTobj.RadioOutputPath.Checked = True, TempOutput)
         Assert.Equal({"Done."}, Answer(Sub() TempTobj.BCreate.PerformClick()))
         Dim TempHeader As Byte() = OnUI(Function() MyLibs.SourceFiles.GetResource("TobjHeader_Truck_Skin"))
         For Each TempName In {"logo", "photo"}
-            Dim TempBytes As Byte() = File.ReadAllBytes(Path.Combine(TempDDS, TempName & ".tobj"))
+            Dim TempBytes As Byte() = File.ReadAllBytes(Path.Combine(TempOutput, TempName & ".tobj"))
             Dim TempPath As String = "/vehicle/truck/upgrade/" & TempName & ".dds"
             Assert.Equal(TempHeader.Take(40), TempBytes.Take(40))
             Assert.Equal(TempPath.Length, BitConverter.ToInt32(TempBytes, 40))
             Assert.Equal(TempPath, Text.Encoding.ASCII.GetString(TempBytes, 48, TempBytes.Length - 48))
         Next
         ' The tobj editor opens one, and saves its edited address mode and texture path.
-        Dim TempTobjFile As String = Path.Combine(TempDDS, "logo.tobj")
+        Dim TempTobjFile As String = Path.Combine(TempOutput, "logo.tobj")
         Dim TempMenu As MyControlToolTextureManagerMenu = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.TextureManager)
         Answer(Sub() TempMenu.BEditTobjFile.PerformClick(), TempTobjFile)
         Dim TempEditor = OnUI(Function() Application.OpenForms.OfType(Of FTobjFileEditor).Single)

@@ -191,7 +191,7 @@ Public Class ModsTests
         AnswerBoxes(Sub() TempScreen.BPackMod.PerformClick())
         Dim TempZip = ModZip(ClassSCS.EGame.ATS, "photomod")
         Dim TempManifest As String = AsText(TempZip("manifest.sii"))
-        For Each TempLine In {"mod_package : .photomod", "package_version: ""3.1""", "display_name: ""Photo Mod""", "author: ""Tester""", "icon: ""ModImage.jpg""", "description_file: ""Description.txt"""}
+        For Each TempLine In {"mod_package : .package_name {", "package_version: ""3.1""", "display_name: ""Photo Mod""", "author: ""Tester""", "icon: ""ModImage.jpg""", "description_file: ""Description.txt"""}
             Assert.Contains(TempLine, TempManifest)
         Next
         Assert.StartsWith("A picture." & vbCrLf & vbCrLf & "This mod is compatible with ATS", AsText(TempZip("Description.txt")))

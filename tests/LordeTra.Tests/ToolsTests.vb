@@ -51,8 +51,12 @@ Public Class ToolsTests
         Assert.Equal("Saved.", ClickAndAnswer(TempScreen.BSave))
         Dim TempLines = File.ReadAllLines(Path.Combine(DataFolder(ClassSCS.EGame.ETS2), "config.cfg"))
         Assert.Equal({"uset g_console ""1""", "uset g_minicon ""0""", "uset g_developer ""1""", "uset g_save_indicator ""1""", "uset g_pedestrian ""1""", "uset g_traffic ""1""", "uset g_lang ""en_gb""", "uset r_fullscreen ""0""", "uset s_master_volume ""0.8"""}, TempLines)
+        ' A second save on the same screen writes what it shows.
+        OnUI(Sub() TempScreen.ChActivateConsole.Checked = False)
+        Assert.Equal("Saved.", ClickAndAnswer(TempScreen.BSave))
+        Assert.Equal({"uset g_console ""0""", "uset g_minicon ""0""", "uset g_developer ""0"""}, File.ReadAllLines(Path.Combine(DataFolder(ClassSCS.EGame.ETS2), "config.cfg")).Take(3))
         TempScreen = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.Console)
-        Assert.True(OnUI(Function() TempScreen.ChActivateConsole.Checked AndAlso Not TempScreen.ChActivateMiniConsole.Checked))
+        Assert.False(OnUI(Function() TempScreen.ChActivateConsole.Checked OrElse TempScreen.ChActivateMiniConsole.Checked))
         Assert.Empty(TakeErrors())
     End Sub
 
@@ -157,6 +161,10 @@ Public Class ToolsTests
             Assert.Contains("""Multi Test""", ZipText(TempZip, "manifest.sii"))
             Assert.Contains("Stand-in Mod B (v. 1.0)", ZipText(TempZip, "Description.txt"))
         End Using
+        ' The program reads back the manifest it wrote.
+        TempScreen = OpenJob(ClassSCS.EGame.ATS, ClassDataMods.EModType.MultiMod)
+        Dim TempPacked = OnUI(Function() TempScreen.FlowModFiles.Controls.OfType(Of MyControlToolMultiModModFile).First(Function(TempTile) TempTile.LFilename.Text = "multitest.zip"))
+        Assert.Equal({"Multi Test", "1.0"}, OnUI(Function() {TempPacked.ModDisplayName, TempPacked.LVersion.Text}))
         Assert.Empty(TakeErrors())
     End Sub
 
