@@ -112,7 +112,6 @@ Partial Class DMetallicPaintJob
         Me.NumFlipStrength.Name = "NumFlipStrength"
         Me.NumFlipStrength.Size = New System.Drawing.Size(85, 26)
         Me.NumFlipStrength.TabIndex = 2
-        Me.NumFlipStrength.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFlipStrength, "For modders: flip_strength")
         Me.NumFlipStrength.Value = New Decimal(New Integer() {125, 0, 0, 131072})
         '
@@ -142,7 +141,6 @@ Partial Class DMetallicPaintJob
         Me.NumFlakeScale.Name = "NumFlakeScale"
         Me.NumFlakeScale.Size = New System.Drawing.Size(85, 26)
         Me.NumFlakeScale.TabIndex = 5
-        Me.NumFlakeScale.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFlakeScale, "For modders: flake_uvscale")
         Me.NumFlakeScale.Value = New Decimal(New Integer() {30, 0, 0, 0})
         '
@@ -153,7 +151,6 @@ Partial Class DMetallicPaintJob
         Me.NumFlakeShininess.Name = "NumFlakeShininess"
         Me.NumFlakeShininess.Size = New System.Drawing.Size(85, 26)
         Me.NumFlakeShininess.TabIndex = 7
-        Me.NumFlakeShininess.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFlakeShininess, "For modders: flake_shininess")
         Me.NumFlakeShininess.Value = New Decimal(New Integer() {35, 0, 0, 0})
         '
@@ -177,7 +174,6 @@ Partial Class DMetallicPaintJob
         Me.NumFlakeDensity.Name = "NumFlakeDensity"
         Me.NumFlakeDensity.Size = New System.Drawing.Size(85, 26)
         Me.NumFlakeDensity.TabIndex = 11
-        Me.NumFlakeDensity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFlakeDensity, "For modders: flake_density")
         Me.NumFlakeDensity.Value = New Decimal(New Integer() {5, 0, 0, 65536})
         '
@@ -201,7 +197,6 @@ Partial Class DMetallicPaintJob
         Me.NumFlakeRolloff.Name = "NumFlakeRolloff"
         Me.NumFlakeRolloff.Size = New System.Drawing.Size(85, 26)
         Me.NumFlakeRolloff.TabIndex = 13
-        Me.NumFlakeRolloff.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFlakeRolloff, "For modders: flake_clearcoat_rolloff")
         Me.NumFlakeRolloff.Value = New Decimal(New Integer() {45, 0, 0, 65536})
         '

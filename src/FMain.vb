@@ -140,6 +140,8 @@ Public Class FMain
     ''' </summary>
     ''' <param name="TempMenuButton">Menu button to add</param>
     Public Sub AddMenuButton(ByRef TempMenuButton As MyControlMenuButton)
+        ' A button already on the panel keeps its place (Mono's Controls.Add does not move it back as .NET does).
+        If PanelMenuButtons.Controls.Contains(TempMenuButton) Then Exit Sub
         AddHandler TempMenuButton.MenuButtonClicked, AddressOf MenuButtonClicked_EventHandler
         Dim TempOldControls As New List(Of Object)
         ' Takes a snapshot, clears the panel, then puts the new button at index 0. Older buttons

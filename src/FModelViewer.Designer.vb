@@ -281,7 +281,6 @@ Partial Class FModelViewer
         Me.NumAmbient.Name = "NumAmbient"
         Me.NumAmbient.Size = New System.Drawing.Size(64, 26)
         Me.NumAmbient.TabIndex = 34
-        Me.NumAmbient.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
         '

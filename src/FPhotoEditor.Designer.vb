@@ -164,7 +164,6 @@ Partial Class FPhotoEditor
         Me.NumHue.Name = "NumHue"
         Me.NumHue.Size = New System.Drawing.Size(67, 26)
         Me.NumHue.TabIndex = 4
-        Me.NumHue.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumHue.Visible = False
         '
         'Label6
@@ -186,7 +185,6 @@ Partial Class FPhotoEditor
         Me.NumZoom.Name = "NumZoom"
         Me.NumZoom.Size = New System.Drawing.Size(55, 26)
         Me.NumZoom.TabIndex = 6
-        Me.NumZoom.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumZoom.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label8
@@ -208,7 +206,6 @@ Partial Class FPhotoEditor
         Me.NumBrightness.Name = "NumBrightness"
         Me.NumBrightness.Size = New System.Drawing.Size(67, 26)
         Me.NumBrightness.TabIndex = 3
-        Me.NumBrightness.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumBrightness, "Increase or decrease the general brightness of the image")
         '
         'Label4
@@ -239,7 +236,6 @@ Partial Class FPhotoEditor
         Me.NumGamma.Name = "NumGamma"
         Me.NumGamma.Size = New System.Drawing.Size(67, 26)
         Me.NumGamma.TabIndex = 2
-        Me.NumGamma.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumGamma, "Lighten or darken the brighter parts of the image." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "WARNING: Modifying gamma will remove t" &
         "he" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "transparency of images with transparency.")
         Me.NumGamma.Value = New Decimal(New Integer() {1, 0, 0, 0})
@@ -252,7 +248,6 @@ Partial Class FPhotoEditor
         Me.NumContrast.Name = "NumContrast"
         Me.NumContrast.Size = New System.Drawing.Size(67, 26)
         Me.NumContrast.TabIndex = 1
-        Me.NumContrast.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumContrast, "Increase the difference between the light" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "and dark parts of the image")
         '
         'Label3
@@ -325,7 +320,6 @@ Partial Class FPhotoEditor
         Me.NumSaturation.Name = "NumSaturation"
         Me.NumSaturation.Size = New System.Drawing.Size(67, 26)
         Me.NumSaturation.TabIndex = 5
-        Me.NumSaturation.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumSaturation, "Increase or decrease the color of the image")
         '
         'Label7
@@ -344,7 +338,6 @@ Partial Class FPhotoEditor
         Me.NumCrop.Name = "NumCrop"
         Me.NumCrop.Size = New System.Drawing.Size(67, 26)
         Me.NumCrop.TabIndex = 0
-        Me.NumCrop.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label5
         '
@@ -361,8 +354,6 @@ Partial Class FPhotoEditor
         '
         'Panel3
         '
-        Me.Panel3.AutoSize = True
-        Me.Panel3.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.Panel3.Controls.Add(Me.Label8)
         Me.Panel3.Controls.Add(Me.BCancel)
         Me.Panel3.Controls.Add(Me.BOK)

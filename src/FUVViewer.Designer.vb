@@ -162,7 +162,6 @@ Partial Class FUVViewer
         Me.NumLineWidth.Name = "NumLineWidth"
         Me.NumLineWidth.Size = New System.Drawing.Size(57, 26)
         Me.NumLineWidth.TabIndex = 31
-        Me.NumLineWidth.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumLineWidth, "Lines width")
         Me.NumLineWidth.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
@@ -182,7 +181,6 @@ Partial Class FUVViewer
         Me.NumFillAlpha.Name = "NumFillAlpha"
         Me.NumFillAlpha.Size = New System.Drawing.Size(57, 26)
         Me.NumFillAlpha.TabIndex = 28
-        Me.NumFillAlpha.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumFillAlpha, "Lines transparency")
         '
         'NumLinesAlpha
@@ -191,7 +189,6 @@ Partial Class FUVViewer
         Me.NumLinesAlpha.Name = "NumLinesAlpha"
         Me.NumLinesAlpha.Size = New System.Drawing.Size(57, 26)
         Me.NumLinesAlpha.TabIndex = 24
-        Me.NumLinesAlpha.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumLinesAlpha, "Lines transparency")
         '
         'Label9
@@ -256,7 +253,6 @@ Partial Class FUVViewer
         Me.NumBackgroundAlpha.Name = "NumBackgroundAlpha"
         Me.NumBackgroundAlpha.Size = New System.Drawing.Size(57, 26)
         Me.NumBackgroundAlpha.TabIndex = 20
-        Me.NumBackgroundAlpha.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumBackgroundAlpha, "Background transparency")
         '
         'Label6

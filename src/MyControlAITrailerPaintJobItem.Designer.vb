@@ -232,7 +232,6 @@ Partial Class MyControlAITrailerPaintJobItem
         '
         'Panel4
         '
-        Me.Panel4.AutoSize = True
         Me.Panel4.Controls.Add(Me.BReplaces)
         Me.Panel4.Dock = System.Windows.Forms.DockStyle.Left
         Me.Panel4.Location = New System.Drawing.Point(0, 0)

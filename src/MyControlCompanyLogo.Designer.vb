@@ -130,7 +130,6 @@ Partial Class MyControlCompanyLogo
         Me.NumAITrailersMultiplier.Name = "NumAITrailersMultiplier"
         Me.NumAITrailersMultiplier.Size = New System.Drawing.Size(60, 30)
         Me.NumAITrailersMultiplier.TabIndex = 32
-        Me.NumAITrailersMultiplier.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.NumAITrailersMultiplier, resources.GetString("NumAITrailersMultiplier.ToolTip"))
         Me.NumAITrailersMultiplier.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '

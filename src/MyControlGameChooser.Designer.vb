@@ -174,7 +174,7 @@ Partial Class MyControlGameChooser
         Me.PanelNewVersion.Location = New System.Drawing.Point(154, 3)
         Me.PanelNewVersion.Name = "PanelNewVersion"
         Me.PanelNewVersion.Padding = New System.Windows.Forms.Padding(5)
-        Me.PanelNewVersion.Size = New System.Drawing.Size(363, 76)
+        Me.PanelNewVersion.Size = New System.Drawing.Size(440, 76)
         Me.PanelNewVersion.TabIndex = 9
         '
         'LNewVersion
@@ -182,7 +182,7 @@ Partial Class MyControlGameChooser
         Me.LNewVersion.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LNewVersion.Location = New System.Drawing.Point(0, 5)
         Me.LNewVersion.Name = "LNewVersion"
-        Me.LNewVersion.Size = New System.Drawing.Size(363, 30)
+        Me.LNewVersion.Size = New System.Drawing.Size(440, 30)
         Me.LNewVersion.TabIndex = 0
         Me.LNewVersion.Text = "LNewVersion"
         Me.LNewVersion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -190,7 +190,7 @@ Partial Class MyControlGameChooser
         'BNewVersionInfo
         '
         Me.BNewVersionInfo.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.BNewVersionInfo.Location = New System.Drawing.Point(98, 38)
+        Me.BNewVersionInfo.Location = New System.Drawing.Point(137, 38)
         Me.BNewVersionInfo.Name = "BNewVersionInfo"
         Me.BNewVersionInfo.Size = New System.Drawing.Size(165, 29)
         Me.BNewVersionInfo.TabIndex = 1

@@ -34,7 +34,6 @@ Partial Class MyControlSiiFileKeyItemPercent
         Me.NumPercent.Name = "NumPercent"
         Me.NumPercent.Size = New System.Drawing.Size(120, 26)
         Me.NumPercent.TabIndex = 0
-        Me.NumPercent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'MyControlSiiFileKeyItemPercent
         '

@@ -84,7 +84,6 @@ Partial Class MyControlToolConfigFile
         Me.Num_g_traffic.Name = "Num_g_traffic"
         Me.Num_g_traffic.Size = New System.Drawing.Size(68, 26)
         Me.Num_g_traffic.TabIndex = 6
-        Me.Num_g_traffic.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.Num_g_traffic.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Ch_g_save_indicator

@@ -87,7 +87,6 @@ Partial Class MyControlToolRGBValueConverter
         Me.NumDecimals.Name = "NumDecimals"
         Me.NumDecimals.Size = New System.Drawing.Size(80, 26)
         Me.NumDecimals.TabIndex = 5
-        Me.NumDecimals.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumDecimals.Value = New Decimal(New Integer() {4, 0, 0, 0})
         '
         'Label3

@@ -156,6 +156,11 @@ Public Class ModsTests
         OnUI(Sub() TempPack.ChIncludeRouteAdviserLocation.Checked = False)
         Assert.Equal({"A mod with this name already exists, do you want to replace it?", "Mod is now ready to activate in ATS."}, AnswerBoxes(Sub() TempPack.BPackMod.PerformClick()))
         Assert.Equal({"Description.txt", "ModImage.jpg", "def/map_data.sii", "manifest.sii"}, ModZip(ClassSCS.EGame.ATS, "uimod").Keys.OrderBy(Function(TempKey) TempKey, StringComparer.Ordinal))
+        ' Back on the U.I. menu, its Mods Menu button is still there and returns to the main menu.
+        TempBack()
+        Assert.Equal({"&Mods Menu", "&Main Menu"}, OnUI(Function() Main.PanelMenuButtons.Controls.OfType(Of MyControlMenuButton).Select(Function(TempButton) TempButton.BMenuButton.Text).ToArray))
+        TempBack()
+        Assert.IsType(Of MyControlModTypeChooser)(Screen())
         Assert.Empty(TakeErrors())
     End Sub
 
