@@ -1,6 +1,7 @@
 #!/bin/sh
 # Start command: prepares a fresh stand-in game under a new temp HOME (GameStandIn), starts the update server
-# stand-in when it is built, then starts the program from its build folder with Mono (under xvfb-run without a display).
+# stand-in when it is built, then starts the program from its build folder with Mono (under xvfb-run without a display),
+# with the explorer.exe stand-in on the PATH.
 set -e
 TempStubs=$(cd "$(dirname "$0")" && pwd)
 TempHome=$(mktemp -d)
@@ -15,4 +16,4 @@ fi
 cd "$TempStubs/.."
 TempRun=""
 if [ -z "$DISPLAY" ]; then TempRun="xvfb-run -a"; fi
-$TempRun env MONO_IOMAP=all HOME="$TempHome" mono src/bin/Debug/net48/LordeTra.exe
+$TempRun env MONO_IOMAP=all HOME="$TempHome" PATH="$TempStubs/Explorer:$PATH" mono src/bin/Debug/net48/LordeTra.exe

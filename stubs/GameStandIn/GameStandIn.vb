@@ -45,6 +45,8 @@ Public Class GameStandIn
             ' The program keeps these folders with a closing "\".
             TempConfig.AddRange({"[ClassSCS.GameFolder" & TempGame & "]", TempGameFolder & "\", "[ClassSCS.DataFolder" & TempGame & "]", TempDataFolder & "\", "[ClassSCS.BaseFolder" & TempGame & "]", TempBaseFolder & "\"})
         Next
+        ' The user's Desktop, which a Windows profile always has (Get Known Items writes there by default).
+        Directory.CreateDirectory(Path.Combine(TempHome, "Desktop"))
         Directory.CreateDirectory(Path.Combine(TempHome, "Dradetix's Easy Modding Data"))
         File.WriteAllLines(Path.Combine(TempHome, "Dradetix's Easy Modding Data", "Config.txt"), TempConfig)
     End Sub
