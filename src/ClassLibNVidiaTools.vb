@@ -93,7 +93,7 @@ Public Class ClassLibNVidiaTools
                             Dim TempTga As TGASharpLib.TGA = New TGASharpLib.TGA(TempDecompressed)
                             Dim TempBitmap As New Bitmap(TempTga.ToBitmap(True))
                             Dim TempClonedImage As Bitmap = CType(TempBitmap.Clone, Bitmap)
-                            TempClonedImage.Save(TempOutputFilename)
+                            TempClonedImage.Save(TempOutputFilename.Replace("\", IO.Path.DirectorySeparatorChar))
                             TempClonedImage.Dispose()
                             TempBitmap.Dispose()
                             TempTga = Nothing

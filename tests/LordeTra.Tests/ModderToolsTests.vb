@@ -198,11 +198,12 @@ Public Class ModderToolsTests
             Assert.Equal({"Done."}, Answer(Sub() TempFromDDS.BConvert.PerformClick()))
             Assert.Equal(New Size(16, 8), OnUI(Function() MyLibs.Files.LoadImage(Path.Combine(TempDDS, "logo." & TempFormat)).Size))
         Next
-        ' And into a chosen folder, where the tobj files go too.
+        ' And to png into a chosen folder, where the tobj files go too.
         Dim TempOutput As String = Directory.CreateDirectory(Path.Combine(Home, "Textures Out")).FullName
         Answer(Sub() TempFromDDS.RadioOutputPath.Checked = True, TempOutput)
+        OnUI(Sub() TempFromDDS.ComboFormats.SelectedItem = "png")
         Assert.Equal({"Done."}, Answer(Sub() TempFromDDS.BConvert.PerformClick()))
-        Assert.Equal({"logo.jpg"}, FilesUnder(TempOutput))
+        Assert.Equal({"logo.png"}, FilesUnder(TempOutput))
         ' A tobj per DDS: the chosen header, then the texture's path in the game.
         Dim TempTobj = OpenTextureTool(Of MyControlToolTextureManagerTobjCreator)(Function(M) M.BCreateTobjFiles)
         Answer(Sub() TempTobj.BAddFiles.PerformClick(), Path.Combine(TempDDS, "logo.dds") & "|" & Path.Combine(TempDDS, "photo.dds"))
