@@ -4,22 +4,6 @@ Imports System.Threading.Tasks
 
 Public Class DriversTests
     ''' <summary>
-    ''' Starts an action on the UI thread without waiting (it may open a modal box); the task ends with it.
-    ''' </summary>
-    Private Function Later(TempAction As Action) As Task
-        Dim TempTask As New TaskCompletionSource(Of Boolean)
-        Main.BeginInvoke(Sub()
-                             Try
-                                 TempAction()
-                                 TempTask.SetResult(True)
-                             Catch TempException As Exception
-                                 TempTask.SetException(TempException)
-                             End Try
-                         End Sub)
-        Return TempTask.Task
-    End Function
-
-    ''' <summary>
     ''' Runs an action that opens a modal form, lets TempUse work the form on the UI thread, then waits for the action.
     ''' </summary>
     Private Sub WithModal(TempAction As Action, TempPick As Func(Of Form, Boolean), TempUse As Action(Of Form))

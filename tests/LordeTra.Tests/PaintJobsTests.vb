@@ -1,6 +1,5 @@
 Imports System.IO.Compression
 Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>
 ''' Company Logo and A.I. Trailers Paint Jobs, driven from their screens as a user does.
@@ -10,25 +9,27 @@ Public Class PaintJobsTests
     <Fact>
     Public Sub CompanyLogoIsEditedSavedAndPacked()
         Dim TempScreen As MyControlCompanyLogo = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.MyCompanyLogo)
-        Click(TempScreen.BLoadPhoto)
-        ChooseFile(NewImage(1000, 600))
-        Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
-        OnUI(Sub()
-                 TempEditor.NumCrop.Value = 50
-                 TempEditor.NumBrightness.Value = 20
-                 TempEditor.NumContrast.Value = 10
-                 TempEditor.NumGamma.Value = 1.5D
-                 TempEditor.NumSaturation.Value = 0.3D
-                 TempEditor.BOK.PerformClick()
-             End Sub)
+        Click(TempScreen.BLoadPhoto, Sub()
+                                         ChooseFile(NewImage(1000, 600))
+                                         Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
+                                         OnUI(Sub()
+                                                  TempEditor.NumCrop.Value = 50
+                                                  TempEditor.NumBrightness.Value = 20
+                                                  TempEditor.NumContrast.Value = 10
+                                                  TempEditor.NumGamma.Value = 1.5D
+                                                  TempEditor.NumSaturation.Value = 0.3D
+                                                  TempEditor.BOK.PerformClick()
+                                              End Sub)
+                                     End Sub)
         Dim TempMetallic As DMetallicPaintJob = OpenDialog(Of DMetallicPaintJob)(Sub() TempScreen.BAdvancedMetallic.PerformClick())
-        Click(TempMetallic.BLoadFlake)
-        ChooseFile(NewImage(128, 128))
+        Click(TempMetallic.BLoadFlake, Sub() ChooseFile(NewImage(128, 128)))
         OnUI(Sub()
                  CType(TempMetallic.PanelColorPickers.Controls(1), MyControlColorPicker).PickedColor = Color.FromArgb(255, 10, 20, 30)
                  TempMetallic.NumFlakeScale.Value = 60
                  TempMetallic.NumFlipStrength.Value = -1
-                 TempMetallic.OK_Button.PerformClick()
+             End Sub)
+        CloseDialog(TempMetallic.OK_Button)
+        OnUI(Sub()
                  CType(TempScreen.PanelColorPickers.Controls(0), MyControlColorPicker).PickedColor = Color.FromArgb(255, 255, 0, 0)
                  TempScreen.TPrice.Text = "2500"
                  TempScreen.TUnlockLevel.Text = "7"
@@ -39,13 +40,11 @@ Public Class PaintJobsTests
                  TempScreen.ChOwnedTrailerMetallic.Checked = True
                  FindControl(Of MyControlModInformation)(TempScreen).TName.Text = "Logo Test"
              End Sub)
-        Click(TempScreen.BSave)
-        Assert.Equal("Saved.", AnswerBox(DialogResult.OK))
+        Assert.Equal("Saved.", Click(TempScreen.BSave, Function() AnswerBox(DialogResult.OK)))
         For Each TempFile In {"Company Logo.png", "Company Logo Original.png", "Metallic\Metallic.png"}
             Assert.True(File.Exists(MyData.Mods.CompanyLogo.Path & TempFile), TempFile)
         Next
-        Click(TempScreen.BPackMod)
-        Assert.StartsWith("Mod is now ready", AnswerBox(DialogResult.OK))
+        Assert.StartsWith("Mod is now ready", Click(TempScreen.BPackMod, Function() AnswerBox(DialogResult.OK)))
         Assert.Empty(TakeErrors())
 
         Dim TempLogo As Bitmap = OnUI(Function() New Bitmap(TempScreen.PicLogo.Image))
@@ -75,9 +74,10 @@ Public Class PaintJobsTests
     <Fact>
     Public Sub CompanyLogoRefusesATooSmallImage()
         Dim TempScreen As MyControlCompanyLogo = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.MyCompanyLogo)
-        Click(TempScreen.BLoadPhoto)
-        ChooseFile(NewImage(1000, 516))
-        Assert.Equal("The image must be at least 900x517 pixels.", AnswerBox(DialogResult.OK))
+        Assert.Equal("The image must be at least 900x517 pixels.", Click(TempScreen.BLoadPhoto, Function()
+                                                                                                     ChooseFile(NewImage(1000, 516))
+                                                                                                     Return AnswerBox(DialogResult.OK)
+                                                                                                 End Function))
         Assert.Empty(OnUI(Function() Application.OpenForms.OfType(Of FPhotoEditor).ToList))
     End Sub
 
@@ -85,35 +85,34 @@ Public Class PaintJobsTests
     Public Sub AITrailersAreEditedSavedReloadedAndPacked()
         Dim TempScreen As MyControlAITrailersPaintJobs = OpenJob(ClassSCS.EGame.ATS, ClassDataMods.EModType.AITrailersPaintJobs)
         Dim TempItems As List(Of MyControlAITrailerPaintJobItem) = AddTrailers(TempScreen, "Alpha", "Beta")
-        Click(TempItems(0).BRename)
-        Answer("Form", Sub(TempForm) Type(TempForm, "Red Box"))
+        Click(TempItems(0).BRename, Sub() Answer("Form", Sub(TempForm) Type(TempForm, "Red Box")))
         ' The copy is renamed before it is removed.
-        Click(TempItems(1).BDuplicate)
+        OnUI(Sub() TempItems(1).BDuplicate.PerformClick())
         Dim TempCopy As MyControlAITrailerPaintJobItem = OnUI(Function() TempScreen.FlowTrailers.Controls.OfType(Of MyControlAITrailerPaintJobItem).Last)
         Assert.Equal("1 Beta", OnUI(Function() TempCopy.MyTrailer.Name))
-        Click(TempCopy.BRename)
-        Answer("Form", Sub(TempForm) Type(TempForm, "Gone"))
-        Click(TempCopy.BRemove)
-        AnswerBox(DialogResult.Yes)
+        Click(TempCopy.BRename, Sub() Answer("Form", Sub(TempForm) Type(TempForm, "Gone")))
+        Click(TempCopy.BRemove, Function() AnswerBox(DialogResult.Yes))
         For Each TempLocation In OnUI(Function() TempItems(0).FlowLocations.Controls.OfType(Of MyControlAITrailerPaintJobItemLocation).ToList)
             Dim TempSize As Size = OnUI(Function() TempItems(0).MyTrailer.GetImageSize(TempLocation.MyTrailerLocation))
-            Click(TempLocation.BLoadPhoto)
-            ChooseFile(NewImage(TempSize.Width, TempSize.Height))
-            Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
-            OnUI(Sub() TempEditor.BOK.PerformClick())
+            Click(TempLocation.BLoadPhoto, Sub()
+                                               ChooseFile(NewImage(TempSize.Width, TempSize.Height))
+                                               Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
+                                               OnUI(Sub() TempEditor.BOK.PerformClick())
+                                           End Sub)
         Next
-        Main.BeginInvoke(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(FindControl(Of MyControlColorPickerSmall)(TempItems(0)).PicColor, {EventArgs.Empty}))
+        Dim TempPickColor = Later(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(FindControl(Of MyControlColorPickerSmall)(TempItems(0)).PicColor, {EventArgs.Empty}))
         Answer("DialogForm", Sub(TempForm)
                                  CType(Field(TempForm, TempForm.GetType, "owner"), ColorDialog).Color = Color.FromArgb(255, 0, 128, 0)
                                  TempForm.DialogResult = DialogResult.OK
                              End Sub)
+        Assert.True(TempPickColor.Wait(60000))
         OnUI(Sub()
                  TempItems(0).ComboResolution.SelectedIndex = 1
                  TempItems(0).ComboTextureType.SelectedItem = "Mirror"
              End Sub)
         Dim TempMaps As DMappingTypeViewer = OpenDialog(Of DMappingTypeViewer)(Sub() TempItems(0).BViewMaps.PerformClick())
         Assert.Equal(8, OnUI(Function() TempMaps.FlowMaps.Controls.Count))
-        OnUI(Sub() TempMaps.OK_Button.PerformClick())
+        CloseDialog(TempMaps.OK_Button)
         Dim TempReplaces As DAITrailersPaintJobsChooseReplaces = OpenDialog(Of DAITrailersPaintJobsChooseReplaces)(Sub() TempItems(0).BReplaces.PerformClick())
         ' The dialog fills its lists after it shows.
         WaitUntil(Function() TempReplaces.ListAvailableBaseTrailers.Items.Count > 0)
@@ -121,15 +120,14 @@ Public Class PaintJobsTests
         OnUI(Sub()
                  TempReplaces.ListAvailableBaseTrailers.SelectedItem = "standin_logistics"
                  TempReplaces.BAddToReplaces.PerformClick()
-                 TempReplaces.OK_Button.PerformClick()
              End Sub)
+        CloseDialog(TempReplaces.OK_Button)
         Dim TempPreview As FSCSBaseItemViewer = OpenDialog(Of FSCSBaseItemViewer)(Sub() TempItems(0).BPreview.PerformClick())
         OnUI(Sub()
                  TempPreview.Close()
                  FindControl(Of MyControlModInformation)(TempScreen).TName.Text = "Trailers Test"
              End Sub)
-        Click(TempScreen.BSave)
-        Assert.Equal("Saved.", AnswerBox(DialogResult.OK))
+        Assert.Equal("Saved.", Click(TempScreen.BSave, Function() AnswerBox(DialogResult.OK)))
 
         OnUI(Sub() MyData.Mods.AITrailersPaintJob.Load())
         Dim TempTrailers As IEnumerable(Of ClassDataAITrailerPaintJob) = MyData.Mods.AITrailersPaintJob.Trailers.Values
@@ -142,8 +140,7 @@ Public Class PaintJobsTests
         Assert.Equal(New Size(512, 256), TempRed.LocationData("Side").EditedImage.Size)
 
         TempScreen = OpenJob(ClassSCS.EGame.ATS, ClassDataMods.EModType.AITrailersPaintJobs)
-        Click(TempScreen.BPackMod)
-        Assert.StartsWith("Mod is now ready", AnswerBox(DialogResult.OK))
+        Assert.StartsWith("Mod is now ready", Click(TempScreen.BPackMod, Function() AnswerBox(DialogResult.OK)))
         Assert.Empty(TakeErrors())
         Using TempZip As ZipArchive = ZipFile.OpenRead(MyData.SCS.ModFolder(ClassSCS.EGame.ATS) & "trailerstest.zip")
             Dim TempNames As List(Of String) = TempZip.Entries.Select(Function(TempEntry) TempEntry.FullName.Replace("\", "/")).ToList
@@ -159,14 +156,6 @@ Public Class PaintJobsTests
     End Sub
 
 #Region "Helpers"
-    ''' <summary>
-    ''' Clicks the button without waiting, once it can be clicked (a screen is disabled while its dialog closes).
-    ''' </summary>
-    Private Shared Sub Click(TempButton As Button)
-        WaitUntil(Function() TempButton.CanSelect)
-        Main.BeginInvoke(Sub() TempButton.PerformClick())
-    End Sub
-
     ''' <summary>
     ''' A picture file whose pixel (x, y) is SourceColor(x, y).
     ''' </summary>
@@ -216,14 +205,6 @@ Public Class PaintJobsTests
         WaitUntil(Function() Not Application.OpenForms.Cast(Of Form).Contains(TempForm))
     End Sub
 
-    Private Shared Sub WaitUntil(TempCondition As Func(Of Boolean))
-        For TempTry As Integer = 1 To 200
-            If OnUI(TempCondition) Then Exit Sub
-            Thread.Sleep(50)
-        Next
-        Throw New TimeoutException()
-    End Sub
-
     ''' <summary>
     ''' Closes the message box that shows with the answer; returns its text.
     ''' </summary>
@@ -260,8 +241,7 @@ Public Class PaintJobsTests
     ''' </summary>
     Private Shared Function AddTrailers(TempScreen As MyControlAITrailersPaintJobs, ParamArray TempNames As String()) As List(Of MyControlAITrailerPaintJobItem)
         For Each TempName In TempNames
-            Click(TempScreen.BAddTrailer)
-            Answer("Form", Sub(TempForm) Type(TempForm, TempName))
+            Click(TempScreen.BAddTrailer, Sub() Answer("Form", Sub(TempForm) Type(TempForm, TempName)))
         Next
         Return OnUI(Function() TempScreen.FlowTrailers.Controls.OfType(Of MyControlAITrailerPaintJobItem).ToList)
     End Function

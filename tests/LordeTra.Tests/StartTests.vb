@@ -62,10 +62,10 @@ Public Class StartTests
         UpdateServer.WaitForExit()
         Try
             OnUI(Sub() TempChooser.ChAutoCheckForUpdates.Checked = False)
-            Main.BeginInvoke(Sub() TempChooser.ChAutoCheckForUpdates.Checked = True)
+            Dim TempCheck = Later(Sub() TempChooser.ChAutoCheckForUpdates.Checked = True)
             Dim TempBox = WaitForForm(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm")
             OnUI(Sub() TempBox.Close())
-            Threading.Thread.Sleep(500)
+            Assert.True(TempCheck.Wait(60000))
             Assert.Contains(TakeErrors(), Function(TempError) TempError.Contains("GetSoftwareInformation"))
             Assert.True(OnUI(Function() TempChooser.BSelectGameETS2.Enabled))
         Finally

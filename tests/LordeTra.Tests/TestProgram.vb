@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Threading
+Imports System.Threading.Tasks
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 <Assembly: TestCollectionOrderer("LordeTra.Tests.TestClassesByName", "LordeTra.Tests")>
@@ -100,6 +101,50 @@ Public Module TestProgram
         OnUI(Sub() TempResult = TempFunction())
         Return TempResult
     End Function
+
+    ''' <summary>
+    ''' Starts an action on the UI thread without waiting (it may open a modal box); the task ends with it.
+    ''' </summary>
+    Public Function Later(TempAction As Action) As Task
+        Dim TempTask As New TaskCompletionSource(Of Boolean)
+        Main.BeginInvoke(Sub()
+                             Try
+                                 TempAction()
+                                 TempTask.SetResult(True)
+                             Catch TempException As Exception
+                                 TempTask.SetException(TempException)
+                             End Try
+                         End Sub)
+        Return TempTask.Task
+    End Function
+
+    Public Sub WaitUntil(TempCondition As Func(Of Boolean))
+        For TempTry As Integer = 1 To 200
+            If OnUI(TempCondition) Then Exit Sub
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button as a user does, once it can be clicked (a screen is disabled while its dialog closes);
+    ''' TempAnswer answers the boxes the click opens, then the test waits until the click's handler has ended.
+    ''' Returns what TempAnswer returns.
+    ''' </summary>
+    Public Function Click(Of T)(TempButton As Button, TempAnswer As Func(Of T)) As T
+        WaitUntil(Function() TempButton.CanSelect)
+        Dim TempClick As Task = Later(Sub() TempButton.PerformClick())
+        Dim TempResult As T = TempAnswer()
+        If Not TempClick.Wait(60000) Then Throw New TimeoutException(TempButton.Name & "'s click did not end.")
+        Return TempResult
+    End Function
+
+    Public Sub Click(TempButton As Button, TempAnswer As Action)
+        Click(TempButton, Function()
+                              TempAnswer()
+                              Return True
+                          End Function)
+    End Sub
 
     ''' <summary>
     ''' Runs an action that opens a modal dialog, and returns the first open form of type T once it shows.

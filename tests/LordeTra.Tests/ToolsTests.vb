@@ -1,6 +1,5 @@
 Imports System.IO.Compression
 Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>
 ''' Jobs 14-18 (Console, Config File, Copy Profile Settings, Multi Mod, Mod Conflicts) from the main menu's buttons to
@@ -16,22 +15,18 @@ Public Class ToolsTests
     End Sub
 
     ''' <summary>
-    ''' Clicks the button as a user does and answers OK to the message box the click ends with; returns the box's text.
+    ''' Clicks the button as a user does, answers OK to the message box the click ends with and waits until the click
+    ''' has ended; returns the box's text.
     ''' </summary>
     Private Shared Function ClickAndAnswer(TempButton As Button) As String
-        Main.BeginInvoke(New Action(AddressOf TempButton.PerformClick))
-        For TempTry As Integer = 1 To 600
-            Dim TempBox As Form = OnUI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm"))
-            If TempBox IsNot Nothing Then
-                Return OnUI(Function()
-                                Dim TempText As String = TempBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TempBox)
-                                TempBox.DialogResult = DialogResult.OK
-                                Return TempText
-                            End Function)
-            End If
-            Thread.Sleep(50)
-        Next
-        Throw New TimeoutException("No message box after " & TempButton.Name)
+        Return Click(TempButton, Function()
+                                     Dim TempBox As Form = WaitForForm(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm")
+                                     Return OnUI(Function()
+                                                     Dim TempText As String = TempBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TempBox)
+                                                     TempBox.DialogResult = DialogResult.OK
+                                                     Return TempText
+                                                 End Function)
+                                 End Function)
     End Function
 
     Private Shared Function DataFolder(TempGame As ClassSCS.EGame) As String
