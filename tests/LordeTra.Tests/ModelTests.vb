@@ -1,5 +1,5 @@
 Imports System.Reflection
-Imports System.Threading
+Imports System.Threading.Tasks
 
 ''' <summary>
 ''' The UV Viewer and the Model Viewer (Tools for Modders) on the stand-in model box.pmg/.pmd and on box.obj.
@@ -15,12 +15,8 @@ Public Class ModelTests
     Private Function Answer(TempClick As Action, ParamArray TempFiles As String()) As List(Of String)
         Dim TempTexts As New List(Of String)
         Dim TempNextFile As Integer = 0
-        Dim TempDone As Boolean = False
-        Main.BeginInvoke(Sub()
-                             TempClick()
-                             TempDone = True
-                         End Sub)
-        Do Until TempDone
+        Dim TempDone As Task = Later(TempClick)
+        Do
             OnUI(Sub()
                      For Each TempForm As Form In Application.OpenForms.Cast(Of Form).ToList
                          Select Case TempForm.GetType.Name
@@ -41,8 +37,7 @@ Public Class ModelTests
                          End Select
                      Next
                  End Sub)
-            Thread.Sleep(50)
-        Loop
+        Loop Until TempDone.Wait(50)
         Return TempTexts
     End Function
 

@@ -1,6 +1,6 @@
 Imports System.IO.Compression
 Imports System.Reflection
-Imports System.Threading
+Imports System.Threading.Tasks
 
 ''' <summary>
 ''' The Mods jobs New Profile Money + XP, Economy and U.I., with the mod information and Edit Source they share: each
@@ -20,24 +20,9 @@ Public Class ModsTests
     End Function
 
     ''' <summary>
-    ''' Runs an action on the UI thread without waiting for it; the event is set once it has ended.
-    ''' </summary>
-    Private Function Begin(TempAction As Action) As ManualResetEventSlim
-        Dim TempDone As New ManualResetEventSlim
-        Main.BeginInvoke(Sub()
-                             Try
-                                 TempAction()
-                             Finally
-                                 TempDone.Set()
-                             End Try
-                         End Sub)
-        Return TempDone
-    End Function
-
-    ''' <summary>
     ''' Answers every message box shown until the action has ended; returns their texts.
     ''' </summary>
-    Private Function AnswerBoxes(TempDone As ManualResetEventSlim) As List(Of String)
+    Private Function AnswerBoxes(TempDone As Task) As List(Of String)
         Dim TempTexts As New List(Of String)
         Do
             For Each TempBox In OnUI(Function() Application.OpenForms.Cast(Of Form).Where(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm" AndAlso TempForm.DialogResult = DialogResult.None).ToList)
@@ -48,7 +33,7 @@ Public Class ModsTests
     End Function
 
     Private Function AnswerBoxes(TempAction As Action) As List(Of String)
-        Return AnswerBoxes(Begin(TempAction))
+        Return AnswerBoxes(Later(TempAction))
     End Function
 
     Private Function ModInfo(TempScreen As Control) As MyControlModInformation
@@ -173,7 +158,7 @@ Public Class ModsTests
             Graphics.FromImage(TempBitmap).Clear(Color.Red)
             TempBitmap.Save(TempFile)
         End Using
-        Dim TempLoad = Begin(Sub() TempInfo.BLoadPhoto.PerformClick())
+        Dim TempLoad = Later(Sub() TempInfo.BLoadPhoto.PerformClick())
         Dim TempFileDialog As Form = WaitForForm(Function(TempForm) TempForm.GetType.Name = "DialogForm")
         OnUI(Sub()
                  TempFileDialog.Controls.OfType(Of ComboBox).First(Function(TempCombo) TempCombo.DropDownStyle = ComboBoxStyle.DropDown).Text = TempFile
@@ -211,7 +196,7 @@ Public Class ModsTests
     Public Sub EditSourceOverridesTheBundledFileUntilRestored()
         Dim TempScreen As MyControlEconomyMod = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.Economy)
         Dim TempNames = Function() OnUI(Function() TempScreen.FlowData.Controls.OfType(Of MyControlSiiFileKeyItemEditor).Select(Function(TempItem) TempItem.LName.Text).ToList)
-        Dim TempClick = Begin(Sub() TempScreen.BEditSourceFiles.PerformClick())
+        Dim TempClick = Later(Sub() TempScreen.BEditSourceFiles.PerformClick())
         Dim TempEditor As FSourceFileEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FSourceFileEditor)
         Assert.Equal("ETS2_Economy_Mod_Keys", OnUI(Function() TempEditor.ComboSourceFiles.Text))
         Assert.False(OnUI(Function() TempEditor.BSave.Enabled))
@@ -222,7 +207,7 @@ Public Class ModsTests
         OnUI(Sub() TempEditor.Close())
         AnswerBoxes(TempClick)
         Assert.Equal({"Diesel Price", "Loan Interest Rate"}, TempNames())
-        TempClick = Begin(Sub() TempScreen.BEditSourceFiles.PerformClick())
+        TempClick = Later(Sub() TempScreen.BEditSourceFiles.PerformClick())
         Assert.Contains("ETS2_Economy_Mod_Keys", Answer(WaitForForm(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm")))
         TempEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FSourceFileEditor)
         OnUI(Sub() TempEditor.BRestoreOriginalFile.PerformClick())

@@ -196,26 +196,10 @@ Public Class PaintJobsTests
     ''' dialog), answers it on the UI thread and waits until it closes.
     ''' </summary>
     Private Shared Sub Answer(TempTypeName As String, TempAnswer As Action(Of Form))
-        Dim TempForm As Form = Nothing
-        WaitUntil(Function()
-                      TempForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(TempOpen) TempOpen.GetType.Name = TempTypeName AndAlso TempOpen.Visible)
-                      Return TempForm IsNot Nothing
-                  End Function)
+        Dim TempForm As Form = WaitForForm(Function(TempOpen) TempOpen.GetType.Name = TempTypeName)
         OnUI(Sub() TempAnswer(TempForm))
         WaitUntil(Function() Not Application.OpenForms.Cast(Of Form).Contains(TempForm))
     End Sub
-
-    ''' <summary>
-    ''' Closes the message box that shows with the answer; returns its text.
-    ''' </summary>
-    Private Shared Function AnswerBox(TempAnswer As DialogResult) As String
-        Dim TempText As String = Nothing
-        Answer("MessageBoxForm", Sub(TempForm)
-                                     TempText = Field(TempForm, TempForm.GetType, "msgbox_text")
-                                     TempForm.DialogResult = TempAnswer
-                                 End Sub)
-        Return TempText
-    End Function
 
     ''' <summary>
     ''' Types the file's name in the file dialog that shows and clicks Open.

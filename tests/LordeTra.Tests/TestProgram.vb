@@ -25,7 +25,7 @@ Public Module TestProgram
     Private MainForm As FMain = Nothing
     Public StartScreen As Control = Nothing
     Public UpdateServer As Process = Nothing
-    Private LastAction As IAsyncResult = Nothing
+    Private LastAction As Task = Nothing
 
     Public ReadOnly Property Home As String
         Get
@@ -147,11 +147,23 @@ Public Module TestProgram
     End Sub
 
     ''' <summary>
+    ''' Closes the message box that shows with the answer; returns its text.
+    ''' </summary>
+    Public Function AnswerBox(TempAnswer As DialogResult) As String
+        Dim TempBox As Form = WaitForForm(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm")
+        Return OnUI(Function()
+                        Dim TempText As String = TempBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TempBox)
+                        TempBox.DialogResult = TempAnswer
+                        Return TempText
+                    End Function)
+    End Function
+
+    ''' <summary>
     ''' Runs an action that opens a modal dialog, and returns the first open form of type T once it shows.
     ''' </summary>
     Public Function OpenDialog(Of T As Form)(TempAction As Action) As T
         EnsureStarted()
-        LastAction = MainForm.BeginInvoke(TempAction)
+        LastAction = Later(TempAction)
         For TempTry As Integer = 1 To 200
             Dim TempForm As T = OnUI(Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(TempOpen) TempOpen.Visible))
             If TempForm IsNot Nothing Then Return TempForm
@@ -180,7 +192,7 @@ Public Module TestProgram
     ''' </summary>
     Public Sub CloseDialog(TempButton As Button)
         OnUI(Sub() TempButton.PerformClick())
-        If Not LastAction.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("The dialog's caller did not finish.")
+        If Not LastAction.Wait(60000) Then Throw New TimeoutException("The dialog's caller did not finish.")
     End Sub
 
     Public Function Screen() As Control
@@ -243,18 +255,10 @@ Public Module TestProgram
     ''' </summary>
     Public Function Answer(TempAction As Action, ParamArray TempAnswers As String()) As List(Of String)
         Dim TempShown As New List(Of String), TempSeen As New HashSet(Of Form), TempNext As Integer = 0
-        Dim TempDone As Boolean = False, TempError As Exception = Nothing
-        Main.BeginInvoke(Sub()
-                             Try
-                                 TempAction()
-                             Catch ex As Exception
-                                 TempError = ex
-                             End Try
-                             TempDone = True
-                         End Sub)
+        Dim TempTask As Task = Later(TempAction)
         Dim TempFlags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For TempTry As Integer = 1 To 1200
-            If TempDone Then Exit For
+            If TempTask.IsCompleted Then Exit For
             OnUI(Sub()
                      Dim TempBox As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible AndAlso Not TempSeen.Contains(F))
                      If TempBox Is Nothing Then Exit Sub
@@ -291,8 +295,8 @@ Public Module TestProgram
                  End Sub)
             Thread.Sleep(50)
         Next
-        If TempError IsNot Nothing Then Throw New Exception("The action failed.", TempError)
-        Assert.True(TempDone, "The action did not end; boxes seen: " & String.Join(" / ", TempShown))
+        If TempTask.IsFaulted Then Throw New Exception("The action failed.", TempTask.Exception.InnerException)
+        Assert.True(TempTask.IsCompleted, "The action did not end; boxes seen: " & String.Join(" / ", TempShown))
         Return TempShown
     End Function
 End Module

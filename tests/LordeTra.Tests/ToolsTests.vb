@@ -19,14 +19,7 @@ Public Class ToolsTests
     ''' has ended; returns the box's text.
     ''' </summary>
     Private Shared Function ClickAndAnswer(TempButton As Button) As String
-        Return Click(TempButton, Function()
-                                     Dim TempBox As Form = WaitForForm(Function(TempForm) TempForm.GetType.Name = "MessageBoxForm")
-                                     Return OnUI(Function()
-                                                     Dim TempText As String = TempBox.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TempBox)
-                                                     TempBox.DialogResult = DialogResult.OK
-                                                     Return TempText
-                                                 End Function)
-                                 End Function)
+        Return Click(TempButton, Function() AnswerBox(DialogResult.OK))
     End Function
 
     Private Shared Function DataFolder(TempGame As ClassSCS.EGame) As String
