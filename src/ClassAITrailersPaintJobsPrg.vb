@@ -170,7 +170,9 @@ Public Class ClassAITrailersPaintJobsPrg
                 ' Each Replaces name gets an identical copy of the definition. Slashes are
                 ' normalised after joining, so entries may contain subfolders.
                 For Each TempReplace In TempTrailer.Value.Replaces
-                    IO.File.WriteAllText((TheTempFolder + TempReplace + ".sii").Replace("/", "\"), TempPaintJobTemplate)
+                    Dim TempReplacePath As String = (TheTempFolder + TempReplace + ".sii").Replace("/", "\")
+                    IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(TempReplacePath))
+                    IO.File.WriteAllText(TempReplacePath, TempPaintJobTemplate)
                 Next
 
                 'Generate the Tobj File:
