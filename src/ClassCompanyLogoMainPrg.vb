@@ -200,10 +200,12 @@ Public Class ClassCompanyLogoMainPrg
                             TempGraphics.DrawImage(TempLogo, TempTruckInfos(i).ScaledPositionRotated, New Rectangle(0, 0, TempLogo.Width, TempLogo.Height), GraphicsUnit.Pixel)
                         End If
                         TempPaintJobToCopy.PaintJobImage = TempBitmap
-                        ' Only the Graphics object is freed here. The bitmap stays with the item
-                        ' until ClearImages.
+                        ' The Graphics object and the logo copies are freed here. The bitmap stays
+                        ' with the item until ClearImages.
                         TempGraphics.Dispose()
                         TempGraphics = Nothing
+                        TempLogoRotated.Dispose()
+                        TempLogo.Dispose()
 
                         TempPaintJobToCopy.MetallicData.MetallicName = TempFlakeName
                         TempPaintJobToCopy.MetallicData.MetallicBaseFolder = TempBasePath & "material\custom\"
@@ -331,6 +333,8 @@ Public Class ClassCompanyLogoMainPrg
                     TempGraphics = Nothing
 
                     MyLibs.Files.SaveImageAsDDSFile(TempTrailerTobjPath & ".dds", CType(TempTextureBitmap, Image))
+                    TempTextureBitmap.Dispose()
+                    TempTrailerImageBitmap.Dispose()
                 End If
 
                 If IO.File.Exists(TempTrailerTobjPath & ".tobj") = False Then
@@ -385,7 +389,7 @@ Public Class ClassCompanyLogoMainPrg
                     TempTrailerDefData = TempTrailerDefData.Replace("[TrailerVehicleName]", TempTrailerInfo.TrailerNameVehicle)
                     ' Each colour channel is divided by 255, giving 0 to 1. For example, 255 gives
                     ' 1 and 0 gives 0.
-                    TempTrailerDefData = TempTrailerDefData.Replace("[BaseColor]", Format(MyData.Mods.CompanyLogo.BaseColor.R / 255, "") & "," & (MyData.Mods.CompanyLogo.BaseColor.G / 255).ToString & "," & (MyData.Mods.CompanyLogo.BaseColor.B / 255).ToString)
+                    TempTrailerDefData = TempTrailerDefData.Replace("[BaseColor]", (MyData.Mods.CompanyLogo.BaseColor.R / 255).ToString(Globalization.CultureInfo.InvariantCulture) & "," & (MyData.Mods.CompanyLogo.BaseColor.G / 255).ToString(Globalization.CultureInfo.InvariantCulture) & "," & (MyData.Mods.CompanyLogo.BaseColor.B / 255).ToString(Globalization.CultureInfo.InvariantCulture))
                     ' The Boolean is written in lowercase, "true" or "false".
                     TempTrailerDefData = TempTrailerDefData.Replace("[Metallic]", MyData.Mods.CompanyLogo.OwnedTrailerMetallic.ToString.ToLower)
 
@@ -440,6 +444,7 @@ Public Class ClassCompanyLogoMainPrg
                 ' texture in the pack folder.
                 Dim TempTextureFile As String = TempBasePath & "vehicle\trailer_owned\upgrade\paintjob\" & TempTrailerInfo.TrailerNameVehicle & "\" & TempModInfo.NameForPack & "\" & TempModInfo.NameForPack & TempTrailerInfo.TrailerLength
                 MyLibs.Files.SaveImageAsDDSFile(TempTextureFile & ".dds", TempBitmap)
+                TempBitmap.Dispose()
 
                 Dim TempTobjDataByte() As Byte = MyLibs.SCS.GetTobjFileWithHeader("/vehicle/trailer_owned/upgrade/paintjob/" & TempTrailerInfo.TrailerNameVehicle & "/" & TempModInfo.NameForPack & "/" & TempModInfo.NameForPack & TempTrailerInfo.TrailerLength & ".dds", CType(MyLibs.SourceFiles.GetResource("TobjHeader_Truck_Skin"), Byte()))
                 Try
@@ -468,6 +473,8 @@ Public Class ClassCompanyLogoMainPrg
                 End If
             End If
         Next
+        TempMituOrigFlipped.Dispose()
+        TempMituOrigRegular.Dispose()
     End Sub
     Private Sub GenerateBaseContentTruckAccessories(ByRef TempModInfo As ClassModInfo, TempGame As ClassSCS.EGame, TempBasePath As String)
         Dim TempTruckAccessories As List(Of String) = MyLibs.SourceFiles.GetLinesDataSingle(MyLibs.SourceFiles.GetResource(TempGame.ToString & "_Company_Logo_Truck_Accessories_List"))
