@@ -38,7 +38,7 @@ Public Class ClassCroppedImage
         Set(value As Integer)
             _ContrastValue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property ApplyContrast As Boolean
@@ -48,7 +48,7 @@ Public Class ClassCroppedImage
         Set(value As Boolean)
             _ApplyContrast = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property BrightnessValue As Integer
@@ -58,7 +58,7 @@ Public Class ClassCroppedImage
         Set(value As Integer)
             _BrightnessValue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property ApplyBrightness As Boolean
@@ -68,7 +68,7 @@ Public Class ClassCroppedImage
         Set(value As Boolean)
             _ApplyBrightness = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property GammaCorrectionValue As Single
@@ -78,7 +78,7 @@ Public Class ClassCroppedImage
         Set(value As Single)
             _GammaCorrectionValue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property ApplyGammaCorrection As Boolean
@@ -88,7 +88,7 @@ Public Class ClassCroppedImage
         Set(value As Boolean)
             _ApplyGammaCorrection = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property HueValue As Integer
@@ -98,7 +98,7 @@ Public Class ClassCroppedImage
         Set(value As Integer)
             _HueValue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property ApplyHue As Boolean
@@ -108,7 +108,7 @@ Public Class ClassCroppedImage
         Set(value As Boolean)
             _ApplyHue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property SaturationValue As Single
@@ -118,7 +118,7 @@ Public Class ClassCroppedImage
         Set(value As Single)
             _SaturationValue = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public Property ApplySaturation As Boolean
@@ -128,7 +128,7 @@ Public Class ClassCroppedImage
         Set(value As Boolean)
             _ApplySaturation = value
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
 
@@ -141,7 +141,7 @@ Public Class ClassCroppedImage
             ' Stored as 32bpp ARGB, so all filters and drawing start from one pixel format.
             _MyImage = MyLibs.Graphics.ConvertPixelFormat(value, Imaging.PixelFormat.Format32bppArgb)
 
-            MemorizedFilteredImage = Nothing
+            ClearMemorizedFilteredImage()
         End Set
     End Property
     Public ReadOnly Property CroppedImage As Image
@@ -169,6 +169,14 @@ Public Class ClassCroppedImage
         End Set
     End Property
 
+    Private Sub ClearMemorizedFilteredImage()
+        If MemorizedFilteredImage IsNot Nothing Then MemorizedFilteredImage.Dispose()
+        MemorizedFilteredImage = Nothing
+    End Sub
+    Private Sub DisposeReplacedImage(ByRef PreviousImage As Image, CurrentImage As Image)
+        If PreviousImage IsNot CurrentImage AndAlso PreviousImage IsNot MyImage Then PreviousImage.Dispose()
+        PreviousImage = CurrentImage
+    End Sub
     Public Function FilteredImage() As Image
         FilteredImage = Nothing
 
@@ -184,15 +192,17 @@ Public Class ClassCroppedImage
                 ' The order is hue, saturation, brightness, contrast, gamma, and changing it
                 ' changes the result. A filter whose value is neutral is skipped even when
                 ' enabled.
-                If ApplyHue Then Hue(TempImage)
-                If ApplySaturation Then Saturation(TempImage)
+                Dim PreviousImage As Image = TempImage
+                If ApplyHue Then Hue(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
+                If ApplySaturation Then Saturation(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
 
-                If ApplyBrightness Then Brightness(TempImage)
-                If ApplyContrast Then Contrast(TempImage)
+                If ApplyBrightness Then Brightness(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
+                If ApplyContrast Then Contrast(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
 
-                If ApplyGammaCorrection Then GammaCorrection(TempImage)
+                If ApplyGammaCorrection Then GammaCorrection(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
 
                 Dim TempBmp As New Bitmap(TempImage)
+                If TempImage IsNot MyImage Then TempImage.Dispose()
                 Dim TempG As Graphics = System.Drawing.Graphics.FromImage(FilteredImage)
                 MyLibs.Graphics.SetGraphicsQuality(TempG)
                 ' This offset, slightly enlarged pass lies under the exact pass that follows, so
@@ -201,6 +211,7 @@ Public Class ClassCroppedImage
                 TempG.DrawImage(TempBmp, New Rectangle(-2, -2, MyImage.Width + 2, MyImage.Height + 2), New Rectangle(0, 0, MyImage.Width, MyImage.Height), GraphicsUnit.Pixel)
                 TempG.DrawImage(TempBmp, New Rectangle(0, 0, MyImage.Width, MyImage.Height), New Rectangle(0, 0, MyImage.Width, MyImage.Height), GraphicsUnit.Pixel)
                 TempG.Dispose()
+                TempBmp.Dispose()
 
                 ' Callers always get a clone, so disposing the returned image never touches the
                 ' cache.
@@ -218,27 +229,32 @@ Public Class ClassCroppedImage
         If Crop.Width > 0 Then
             GetCroppedImage = New Bitmap(Crop.Width, Crop.Height)
             Dim TempImage As Image = MyImage
+            Dim PreviousImage As Image = TempImage
 
-            If ApplyHue Then Hue(TempImage)
-            If ApplySaturation Then Saturation(TempImage)
-            If ApplyBrightness Then Brightness(TempImage)
-            If ApplyContrast Then Contrast(TempImage)
+            If ApplyHue Then Hue(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
+            If ApplySaturation Then Saturation(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
+            If ApplyBrightness Then Brightness(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
+            If ApplyContrast Then Contrast(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
 
-            If ApplyGammaCorrection Then GammaCorrection(TempImage)
+            If ApplyGammaCorrection Then GammaCorrection(TempImage) : DisposeReplacedImage(PreviousImage, TempImage)
 
             Dim TempBmp As New Bitmap(TempImage)
+            If TempImage IsNot MyImage Then TempImage.Dispose()
             Dim TempG As Graphics = System.Drawing.Graphics.FromImage(GetCroppedImage)
             MyLibs.Graphics.SetGraphicsQuality(TempG)
             TempG.DrawImage(TempBmp, New Rectangle(-2, -2, Crop.Width + 2, Crop.Height + 2), Crop, GraphicsUnit.Pixel)
             TempG.DrawImage(TempBmp, New Rectangle(0, 0, Crop.Width, Crop.Height), Crop, GraphicsUnit.Pixel)
             TempG.Dispose()
+            TempBmp.Dispose()
         End If
     End Function
     Private Function GetCroppedImageToSize(TempSize As Size) As Image
         Dim FilteredCroppedImage As Image
         ' Needs Crop.Width above zero, because otherwise GetCroppedImage returns Nothing and Clone
         ' fails.
-        FilteredCroppedImage = CType(GetCroppedImage().Clone, Image)
+        Dim CroppedSource As Image = GetCroppedImage()
+        FilteredCroppedImage = CType(CroppedSource.Clone, Image)
+        CroppedSource.Dispose()
         Dim TempBmpResampled As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpFiltered As New Bitmap(FilteredCroppedImage)
         Dim TempG As Graphics = System.Drawing.Graphics.FromImage(TempBmpResampled)
@@ -247,6 +263,8 @@ Public Class ClassCroppedImage
         TempG.DrawImage(TempBmpFiltered, New Rectangle(-2, -2, TempSize.Width + 2, TempSize.Height + 2), New Rectangle(0, 0, FilteredCroppedImage.Width, FilteredCroppedImage.Height), GraphicsUnit.Pixel)
         TempG.DrawImage(TempBmpFiltered, New Rectangle(0, 0, TempSize.Width, TempSize.Height), New Rectangle(0, 0, FilteredCroppedImage.Width, FilteredCroppedImage.Height), GraphicsUnit.Pixel)
         TempG.Dispose()
+        TempBmpFiltered.Dispose()
+        FilteredCroppedImage.Dispose()
 
         GetCroppedImageToSize = TempBmpResampled
     End Function
@@ -284,8 +302,11 @@ Public Class ClassCroppedImage
         Dim TempG As Graphics = System.Drawing.Graphics.FromImage(AnimatedCrop)
 
         TempG.DrawImage(TempBmpImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height), New Rectangle(0, 0, MyImage.Width, MyImage.Height), GraphicsUnit.Pixel)
-        TempG.FillRectangle(New SolidBrush(Color.FromArgb(CropAlpha, CropAnimColor, CropAnimColor, CropAnimColor)), Crop)
+        Using CropBrush As New SolidBrush(Color.FromArgb(CropAlpha, CropAnimColor, CropAnimColor, CropAnimColor))
+            TempG.FillRectangle(CropBrush, Crop)
+        End Using
         TempG.Dispose()
+        TempBmpImage.Dispose()
     End Sub
     ''' <summary>
     ''' Centres the crop on the point. For example, a 101x80 crop at point (200,100) gives X =
