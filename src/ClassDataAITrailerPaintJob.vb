@@ -143,7 +143,9 @@ Public Class ClassDataAITrailerPaintJob
         Next
 
         For Each TempImage As String In MyData.Res.AI_Trailers_Paint_Jobs.GetTrailerLocationsBlank(TrailerType, ClassSCS.EGame.NotSet)
-            TempG.FillRectangle(New SolidBrush(TrailerColor), GetImageOutputRectangle(TempImage, TempSize))
+            Using TempBrush As New SolidBrush(TrailerColor)
+                TempG.FillRectangle(TempBrush, GetImageOutputRectangle(TempImage, TempSize))
+            End Using
         Next
 
         ' Cloned before the bitmap is disposed, so the returned image does not depend on it.
