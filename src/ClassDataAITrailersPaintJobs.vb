@@ -98,14 +98,15 @@ Public Class ClassDataAITrailersPaintJobs
     End Sub
 
     ''' <summary>
-    ''' Only trailers of the same type count. A name also clashes when it differs in case only, or
-    ''' when it maps to the same mod name.
+    ''' An identical name clashes with a trailer of any type. Otherwise only trailers of the same
+    ''' type count. A name also clashes when it differs in case only, or when it maps to the same
+    ''' mod name.
     ''' </summary>
     Public Function DoesTrailerNameExist(ByVal TempName As String, ByVal TempType As String) As Boolean
         Dim TempOut As Boolean = False
 
         For Each TempTrailer In Trailers
-            If TempTrailer.Value.TrailerType.ToLower = TempType.ToLower AndAlso (TempTrailer.Value.Name.ToLower = TempName.ToLower _
+            If TempTrailer.Value.Name = TempName OrElse TempTrailer.Value.TrailerType.ToLower = TempType.ToLower AndAlso (TempTrailer.Value.Name.ToLower = TempName.ToLower _
             Or TempTrailer.Value.NameForMod = ClassDataAITrailerPaintJob.GetValueNameForMod(TempName)) Then
                 TempOut = True
             End If
