@@ -126,17 +126,17 @@ Public Class ClassDataCompanyLogo
             TempText = TempText.Replace("[IconName]", TempIconName)
             TempText = TempText.Replace("[TobjFilename]", TempTobjFilename)
             ' Channels are written as 0 to 1 fractions, e.g. 51 gives 0.2 and 191 about 0.749. The
-            ' number format follows the current culture.
-            TempText = TempText.Replace("[BaseColor]", Format((BaseColor.R / 255), "") & "," & (BaseColor.G / 255).ToString & "," & (BaseColor.B / 255).ToString)
+            ' number format is culture invariant.
+            TempText = TempText.Replace("[BaseColor]", (BaseColor.R / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (BaseColor.G / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (BaseColor.B / 255).ToString(System.Globalization.CultureInfo.InvariantCulture))
             ' Lowercased, so this gives "true" or "false".
             TempText = TempText.Replace("[Metallic]", MetallicPaint.ToString.ToLower)
-            TempText = TempText.Replace("[MetallicColor]", (MetallicData.MetallicColor.R / 255).ToString & "," & (MetallicData.MetallicColor.G / 255).ToString & "," & (MetallicData.MetallicColor.B / 255).ToString)
-            TempText = TempText.Replace("[FlakeColor]", (MetallicData.FlakeColor.R / 255).ToString & "," & (MetallicData.FlakeColor.G / 255).ToString & "," & (MetallicData.FlakeColor.B / 255).ToString)
-            TempText = TempText.Replace("[FlipStrength]", MetallicData.FlipStrength.ToString)
-            TempText = TempText.Replace("[FlakeScale]", MetallicData.FlakeScale.ToString)
-            TempText = TempText.Replace("[FlakeShininess]", MetallicData.FlakeShininess.ToString)
-            TempText = TempText.Replace("[FlakeDensity]", MetallicData.FlakeDensity.ToString)
-            TempText = TempText.Replace("[FlakeRolloff]", MetallicData.FlakeRolloff.ToString)
+            TempText = TempText.Replace("[MetallicColor]", (MetallicData.MetallicColor.R / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (MetallicData.MetallicColor.G / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (MetallicData.MetallicColor.B / 255).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlakeColor]", (MetallicData.FlakeColor.R / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (MetallicData.FlakeColor.G / 255).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (MetallicData.FlakeColor.B / 255).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlipStrength]", Convert.ToString(MetallicData.FlipStrength, System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlakeScale]", Convert.ToString(MetallicData.FlakeScale, System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlakeShininess]", Convert.ToString(MetallicData.FlakeShininess, System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlakeDensity]", Convert.ToString(MetallicData.FlakeDensity, System.Globalization.CultureInfo.InvariantCulture))
+            TempText = TempText.Replace("[FlakeRolloff]", Convert.ToString(MetallicData.FlakeRolloff, System.Globalization.CultureInfo.InvariantCulture))
             TempText = TempText.Replace("[FlakeNoiseName]", TempFlakeNoiseName)
             ' Not lowercased, so this gives "True" or "False".
             TempText = TempText.Replace("[AlternateUVSet]", TempAlternateUVSet.ToString)
@@ -186,7 +186,7 @@ Public Class ClassDataCompanyLogo
             Dim TempImage As Bitmap = New Bitmap((Path & "Company Logo" & ".png").Replace("\", IO.Path.DirectorySeparatorChar))
             ' The image is copied and the file bitmap disposed so the PNG is not held open, which
             ' lets Save delete and rewrite it.
-            _MyImage = CType(New Bitmap(TempImage).Clone, Image)
+            _MyImage = New Bitmap(TempImage)
             returnimage = _MyImage
             TempImage.Dispose()
             TempImage = Nothing
