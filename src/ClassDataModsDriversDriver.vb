@@ -97,7 +97,7 @@ Public Class ClassDataModsDriversDriver
         ' The photo is copied and the bitmap built from the file disposed, so the file is not left
         ' locked by GDI+.
         Dim BMP As New Bitmap(TempFile.Replace("\", IO.Path.DirectorySeparatorChar))
-        Photo = CType((New Bitmap(BMP).Clone), Image)
+        Photo = New Bitmap(BMP)
         BMP.Dispose()
         Me.Name = TempName
         UID = Val(TempUID)
@@ -173,6 +173,7 @@ Public Class ClassDataModsDriversDriver
         BackBitmapGraphics.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         BackBitmapGraphics.DrawImage(FrontBitmap, 0, 0, 96, 96)
         BackBitmapGraphics.Dispose()
+        FrontBitmap.Dispose()
         Return BackBitmap
     End Function
 End Class
