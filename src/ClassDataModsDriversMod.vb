@@ -45,7 +45,7 @@ Public Class ClassDataModsDriversMod
         Set(ByVal Value As String)
             ' Folder and Name always hold the same value. The old location is recorded only on the
             ' first change, so several renames before Save still move from the folder on disk.
-            If RenamedFrom = "" Then RenamedFrom = _Folder
+            If RenamedFrom = "" Then RenamedFrom = Path
             _Folder = Value
             _Name = Value
         End Set
