@@ -26,6 +26,7 @@ Public Class ClassDataModsDriversMods
 
         'Clear List
         Mods.Clear()
+        DeletedMods.Clear()
 
         'Initialise
         TempText = New List(Of String)
