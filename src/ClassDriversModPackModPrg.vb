@@ -45,8 +45,6 @@ Public Class ClassDriversModPackModPrg
             EditBasePathTextBox = True
         End If
 
-        Dim DriversImage As Image = CType(My.Resources.DriversAlpha.Clone, Drawing.Image)
-
         'Generate base content
         MyData.Mods.Drivers.GenerateBaseContent(TempMod, TempGame, TempBasePath, TempAddMissingDrivers)
 
@@ -58,7 +56,12 @@ Public Class ClassDriversModPackModPrg
 
             If MyLibs.UI.WorkCanceled = False Then
                 ' Progress still advances on cancel, so the bar always ends at its two steps.
-                SendModToGame(TempMod, TempBasePath, TempGame)
+                Try
+                    SendModToGame(TempMod, TempBasePath, TempGame)
+                Catch ex As Exception
+                    MsgBox("Could not create the mod zip file: " & ex.Message)
+                    MyLibs.UI.WorkCanceled = True
+                End Try
             End If
             'Add to work progress bar
             MyLibs.UI.IncreaseWorkProgressValue(1)
