@@ -115,9 +115,8 @@ Public Class ClassImagesLibrary
             .Path = Path
         }
         For Each TempKeyValuePaid As KeyValuePair(Of Integer, ClassImagesLibraryItem) In Items
-            ' Items in the clone are renumbered from 1 in enumeration order, so keys {2, 5} become
-            ' {1, 2}.
-            TempImagesLibraryClone.Items.Add(TempImagesLibraryClone.GetNewIndex(), TempKeyValuePaid.Value.Clone)
+            ' Items in the clone keep their original keys, so keys {2, 5} stay {2, 5}.
+            TempImagesLibraryClone.Items.Add(TempKeyValuePaid.Key, TempKeyValuePaid.Value.Clone)
         Next
 
         Return TempImagesLibraryClone
