@@ -159,6 +159,7 @@ Public Class ClassImagesLibraryItem
             .FileIndex = FileIndex,
             .OriginalImage = OriginalImage.Clone
             }
+        TempValue._ImageType = _ImageType
         If EditedImage IsNot Nothing Then TempValue.EditedImage = EditedImage.Clone
         For Each UserItem In UserData
             TempValue.UserData.Add(UserItem.Key, UserItem.Value)
