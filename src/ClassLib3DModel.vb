@@ -50,6 +50,8 @@ Public Class ClassLib3DModel
                 End If
                 If UI.WorkCanceled Then
                     GraphicsUV.Dispose() : GraphicsUV = Nothing
+                    UVFillBrush.Dispose() : UVLinesPen.Dispose()
+                    BitmapUV.Dispose() : BitmapUV = Nothing
                     ' On cancel, a blank image of the requested size is returned instead of the
                     ' partial drawing.
                     TempImage = New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
@@ -58,12 +60,13 @@ Public Class ClassLib3DModel
             Next
         Next
         GraphicsUV.Dispose() : GraphicsUV = Nothing
+        UVFillBrush.Dispose() : UVLinesPen.Dispose()
         Dim TempBitmap As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempGraphics As Drawing.Graphics = Drawing.Graphics.FromImage(TempBitmap)
         MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
         TempGraphics.DrawImage(BitmapUV, New Drawing.Rectangle(0, 0, TempBitmap.Width, TempBitmap.Height), New Drawing.Rectangle(0, 0, LocalSize.Width, LocalSize.Height), GraphicsUnit.Pixel)
         ' The result is a separate copy, so the bitmaps disposed below are not referenced by it.
-        TempImage = (New Bitmap(TempBitmap)).Clone
+        TempImage = New Bitmap(TempBitmap)
         TempGraphics.Dispose() : TempGraphics = Nothing
         TempBitmap.Dispose() : TempBitmap = Nothing
         BitmapUV.Dispose() : BitmapUV = Nothing
