@@ -10,7 +10,10 @@ Public Class ClassLibGraphics
     Function ConvertPixelFormat(ByRef TempImage As Image, ByVal TempNewPixelFormat As PixelFormat) As Image
         Dim FirstBitmap As Bitmap = New Bitmap(TempImage)
         Dim SecondBitmap As New Bitmap(FirstBitmap)
-        Return SecondBitmap.Clone(New Rectangle(0, 0, SecondBitmap.Width, SecondBitmap.Height), TempNewPixelFormat)
+        Dim TempResult As Image = SecondBitmap.Clone(New Rectangle(0, 0, SecondBitmap.Width, SecondBitmap.Height), TempNewPixelFormat)
+        SecondBitmap.Dispose()
+        FirstBitmap.Dispose()
+        Return TempResult
     End Function
 
     ''' <summary>
@@ -167,10 +170,12 @@ Public Class ClassLibGraphics
                         If tempimage2.Width = TempMinimumSize.Width And tempimage2.Height = TempMinimumSize.Height Then
                             GetImageFromFileOpenDialog = tempimage2
                         Else
+                            tempimage2.Dispose()
                             MsgBox("The image must be " & TempMinimumSize.Width.ToString & "x" & TempMinimumSize.Height.ToString & " pixels.")
                         End If
                     End If
                 Else
+                    tempimage2.Dispose()
                     MsgBox("The image must be at least " & TempMinimumSize.Width.ToString & "x" & TempMinimumSize.Height.ToString & " pixels.")
                 End If
             Catch ex As Exception
