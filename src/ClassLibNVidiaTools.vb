@@ -28,14 +28,14 @@ Public Class ClassLibNVidiaTools
                 }
 
 
-                Dim MyProcess As New Process
-                MyProcess = Process.Start(StartInfo)
+                Using MyProcess As Process = Process.Start(StartInfo)
 
-                ' The DDS file is only complete once the tool exits. The loop pumps the message
-                ' queue so the window keeps repainting meanwhile.
-                Do While MyProcess.HasExited = False
-                    Application.DoEvents()
-                Loop
+                    ' The DDS file is only complete once the tool exits. The loop pumps the message
+                    ' queue so the window keeps repainting meanwhile.
+                    Do While MyProcess.HasExited = False
+                        Application.DoEvents()
+                    Loop
+                End Using
             Else
                 UI.ShowError("ClassLibNvidiaTools: ConvertTgaToDDS: File not found: " & FileNvCompress)
             End If
@@ -70,12 +70,12 @@ Public Class ClassLibNVidiaTools
                     .Arguments = ControlChars.Quote & TempFolder & "Temp" & TempCopiedFilename & ControlChars.Quote
                 }
 
-                Dim MyProcess As New Process
-                MyProcess = Process.Start(StartInfo)
+                Using MyProcess As Process = Process.Start(StartInfo)
 
-                Do While MyProcess.HasExited = False
-                    Application.DoEvents()
-                Loop
+                    Do While MyProcess.HasExited = False
+                        Application.DoEvents()
+                    Loop
+                End Using
 
                 ' The copy is deleted whether or not the tool produced output.
                 IO.File.Delete(TempFolder & "Temp" & TempCopiedFilename)
