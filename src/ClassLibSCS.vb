@@ -105,6 +105,7 @@ Public Class ClassLibSCS
             General.SetDefaultCursor()
             '-------------------------------------------------------------------------------------------------------
         Catch ex As Exception
+            General.SetDefaultCursor()
             UI.ShowError("ClassLibSCS: GetPMGFileData: Error: " & ex.Message)
         End Try
         '=================================
