@@ -31,6 +31,7 @@ Public Class ClassLibSCSExtractor
             Dim TempCurrentSec As String = Now.ToString("ss")
             'Loop thru files
             For Each TempSCSFile As String In TempFiles
+                If UI.WorkCanceled = True Then Exit For
                 Dim TempSCSFileNoPath As String = TempSCSFile
                 If TempSCSFile.Contains("\") Then TempSCSFileNoPath = TempSCSFileNoPath.Substring(TempSCSFileNoPath.LastIndexOf("\") + 1)
                 ' The drive is the first character of TempBasePath, so the path must start with a
@@ -53,6 +54,8 @@ Public Class ClassLibSCSExtractor
 
                     Dim MyProcess As Process
                     MyProcess = Process.Start(StartInfo)
+                    MyProcess.BeginOutputReadLine()
+                    MyProcess.BeginErrorReadLine()
 
 
                     Do While MyProcess.HasExited = False
@@ -81,6 +84,7 @@ Public Class ClassLibSCSExtractor
                             MyProcess.Kill()
                         End If
                     Loop
+                    MyProcess.Dispose()
                 Else
                     MsgBox("ClassLibSCSExtractor: ExtractSCSFiles: File not found: " & FileExe)
                 End If
