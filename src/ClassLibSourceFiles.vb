@@ -157,8 +157,8 @@ Public Class ClassLibSourceFiles
             If TempResName.StartsWith(TempResPrefix) Then
                 'It's ok if a single underscore, but we have double underscores for downward version, as it's early needed and we don't want to re-do everything
                 If TempResName.Contains("__") Then TempResName = TempResName.Replace("__", "_-")
-                ' The text-to-Double conversion follows the current culture's number format.
-                TempResults.Add(TempResName, TempResName.Substring(TempResPrefix.Length).Replace("_", "."))
+                ' The text-to-Double conversion uses the invariant culture's number format.
+                TempResults.Add(TempResName, Double.Parse(TempResName.Substring(TempResPrefix.Length).Replace("_", "."), Globalization.CultureInfo.InvariantCulture))
             End If
         Next
 
