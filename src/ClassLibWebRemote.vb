@@ -13,7 +13,7 @@ Public Class ClassLibWebRemote
     Public Property AutoCheck() As Boolean
         Get
             ' The setting is stored as "1" or "0" by the setter and by CheckForUpdates.
-            Return MyData.Config.GetData("ClassLibWebRemote.VerifyForUpdates", "")
+            Return MyData.Config.GetData("ClassLibWebRemote.VerifyForUpdates", "") = "1"
         End Get
         Set(value As Boolean)
             SetAutomaticallyCheckForUpdates(value)
@@ -24,8 +24,8 @@ Public Class ClassLibWebRemote
     'Resources
     Public Function GetResource(TempResourceName As String) As Object
         ' Returns the text or image held in the resource zip, or Nothing for an unknown file type.
-        ' The cached zip is reused only when its Version.txt equals the version reported by the
-        ' server.
+        ' The cached zip is reused when its Version.txt equals the version reported by the
+        ' server, or when the server reports no version.
         Dim ResultObject As Object = Nothing
 
         'DOWNLOAD RESOURCE IF NECESSARY
@@ -45,7 +45,7 @@ Public Class ClassLibWebRemote
             LocalZip.OpenFile(LocalResourceFilename)
             Dim LocalVersion As String = LocalZip.GetText("Version.txt")
             LocalZip.CloseFile()
-            If RemoteResourceVersion = LocalVersion Then
+            If RemoteResourceVersion = LocalVersion OrElse RemoteResourceVersion = "" Then
                 'Same version. No need to download.
                 FlagGetRemoteResource = False
             End If
