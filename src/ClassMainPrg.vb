@@ -228,7 +228,7 @@ Public Class ClassMainPrg
                 'Create the directory.
                 IO.Directory.CreateDirectory(Me(False))
             Catch ex As Exception
-                MsgBox("ClassMainPrg: Create Directory: " + Me(True) + vbCrLf + vbCrLf + "Error: " + ex.Message)
+                MsgBox("ClassMainPrg: Create Directory: " + Me(False) + vbCrLf + vbCrLf + "Error: " + ex.Message)
                 End
             End Try
 
