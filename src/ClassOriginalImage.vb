@@ -174,6 +174,7 @@ Public Class ClassOriginalImage
     '   --------------------
     Private Function GetValueClone() As ClassOriginalImage
         Dim TempValue As New ClassOriginalImage(_Path, _FilenameNoExtension, ImageType)
+        TempValue.Data = New Dictionary(Of String, String)
         For Each TempKey In GetDataKeys()
             TempValue.SetData(TempKey, GetData(TempKey))
         Next
