@@ -56,7 +56,7 @@ Public Class ClassRes_AI_Trailers_Paint_Jobs
     End Function
     Public Function GetTrailerImageSize(TempTrailerType As String, TempTrailerLocation As String, Optional TempGame As ClassSCS.EGame = ClassSCS.EGame.NotSet) As Size
         Dim Result As New Size
-        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation)
+        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation, TempGame)
         If TempList.Count > 0 Then
             ' The field holds "width,height", for example "512,256" gives Size(512, 256). With no
             ' matching row the result is an empty Size.
@@ -69,7 +69,7 @@ Public Class ClassRes_AI_Trailers_Paint_Jobs
     End Function
     Public Function GetBaseTextureResolution(TempTrailerType As String, TempTrailerLocation As String, Optional TempGame As ClassSCS.EGame = ClassSCS.EGame.NotSet) As Size
         Dim Result As New Size
-        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation)
+        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation, TempGame)
         If TempList.Count > 0 Then
             Dim TempSize As List(Of String) = TempList(EFields.BaseTextureResolution).Split(",").ToList()
             Result = New Size(TempSize(0), TempSize(1))
@@ -80,7 +80,7 @@ Public Class ClassRes_AI_Trailers_Paint_Jobs
     End Function
     Public Function GetLocationOnTexture(TempTrailerType As String, TempTrailerLocation As String, Optional TempGame As ClassSCS.EGame = ClassSCS.EGame.NotSet) As Rectangle
         Dim Result As New Rectangle
-        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation)
+        Dim TempList As List(Of String) = GetTrailerData(TempTrailerType, TempTrailerLocation, TempGame)
         If TempList.Count > 0 Then
             Dim TempSize As List(Of String) = TempList(EFields.LocationOnTexture).Split(",").ToList()
             ' The field holds "x,y,width,height".
