@@ -198,6 +198,7 @@ Public Class ClassSCSBaseEntry
                 End If
 
             Catch ex As Exception
+                NewData = New Byte() {}
                 UI.ShowError("ClassSCSBaseEntry.GetExtractedData: Error: " & ex.Message)
             End Try
         End If
