@@ -413,10 +413,11 @@ Public Class ClassSCSBaseFile
     End Sub
 
     Private Sub LoadEntries()
+        Dim MyStream As IO.FileStream = Nothing
         Try
             MyLibs.UI.SetWorkingPanelText("Reading " & MyLibs.Files.GetFileNoPath(FileName) & " ...")
             MyLibs.UI.AddToWorkProgressTotal(TotalEntries)
-            Dim MyStream As IO.FileStream = MyLibs.Files.OpenFile(FileName, IO.FileAccess.Read)
+            MyStream = MyLibs.Files.OpenFile(FileName, IO.FileAccess.Read)
             ' UInteger minus an Integer is evaluated as Long, so with zero entries the bound is -1
             ' and the loop body never runs.
             For Z As Integer = 0 To TotalEntries - 1
@@ -440,6 +441,7 @@ Public Class ClassSCSBaseFile
             Next
             MyStream.Close()
         Catch ex As Exception
+            If MyStream IsNot Nothing Then MyStream.Close()
             MyLibs.UI.ShowError("ClassSCSBaseFile.LoadEntries: Error: " & ex.Message)
         End Try
 
@@ -494,14 +496,16 @@ Public Class ClassSCSBaseFile
                 ' its own listing entry. The recursion goes as deep as the folders are nested.
                 TempResult.Add(TempCurrentPath & TempItem.Substring(1))
                 Dim TempSubEntry As ClassSCSBaseEntry = GetEntry(TempCurrentPath & TempItem.Substring(1))
-                'Recurse through subfolders.
-                Dim TempList2 As List(Of String) = GetFolderNamesInEntry(TempSubEntry, TempCurrentPath & TempItem.Substring(1) & "/")
-                MyLibs.UI.AddToWorkProgressTotal(TempList2.Count)
-                For Each TempItem2 As String In TempList2
-                    TempResult.Add(TempItem2)
-                    MyLibs.UI.IncreaseWorkProgressValue(1)
-                    If MyLibs.UI.WorkCanceled Then Exit For
-                Next
+                If TempSubEntry IsNot Nothing Then
+                    'Recurse through subfolders.
+                    Dim TempList2 As List(Of String) = GetFolderNamesInEntry(TempSubEntry, TempCurrentPath & TempItem.Substring(1) & "/")
+                    MyLibs.UI.AddToWorkProgressTotal(TempList2.Count)
+                    For Each TempItem2 As String In TempList2
+                        TempResult.Add(TempItem2)
+                        MyLibs.UI.IncreaseWorkProgressValue(1)
+                        If MyLibs.UI.WorkCanceled Then Exit For
+                    Next
+                End If
             End If
             MyLibs.UI.IncreaseWorkProgressValue(1)
             If MyLibs.UI.WorkCanceled Then Exit For
