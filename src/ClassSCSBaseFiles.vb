@@ -109,7 +109,7 @@ Public Class ClassSCSBaseFiles
                     MyOkayToCheckIsMapDLC = False
                 End If
                 If MyOkayToCheckIsMapDLC Then
-                    If MyData.SCS.BaseFiles.GetSCSBaseFile(TempSCSFile).IsMapDLC Then
+                    If MyData.SCS.BaseFiles.GetSCSBaseFile(TempSCSFile) IsNot Nothing AndAlso MyData.SCS.BaseFiles.GetSCSBaseFile(TempSCSFile).IsMapDLC Then
                         GetMapDLCs.Add(MyData.SCS.BaseFiles.GetSCSBaseFile(TempSCSFile))
                     End If
                 End If
