@@ -126,7 +126,7 @@ Public Class ClassSCSDataMetallicPaint
         Dim MyTobjFile As Byte() = MyLibs.SCS.GetTobjFileWithHeader(MyTobjFilePath, MyLibs.SourceFiles.GetResource("TobjHeader_Flake_Noise"))
         File.WriteAllBytes(MetallicBaseFolder & MetallicName & ".tobj", MyTobjFile)
         ' FlakeImage must not be Nothing here.
-        Dim MyImage As Image = CType(New Bitmap(FlakeImage).Clone, Image)
+        Dim MyImage As Image = New Bitmap(FlakeImage)
         ' The shared temporary name means two generations into the same mod path overwrite each
         ' other's file.
         MyLibs.Files.SaveImageAsTga(MyImage, MyData.Mods.Path & "TempFlakeNoise.tga")
