@@ -102,7 +102,9 @@ Public Class ClassSCSDataPaintJob
         ' The colour fill is drawn first so that transparent parts of the icon show BaseColor. The
         ' icon is stretched to 150x54 at y 4 on the 256x64 canvas without keeping its aspect
         ' ratio.
-        MyGraphics.FillRectangle(New SolidBrush(BaseColor), New Rectangle(0, 4, 150, 54))
+        Using MyBrush As New SolidBrush(BaseColor)
+            MyGraphics.FillRectangle(MyBrush, New Rectangle(0, 4, 150, 54))
+        End Using
         MyGraphics.DrawImage(MyIconImage, New Rectangle(0, 4, 150, 54), New Rectangle(0, 0, MyIconImage.Width, MyIconImage.Height), GraphicsUnit.Pixel)
         MyGraphics.Dispose()
         MyGraphics = Nothing
