@@ -40,9 +40,9 @@ Public Class ClassSCSModConflict
                         If FilesData.ContainsKey(TempFile) = False Then FilesData.Add(TempFile, New List(Of String))
                         FilesData(TempFile).Add(TempModZip.Filename)
                     End If
-                    UI.IncreaseWorkProgressValue(1)
                 End If
             Next
+            UI.IncreaseWorkProgressValue(1)
         Next
 
         If TempIncludeBaseFiles = True Then
