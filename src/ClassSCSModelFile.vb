@@ -68,6 +68,10 @@ Public Class ClassSCSModelFile
             MyLibs.UI.ShowError("ClassSCSModelFile: DecodeFile: File not found: " & TempFilenameNoExt & ".pim or .pmg")
         End If
 
+        If TempLinesPit Is Nothing OrElse TempLinesPim Is Nothing Then
+            Return
+        End If
+
         TempSection += TempLinesPit.Count
         TempSection += TempLinesPim.Count
         ' Adds the line count of both files to the progress total.

@@ -96,7 +96,23 @@ Public Class FModelViewer
             NormalScene.Initialise()
             SmallScene.Initialise()
 
-            Dim TempModelFile As New ClassSCSModelFile(TempFile)
+            Dim TempModelFile As ClassSCSModelFile = Nothing
+            Try
+                TempModelFile = New ClassSCSModelFile(TempFile)
+            Catch ex As FormatException
+                ' The decoder has already shown the error.
+            End Try
+            ' A file that can't be read is rejected; the old scenes are already disposed, so none
+            ' is shown.
+            If TempModelFile Is Nothing OrElse TempModelFile.PitFileData Is Nothing OrElse TempModelFile.PimFileData Is Nothing Then
+                PanelWPF.Controls.Clear()
+                PanelSmallWPF.Controls.Clear()
+                CurrentModelFile = Nothing
+                PanelMain.Enabled = False
+                Me.Text = "Model Viewer"
+                MyLibs.UI.EndWorkingPanel()
+                Exit Sub
+            End If
             ' Both scenes share the same ClassSCSModelFile instance under the same key.
             NormalScene.SCSModelFiles.Add(TempFile, TempModelFile)
             SmallScene.SCSModelFiles.Add(TempFile, TempModelFile)
