@@ -272,19 +272,22 @@ Public Class ClassSCSPimFile
                 If MyLibs.UI.WorkCanceled Then
                     ' A cancelled render returns a blank image of the requested size.
                     TempGraphics.Dispose() : TempGraphics = Nothing
+                    TempBrush.Dispose() : TempPen.Dispose()
+                    TempBitmap.Dispose() : TempBitmap = Nothing
                     TempImage = New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
                     Return TempImage
                 End If
             Next
         Next
         TempGraphics.Dispose() : TempGraphics = Nothing
+        TempBrush.Dispose() : TempPen.Dispose()
         Dim TempCorrectedBitmap As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempCorrectedGraphics As Graphics = System.Drawing.Graphics.FromImage(TempCorrectedBitmap)
         MyLibs.Graphics.SetGraphicsQuality(TempCorrectedGraphics)
         TempCorrectedGraphics.DrawImage(TempBitmap, New Rectangle(0, 0, TempCorrectedBitmap.Width, TempCorrectedBitmap.Height), New Rectangle(0, 0, TempQualitySize.Width, TempQualitySize.Height), GraphicsUnit.Pixel)
         ' Returns a new bitmap, so all the local bitmaps can be disposed below. The caller owns
         ' the returned image.
-        TempImage = New Bitmap(TempCorrectedBitmap).Clone
+        TempImage = New Bitmap(TempCorrectedBitmap)
         'DISPOSE
         TempCorrectedGraphics.Dispose() : TempCorrectedGraphics = Nothing
         TempCorrectedBitmap.Dispose() : TempCorrectedBitmap = Nothing
