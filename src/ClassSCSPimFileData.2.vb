@@ -521,10 +521,10 @@ Public Class ClassSCSPimFileDataStream
                             Else
                                 ' This runs for a tag that is neither known nor starts with
                                 ' "_UV". That includes a data line read before any tag line,
-                                ' when Tag is still "". It shows an error, and End stops the
-                                ' whole application.
+                                ' when Tag is still "". It shows an error and throws
+                                ' FormatException, so the file is rejected.
                                 MyLibs.UI.ShowError("ClassSCSPimFileDataStream: DecodeLines: Unknown Tag: " + Me.Tag)
-                                End
+                                Throw New FormatException("ClassSCSPimFileDataStream: DecodeLines: Unknown Tag: " + Me.Tag)
                             End If
                     End Select
 
