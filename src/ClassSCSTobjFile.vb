@@ -181,6 +181,7 @@ Public Class ClassSCSTobjFile
     End Function
 
     Private Sub GetFileData()
+        Files.Clear()
         Try
             ' Each entry is a 4-byte length, a 4-byte word and the name. For example, a
             ' 7-character first name fills bytes 48 to 54, so the next entry starts at 7 + 40 + 8
@@ -204,7 +205,9 @@ Public Class ClassSCSTobjFile
                     LastIndex = Index
 
                     Dim TempString As String = GetFileDataSingleFile(Index)
-                    Files.Add(TempString)
+                    If Index <> LastIndex Then
+                        Files.Add(TempString)
+                    End If
                 Loop
             End If
         Catch ex As Exception
@@ -243,6 +246,9 @@ Public Class ClassSCSTobjFile
         'marshalling code from: https://stackoverflow.com/a/12168802
         Try
             Dim ReadInSize = Marshal.SizeOf(GetType(SDecodedData))
+            If TobjData.Length < ReadInSize Then
+                Throw New Exception("The data is shorter than the " & ReadInSize & "-byte header.")
+            End If
             ' Pinning stops the array from moving while its address is in use, and the handle has
             ' to be freed afterwards.
             Dim TheStructureHandler = Runtime.InteropServices.GCHandle.Alloc(TobjData, Runtime.InteropServices.GCHandleType.Pinned)
