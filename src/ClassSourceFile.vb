@@ -57,7 +57,7 @@ Public Class ClassSourceFile
 
     Public Sub Save(TempData As Object)
 
-        If Not IO.Directory.Exists("MyLibs.SourceFiles.Path" & Folder) Then
+        If Not IO.Directory.Exists(SourceFiles.Path & Folder) Then
             IO.Directory.CreateDirectory(SourceFiles.Path & Folder)
         End If
         ' Dispatches on the runtime type name. Strings and byte arrays are written as they are,
@@ -73,9 +73,9 @@ Public Class ClassSourceFile
                 If FileExtension = "png" Then
                     ' A new Bitmap built from the input is saved and disposed, so the caller keeps
                     ' ownership of TempData.
-                    Dim ImageTemp As New Bitmap(CType(TempData, Bitmap))
-                    ImageTemp.Save(SourceFiles.Path & FolderAndFilename, ImageFormat.Png)
-                    ImageTemp.Dispose()
+                    Using ImageTemp As New Bitmap(CType(TempData, Bitmap))
+                        ImageTemp.Save(SourceFiles.Path & FolderAndFilename, ImageFormat.Png)
+                    End Using
                 Else
                     UI.ShowError("ClassSourceFile: Save: Implement Type: " & TempData.GetType.ToString)
                 End If
