@@ -21,15 +21,16 @@ Public Class ClassTextureManagerToolConvertImageFilesToDDSPrg
             Dim TempNewFile As String = GetDestinationDDSFile(TempSourceFile, TempUseOriginalFolder, TempDestinationFolder)
             If File.Exists(TempNewFile) And TempReplaceExistingFiles Then File.Delete(TempNewFile)
             If Not File.Exists(TempNewFile) Then
-                ' This is the text after the last ".", compared case-sensitively, so "PNG" falls
-                ' into Case Else.
-                Select Case TempSourceFile.Substring(TempSourceFile.LastIndexOf(".") + 1)
+                ' This is the text after the last ".", compared in lowercase, so "PNG" is
+                ' handled like "png".
+                Select Case TempSourceFile.Substring(TempSourceFile.LastIndexOf(".") + 1).ToLowerInvariant()
                     Case "jpg", "bmp", "png"
                         ' Non-TGA images are first written to a temporary TGA in MyData.Path,
                         ' because only ConvertTgaToDDS is used. The fixed name means two
                         ' conversions must not run at the same time.
                         Dim TempImage As New Bitmap(TempSourceFile)
                         MyLibs.Files.SaveImageAsTga(TempImage, MyData.Path & "TempImage.tga")
+                        TempImage.Dispose()
                         MyLibs.Graphics.NVidiaTools.ConvertTgaToDDS(MyData.Path & "TempImage.tga", TempNewFile, "-bc3")
                         File.Delete(MyData.Path & "TempImage.tga")
                     Case "tga"
