@@ -31,8 +31,14 @@ Public Class ClassZipFile
 
                 ' ZipArchive built from a stream opens in read mode. CloseFile disposes the
                 ' archive before the stream.
-                TempFileStream = New IO.FileStream(TempFilename, IO.FileMode.Open)
-                TempZip = New System.IO.Compression.ZipArchive(TempFileStream)
+                TempFileStream = New IO.FileStream(TempFilename, IO.FileMode.Open, IO.FileAccess.Read)
+                Try
+                    TempZip = New System.IO.Compression.ZipArchive(TempFileStream)
+                Catch
+                    TempFileStream.Dispose()
+                    TempFileStream = Nothing
+                    Throw
+                End Try
                 Files.Clear()
                 For Each TempEntry As ZipArchiveEntry In TempZip.Entries
                     Files.Add(TempEntry.FullName)
@@ -105,7 +111,9 @@ Public Class ClassZipFile
 
                     TempEntry.ExtractToFile(TempTempFilename, True)
                     Dim TempOriginalImage As New Bitmap(TempTempFilename)
-                    Dim TempBitmap As Image = CType((New Bitmap(TempOriginalImage)).Clone, Image)
+                    Dim TempCopy As New Bitmap(TempOriginalImage)
+                    Dim TempBitmap As Image = CType(TempCopy.Clone, Image)
+                    TempCopy.Dispose()
                     TempImage = CType(TempBitmap.Clone, Image)
                     TempBitmap.Dispose()
                     TempOriginalImage.Dispose()
@@ -135,7 +143,7 @@ Public Class ClassZipFile
                     UI.ShowError("ClassZipFile: ExtractFile: Entry not found: " & TempFullName & vbNewLine & "in archive: " & Filename)
                 End If
             Catch TempEx As Exception
-
+                UI.ShowError("ClassZipFile: ExtractFile: Error: " & TempEx.Message & vbNewLine & "in archive: " & Filename)
             End Try
         Else
             UI.ShowError("ClassZipFile: ExtractFile: File not found: " & TempFullName & vbNewLine & "in archive: " & Filename)
