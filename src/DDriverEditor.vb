@@ -103,8 +103,9 @@ Public Class DDriverEditor
                     ' a bitmap.
                     Dim NewPhoto As Image = CType(MyData.GetData(DataFormats.Bitmap, True), Image)    'since I added System.Drawing.
                     If NewPhoto IsNot Nothing Then
-                        If NewPhoto.Width >= 96 Or NewPhoto.Height >= 96 Then
+                        If NewPhoto.Width >= 96 And NewPhoto.Height >= 96 Then
                             MyDriver.OriginalImage.SetImage(NewPhoto)
+                            If MyEditor IsNot Nothing Then MyEditor.Dispose()
                             MyEditor = Nothing      'start with new editor settings
                             StartEditor(NewPhoto, FPhotoEditor.EImageType.Driver, MyDriver.OriginalImage)
                         Else
@@ -143,7 +144,8 @@ Public Class DDriverEditor
                 Dim NewPhoto As Image = CType(New Bitmap(MyBitmap), Image)
                 MyBitmap.Dispose()
 
-                If NewPhoto.Width >= 96 Or NewPhoto.Height >= 96 Then
+                If NewPhoto.Width >= 96 And NewPhoto.Height >= 96 Then
+                    If MyEditor IsNot Nothing Then MyEditor.Dispose()
                     MyEditor = Nothing      'start with new editor settings
                     MyDriver.OriginalImage.SetImage(NewPhoto)
                     StartEditor(NewPhoto, FPhotoEditor.EImageType.Driver, MyDriver.OriginalImage)
