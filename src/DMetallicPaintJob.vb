@@ -173,7 +173,9 @@ Public Class DMetallicPaintJob
 
     Private Sub BRemoveFlake_Click(sender As Object, e As EventArgs) Handles BRemoveFlake.Click
         If Not MyFlakeImage Is Nothing Then
-            MyFlakeImage.Dispose()
+            If Not MyFlakeImage Is MetallicData.FlakeImage Then
+                MyFlakeImage.Dispose()
+            End If
             MyFlakeImage = Nothing
             PicFlake.Image = Nothing
         End If
@@ -185,6 +187,10 @@ Public Class DMetallicPaintJob
 
             If Not Temp Is Nothing Then
                 ' The clone lets the loaded image be disposed right away.
+                If Not MyFlakeImage Is Nothing AndAlso Not MyFlakeImage Is MetallicData.FlakeImage Then
+                    MyFlakeImage.Dispose()
+                End If
+                Dim OldPreview As Image = PicFlake.Image
                 MyFlakeImage = Temp.Clone
                 Temp.Dispose()
                 Temp = Nothing
@@ -192,6 +198,9 @@ Public Class DMetallicPaintJob
                 ' PicFlake gets its own copy, so disposing MyFlakeImage on Remove never disposes
                 ' the picture on screen.
                 PicFlake.Image = MyFlakeImage.Clone
+                If Not OldPreview Is Nothing AndAlso Not OldPreview Is MetallicData.FlakeImage Then
+                    OldPreview.Dispose()
+                End If
             End If
         Else
             MyLibs.License.ShowOnlyAvailableInPro()
