@@ -265,8 +265,8 @@ Public Class FModelViewer
         If InNormalWPFControl Then NormalScene.ProcessKeyUp(sender, e)
         If InSmallWPFControl Then SmallScene.ProcessKeyUp(sender, e)
         ' After every key release RollEnabled is set again from the checkbox.
-        NormalScene.RollEnabled = ChRoll.Checked
-        SmallScene.RollEnabled = ChRoll.Checked
+        If Not NormalScene Is Nothing Then NormalScene.RollEnabled = ChRoll.Checked
+        If Not SmallScene Is Nothing Then SmallScene.RollEnabled = ChRoll.Checked
     End Sub
 
     Private Sub ListVariants_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListVariants.SelectedIndexChanged
@@ -473,6 +473,10 @@ Public Class FModelViewer
     End Sub
 
     Private Sub BSetUVAsImage_Click(sender As Object, e As EventArgs) Handles BSetUVAsImage.Click
+        If ComboUVs.SelectedIndex < 0 Then
+            MsgBox("No UVs found on this part.")
+            Exit Sub
+        End If
         ' One generated texture per piece and UV; a new one replaces the old, so Add does not meet
         ' an existing key.
         Dim TempID = "SetUVImageAsTexture" + ComboPieces.SelectedItem.ToString + ComboUVs.SelectedItem.ToString
