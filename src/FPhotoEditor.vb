@@ -73,7 +73,7 @@ Public Class FPhotoEditor
 
             Loop
 
-            NumCrop.Maximum = Count
+            NumCrop.Maximum = System.Math.Max(0, Count - 1)
 
         Else
             MyLibs.UI.ShowError("FPhotoEditor.SetCropMaximum: OutputSize Width or Height is Zero.")
@@ -86,8 +86,8 @@ Public Class FPhotoEditor
         ' image's aspect ratio, so there is no letterbox offset. A click at x 83 in a 166-wide box
         ' on an 800-wide image gives 400.
         SourceImage.SetNewCenterLocation(
-            Int(TempX / PicOriginal.Width * OriginalImage.MyImage.Width),
-            Int(TempY / PicOriginal.Height * OriginalImage.MyImage.Height),
+            Int(TempX / PicOriginal.Width * SourceImage.MyImage.Width),
+            Int(TempY / PicOriginal.Height * SourceImage.MyImage.Height),
             True)
         ShowPicture()
     End Sub
@@ -97,7 +97,9 @@ Public Class FPhotoEditor
 
             If PicPreview.Width > 1 And PicPreview.Height > 0 Then
 
+                Dim OldPreview As Image = PicPreview.Image
                 PicPreview.Image = New Bitmap(PicPreview.Width, PicPreview.Height, PixelFormat.Format32bppArgb)
+                If OldPreview IsNot Nothing Then OldPreview.Dispose()
 
                 Dim TempBmp As New Bitmap(SourceImage.FilteredImage)
                 Dim TempGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(PicPreview.Image)
@@ -107,6 +109,7 @@ Public Class FPhotoEditor
                 ' zoom is applied.
                 TempGraphics.DrawImage(TempBmp, New Rectangle(0, 0, PicPreview.Width, PicPreview.Height), SourceImage.Crop, GraphicsUnit.Pixel)
                 TempGraphics.Dispose()
+                TempBmp.Dispose()
 
                 PicPreview.Refresh()
 
@@ -236,7 +239,7 @@ Public Class FPhotoEditor
             ' than the current maximum. In that case the crop size falls back to 0. Setting Value
             ' also raises NumCrop_ValueChanged, which rebuilds Crop from its current X and Y.
             Try : NumCrop.Value = Me.SourceImage.Crop.Width - OutputSize.Width
-            Catch ex As Exception : NumCrop.Value = 0
+            Catch ex As Exception : If NumCrop.Value = 0 Then NumCrop_ValueChanged(NumCrop, EventArgs.Empty) Else NumCrop.Value = 0
             End Try
 
 
