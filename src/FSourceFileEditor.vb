@@ -36,9 +36,8 @@ Public Class FSourceFileEditor
             For Each SourceFile In SourceFiles
                 If MyLibs.SourceFiles.IsSourceFileLocal(SourceFile.ResourceFilename) Then LocalFiles.Add(SourceFile.ResourceFilename)
                 ComboSourceFiles.Items.Add(SourceFile.ResourceFilename)
-                ' A duplicate ResourceFilename makes Add throw, which ends the loop in the Catch
-                ' below, so later files are not listed.
-                SourceData.Add(SourceFile.ResourceFilename, MyLibs.SourceFiles.GetResource(SourceFile.ResourceFilename))
+                ' A duplicate ResourceFilename shares one cached entry with the earlier file.
+                SourceData(SourceFile.ResourceFilename) = MyLibs.SourceFiles.GetResource(SourceFile.ResourceFilename)
             Next
             ' Setting SelectedIndex fires SelectedIndexChanged, which shows the file and, through
             ' TextChanged, sets the Save button state.
@@ -51,6 +50,8 @@ Public Class FSourceFileEditor
                 MsgBox(TempString)
             End If
         Catch ex As Exception
+            ComboSourceFiles.Items.Clear()
+            BSave.Enabled = False
             MsgBox("There was an error while loading the source files.")
         End Try
     End Sub
