@@ -32,6 +32,9 @@ Public Class FTobjFileEditor
 
     Private Sub ShowData()
         'Shows the contents of a tobj file
+        For i As Integer = FlowFiles.Controls.Count - 1 To 0 Step -1
+            FlowFiles.Controls(i).Dispose()
+        Next
         FlowFiles.Controls.Clear()
         For Each ThisFile As String In TobjFile.Files
             Dim FileName As New MyControlFileToRename(ThisFile) With {.ShowOldName = False}
@@ -51,6 +54,7 @@ Public Class FTobjFileEditor
     End Sub
 
     Private Sub ShowDataEditor()
+        If TobjDataEditor IsNot Nothing Then TobjDataEditor.Dispose()
         FlowTobjEditor.Controls.Clear()
         TobjDataEditor = New MyControlTobjDataEditor(TobjFile)
         FlowTobjEditor.Controls.Add(TobjDataEditor)
@@ -128,6 +132,7 @@ Public Class FTobjFileEditor
     End Sub
 
     Private Sub MenuFileSave_Click(sender As Object, e As EventArgs) Handles MenuFileSave.Click
+        If TobjFile Is Nothing OrElse TobjDataEditor Is Nothing Then Exit Sub
         ' The list is rebuilt in control order, which is the order ShowData added them.
         TobjFile.Files.Clear()
         ' Remembers the filenames in the controls to the structure
