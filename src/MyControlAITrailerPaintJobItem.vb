@@ -107,7 +107,7 @@ Public Class MyControlAITrailerPaintJobItem
     End Sub
 
     Private Sub BPreview_Click(sender As Object, e As EventArgs) Handles BPreview.Click
-        Dim tempDialog As New FSCSBaseItemViewer(".image", MyTrailer.GetFinalImage(New Size(1025, 512)))
+        Dim tempDialog As New FSCSBaseItemViewer(".image", MyTrailer.GetFinalImage(New Size(1024, 512)))
         tempDialog.Show()
     End Sub
 
