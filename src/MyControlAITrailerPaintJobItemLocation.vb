@@ -88,6 +88,7 @@ Public Class MyControlAITrailerPaintJobItemLocation
         If TempImage IsNot Nothing Then
 
             ' Reset editor
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
 
             ' Update original image
@@ -112,6 +113,7 @@ Public Class MyControlAITrailerPaintJobItemLocation
         If TempImage IsNot Nothing Then
 
             ' Reset editor
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
 
             ' Update original image
