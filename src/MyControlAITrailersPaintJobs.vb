@@ -12,6 +12,7 @@ Public Class MyControlAITrailersPaintJobs
         Me.FlowTrailers.Controls.Remove(TempControl)
         RemoveHandler TempControl.RemoveClicked, AddressOf RemoveClicked_Handler
         RemoveHandler TempControl.AddDuplicateClicked, AddressOf AddDuplicateClicked_Handler
+        TempControl.Dispose()
     End Sub
 
     Private Sub AddDuplicateClicked_Handler(ByRef TempControl As MyControlAITrailerPaintJobItem)
@@ -105,6 +106,7 @@ Public Class MyControlAITrailersPaintJobs
             If DTrailerType.ShowDialog = DialogResult.OK Then
                 NewTrailerType = DTrailerType.SelectedItem
             End If
+            DTrailerType.Dispose()
         Else
             ' With only one trailer type, it is used without asking.
             NewTrailerType = TypeList(0)
@@ -200,5 +202,6 @@ Public Class MyControlAITrailersPaintJobs
                                                               MyLibs.SourceFiles.GetSourceFileByName(MyData.SCS.CurrentGame.ToString & "_AI_Trailers_Paint_Jobs_Defs")}
         Dim DEditor As New FSourceFileEditor(SourceList)
         DEditor.ShowDialog(Me)
+        DEditor.Dispose()
     End Sub
 End Class
