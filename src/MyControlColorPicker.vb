@@ -108,6 +108,10 @@ Public Class MyControlColorPicker
         Me.ShowColor()
     End Sub
 
+    Private Sub MyControlColorPicker_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Me.ColorModeChanged, AddressOf ColorModeChanged_EventHandler
+    End Sub
+
     Private Sub PicColor_Click(sender As System.Object, e As System.EventArgs) Handles PicColor.Click
         Me.MyColorPicker.Color = Me.PickedColor
         If Me.MyColorPicker.ShowDialog = DialogResult.OK Then
