@@ -129,10 +129,10 @@ Public Class MyControlCompanyLogo
         ' This key must match the one added in CreateAndAddPickers.
         MyData.Mods.CompanyLogo.BaseColor = MyPickers("base_color").PickedColor
 
-        ' Both boxes must hold numbers. CType throws on empty or non-numeric text, and SaveData
-        ' stops there after MetallicPaint and BaseColor are already set.
-        MyData.Mods.CompanyLogo.Price = CType(TPrice.Text, Integer)
-        MyData.Mods.CompanyLogo.UnlockLevel = CType(TUnlockLevel.Text, Integer)
+        ' Both boxes should hold numbers. Empty or non-numeric text keeps the stored value, which
+        ' ShowData then shows again.
+        If IsNumeric(TPrice.Text) Then MyData.Mods.CompanyLogo.Price = CType(TPrice.Text, Integer)
+        If IsNumeric(TUnlockLevel.Text) Then MyData.Mods.CompanyLogo.UnlockLevel = CType(TUnlockLevel.Text, Integer)
         MyData.Mods.CompanyLogo.CreatePlayerLogo = ChPlayerLogo.Checked
         MyData.Mods.CompanyLogo.UseRGBSeparatedColors = chUseRGBSeparateColors.Checked
         MyData.Mods.CompanyLogo.CreateAITrailers = ChCreateAITrailers.Checked
@@ -215,6 +215,7 @@ Public Class MyControlCompanyLogo
 
         If TempImage IsNot Nothing Then
             MyData.Mods.CompanyLogo.OriginalImage.SetImage(CType(TempImage.Clone(), Image))
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
             StartEditor(TempImage, FPhotoEditor.EImageType.Other, MyData.Mods.CompanyLogo.OriginalImage)
         End If
@@ -226,6 +227,7 @@ Public Class MyControlCompanyLogo
         Dim TempImage As Image = MyLibs.Graphics.GetImageFromFileOpenDialog(New Size With {.Width = 900, .Height = 517}, False)
 
         If TempImage IsNot Nothing Then
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
             MyData.Mods.CompanyLogo.OriginalImage.SetImage(TempImage)
             StartEditor(TempImage, FPhotoEditor.EImageType.Other, MyData.Mods.CompanyLogo.OriginalImage)
@@ -348,6 +350,7 @@ Public Class MyControlCompanyLogo
 
         Dim MyEditor As New FSourceFileEditor(MySourceFiles)
         MyEditor.ShowDialog(Me)
+        MyEditor.Dispose()
 
     End Sub
 
