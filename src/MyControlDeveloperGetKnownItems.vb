@@ -27,16 +27,17 @@ Public Class MyControlDeveloperGetKnownItems
     End Sub
 
     Private Sub BOutputFolder_Click(sender As Object, e As EventArgs) Handles BOutputFolder.Click
-        Dim TempDialog As New FolderBrowserDialog
+        Using TempDialog As New FolderBrowserDialog
 
-        TempDialog.ShowNewFolderButton = True
-        TempDialog.SelectedPath = OutputFolder
+            TempDialog.ShowNewFolderButton = True
+            TempDialog.SelectedPath = OutputFolder
 
-        If TempDialog.ShowDialog(Me) = DialogResult.OK Then
-            OutputFolder = TempDialog.SelectedPath
-            If Not OutputFolder.EndsWith("\") Then OutputFolder &= "\"
-            LOutput.Text = OutputFolder & MyData.SCS.CurrentGame.ToString & "_" & OutputFile
-        End If
+            If TempDialog.ShowDialog(Me) = DialogResult.OK Then
+                OutputFolder = TempDialog.SelectedPath
+                If Not OutputFolder.EndsWith("\") Then OutputFolder &= "\"
+                LOutput.Text = OutputFolder & MyData.SCS.CurrentGame.ToString & "_" & OutputFile
+            End If
+        End Using
     End Sub
 
     Private Sub BStart_Click(sender As Object, e As EventArgs) Handles BStart.Click
