@@ -74,6 +74,12 @@ Public Class MyControlDriverInLibrary
 
     End Sub
 
+    Private Sub MyControlDriverInLibrary_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If MyEditor IsNot Nothing Then MyEditor.Dispose()
+        MyEditor = Nothing
+
+    End Sub
+
     Private Sub BEdit_Click(sender As Object, e As EventArgs) Handles BEdit.Click
         ' Set original image
         If MyDriver.OriginalImage Is Nothing Then
@@ -85,6 +91,7 @@ Public Class MyControlDriverInLibrary
         ' Edit photo
         Dim TempImage As Image = CType(PicPhoto.Image.Clone, Image)
         StartEditor(TempImage, FPhotoEditor.EImageType.Driver)
+        TempImage.Dispose()
 
     End Sub
 
