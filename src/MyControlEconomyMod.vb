@@ -15,6 +15,9 @@ Public Class MyControlEconomyMod
         FlowData.SuspendLayout()
         Dim ItemValues As List(Of ClassDataModsEconomyModKeys) = MyCode.Main.Mods.Economy.GetEconomyKeyValues
         MyLibs.UI.StartWorkingPanel(ItemValues.Count, False, Nothing, True)
+        For i As Integer = FlowData.Controls.Count - 1 To 0 Step -1
+            FlowData.Controls(i).Dispose()
+        Next
         FlowData.Controls.Clear()
         For Each ItemKey In ItemValues
             FlowData.Controls.Add(MyControlSiiFileKeyItemEditor.GetControlFromData(ItemKey))
@@ -64,6 +67,7 @@ Public Class MyControlEconomyMod
         }
         Dim FormSourceFileEditor As New FSourceFileEditor(SourceFiles)
         FormSourceFileEditor.ShowDialog(Me)
+        FormSourceFileEditor.Dispose()
 
         ' Rebuilds the editors so key changes made in the source file show up.
         ShowControls()
