@@ -166,6 +166,7 @@ Public Class MyControlGameChooser
         ' Shows the release notes bundled in the resources, not the online ones.
         Dim Form As New DReleaseInfo("Release information", My.Resources.ReleaseInfo)
         Form.ShowDialog(Me)
+        Form.Dispose()
     End Sub
 
     '****************************************************************************************************
@@ -184,6 +185,7 @@ Public Class MyControlGameChooser
             MyData.Config.SetData("ClassSCS.BaseFolderATS", GetFolders.SelectedBaseFolder)
             UpdateInterface()
         End If
+        GetFolders.Dispose()
     End Sub
 
     '****************************************************************************************************
@@ -201,6 +203,7 @@ Public Class MyControlGameChooser
             MyData.Config.SetData("ClassSCS.BaseFolderETS2", GetFolders.SelectedBaseFolder)
             UpdateInterface()
         End If
+        GetFolders.Dispose()
     End Sub
 
     '****************************************************************************************************
@@ -213,6 +216,7 @@ Public Class MyControlGameChooser
         ' PanelNewVersion is visible.
         Dim Form As New DReleaseInfo("New release information", MyLibs.WebRemote.ReleaseInformation)
         Form.ShowDialog(Me)
+        Form.Dispose()
     End Sub
 
     '****************************************************************************************************
