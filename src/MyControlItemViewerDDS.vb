@@ -8,17 +8,22 @@ Public Class MyControlItemViewerDDS
 
         'Show Form
         Dim tempfile As String = MyCode.Main(True) & "TempImageFile.dds"
-        IO.File.WriteAllBytes(tempfile, TempEntry.GetExtractedData)
-        Me.PicImage.Image = MyLibs.Files.LoadImage(tempfile)
-        IO.File.Delete(tempfile)
+        Try
+            IO.File.WriteAllBytes(tempfile, TempEntry.GetExtractedData)
+            Dim oldImage As Image = Me.PicImage.Image
+            Me.PicImage.Image = MyLibs.Files.LoadImage(tempfile)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 
-        Me.ChZoomFit.Checked = CBool(MyData.Config.GetData("MyControlItemViewerDDS.ZoomToFit", "True"))
-        ' CheckedChanged fires only on a change, so this call applies SizeMode even when the
-        ' stored value already matches.
-        ChZoomFit_CheckedChanged(Nothing, Nothing)
+            Me.ChZoomFit.Checked = CBool(MyData.Config.GetData("MyControlItemViewerDDS.ZoomToFit", "True"))
+            ' CheckedChanged fires only on a change, so this call applies SizeMode even when the
+            ' stored value already matches.
+            ChZoomFit_CheckedChanged(Nothing, Nothing)
 
-        Loading = False
-        MyLibs.UI.EndWorkingPanel()
+        Finally
+            IO.File.Delete(tempfile)
+            Loading = False
+            MyLibs.UI.EndWorkingPanel()
+        End Try
     End Sub
 
     Public Sub New(ByRef TempEntry As ClassSCSBaseEntry)
