@@ -4,7 +4,9 @@ Public Class MyControlItemViewerImage
     '####################################################################################################################
     Public Sub ShowData(ByRef TempImage As Image)
         'Show Form
+        Dim OldImage As Image = Me.PicImage.Image
         Me.PicImage.Image = CType(TempImage.Clone, Image)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         Me.ChZoomFit.Checked = CBool(MyData.Config.GetData("MyControlItemViewerImage.ZoomToFit", "True"))
         ' Applies SizeMode even when the stored value leaves Checked unchanged and no event fires.
@@ -17,6 +19,10 @@ Public Class MyControlItemViewerImage
         Loading = True
         InitializeComponent()
         ShowData(TempImage)
+    End Sub
+
+    Private Sub MyControlItemViewerImage_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If Me.PicImage.Image IsNot Nothing Then Me.PicImage.Image.Dispose()
     End Sub
 
     Private Sub ChZoomFit_CheckedChanged(sender As Object, e As EventArgs) Handles ChZoomFit.CheckedChanged
