@@ -75,8 +75,9 @@ Public Class MyControlModConflictItem
 
     <CodeAnalysis.SuppressMessage("Microsoft.Performance", "CA1806:DoNotIgnoreMethodResults", MessageId:="System.Windows.Forms.Form.ShowDialog")>
     Private Sub BMergeMods_Click(sender As Object, e As EventArgs) Handles BMergeMods.Click
-        Dim FModMerger As New FModConflictModMerger(ModA, ModB, FileNames)
-        FModMerger.ShowDialog(Me)
+        Using FModMerger As New FModConflictModMerger(ModA, ModB, FileNames)
+            FModMerger.ShowDialog(Me)
+        End Using
     End Sub
 
 
