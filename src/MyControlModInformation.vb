@@ -103,6 +103,7 @@ Public Class MyControlModInformation
         Dim TempImage As Image = MyLibs.Graphics.GetImageFromClipboard(New Size(276, 96))
         If TempImage IsNot Nothing Then
             ' Drop the old editor, which still holds the previous image.
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
             ' The original copy is created on first use, then overwritten with the new image and
             ' passed to the editor as the unedited source.
@@ -117,6 +118,7 @@ Public Class MyControlModInformation
     Private Sub BLoadPhoto_Click(sender As Object, e As EventArgs) Handles BLoadPhoto.Click
         Dim tempimage As Image = MyLibs.Graphics.GetImageFromFileOpenDialog(New Size(276, 96), False)
         If tempimage IsNot Nothing Then
+            If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
             If ModInfo.OriginalImage Is Nothing Then
                 ModInfo.OriginalImage = New ClassOriginalImage(ModInfo.Path, "ModImageOriginal.jpg", ClassOriginalImage.EImageType.Jpg)
