@@ -40,7 +40,7 @@ Public Class MyControlSiiFileKeyItemEditor
                     Dim Temp As Double
                     ' If parsing fails, Temp stays 0. The value is stored as a fraction but shown
                     ' as a percent: "0.15" shows as 15.
-                    Double.TryParse(Data.Value, Temp)
+                    Double.TryParse(Data.Value, System.Globalization.NumberStyles.Float Or System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture, Temp)
                     MyControlValue = New MyControlSiiFileKeyItemPercent(Temp * 100, Data.DecimalPlaces)
 
                 Case Else
