@@ -97,38 +97,38 @@ Public Class MyControlTobjDataEditor
 
         'proceed with setting data
         Try
-            ' Val does not throw on bad text: "12abc" gives 12 and "abc" gives 0, so non-numeric
-            ' input is saved as 0 without a message.
-            TobjData.DecodedData.Magic = Val(TMagic.Text)
-            TobjData.DecodedData.Unk0 = Val(TUnk0.Text)
-            TobjData.DecodedData.Unk1 = Val(TUnk1.Text)
-            TobjData.DecodedData.Unk2 = Val(TUnk2.Text)
-            TobjData.DecodedData.Unk3 = Val(TUnk3.Text)
-            TobjData.DecodedData.Unk4 = Val(TUnk4.Text)
-            TobjData.DecodedData.Bias = Val(TBias.Text)
-            TobjData.DecodedData.Unk4_0 = Val(TUnk4_0.Text)
+            ' Double.Parse reads the text in the current culture, as ShowData writes it, and throws
+            ' on non-numeric input, which the catch below reports.
+            TobjData.DecodedData.Magic = Double.Parse(TMagic.Text)
+            TobjData.DecodedData.Unk0 = Double.Parse(TUnk0.Text)
+            TobjData.DecodedData.Unk1 = Double.Parse(TUnk1.Text)
+            TobjData.DecodedData.Unk2 = Double.Parse(TUnk2.Text)
+            TobjData.DecodedData.Unk3 = Double.Parse(TUnk3.Text)
+            TobjData.DecodedData.Unk4 = Double.Parse(TUnk4.Text)
+            TobjData.DecodedData.Bias = Double.Parse(TBias.Text)
+            TobjData.DecodedData.Unk4_0 = Double.Parse(TUnk4_0.Text)
             ' SelectedItem is Nothing when no item is selected, so ToString throws and the catch
             ' below reports it.
             TobjData.DecodedData.MapType = ClassSCSTobjFile.EMapTypeValueFromString(ComboMapType.SelectedItem.ToString)
-            TobjData.DecodedData.Unk5 = Val(TUnk5.Text)
+            TobjData.DecodedData.Unk5 = Double.Parse(TUnk5.Text)
 
             TobjData.DecodedData.MagFilter = ClassSCSTobjFile.EFilterValueFromString(ComboMagFilter.SelectedItem.ToString)
             TobjData.DecodedData.MinFilter = ClassSCSTobjFile.EFilterValueFromString(ComboMinFilter.SelectedItem.ToString)
             TobjData.DecodedData.MipFilter = ClassSCSTobjFile.EFilterValueFromString(ComboMipFilter.SelectedItem.ToString)
-            TobjData.DecodedData.Unk6 = Val(TUnk6.Text)
+            TobjData.DecodedData.Unk6 = Double.Parse(TUnk6.Text)
 
             TobjData.DecodedData.AddrU = ClassSCSTobjFile.EAddrValueFromString(ComboAddrU.SelectedItem.ToString)
             TobjData.DecodedData.AddrV = ClassSCSTobjFile.EAddrValueFromString(ComboAddrV.SelectedItem.ToString)
             TobjData.DecodedData.AddrW = ClassSCSTobjFile.EAddrValueFromString(ComboAddrW.SelectedItem.ToString)
 
-            TobjData.DecodedData.UI = Val(TUI.Text)
-            TobjData.DecodedData.Unk7 = Val(TUnk7.Text)
-            TobjData.DecodedData.Unk8 = Val(TUnk8.Text)
-            TobjData.DecodedData.Unk9 = Val(TUnk9.Text)
-            TobjData.DecodedData.Unk10 = Val(TUnk10.Text)
-            TobjData.DecodedData.IsNormal = Val(TIsNormal.Text)
-            TobjData.DecodedData.Unk11 = Val(TUnk11.Text)
-            TobjData.DecodedData.Unk12 = Val(TUnk12.Text)
+            TobjData.DecodedData.UI = Double.Parse(TUI.Text)
+            TobjData.DecodedData.Unk7 = Double.Parse(TUnk7.Text)
+            TobjData.DecodedData.Unk8 = Double.Parse(TUnk8.Text)
+            TobjData.DecodedData.Unk9 = Double.Parse(TUnk9.Text)
+            TobjData.DecodedData.Unk10 = Double.Parse(TUnk10.Text)
+            TobjData.DecodedData.IsNormal = Double.Parse(TIsNormal.Text)
+            TobjData.DecodedData.Unk11 = Double.Parse(TUnk11.Text)
+            TobjData.DecodedData.Unk12 = Double.Parse(TUnk12.Text)
 
 
             ' Fields are written one by one, so a failure part-way leaves the earlier fields
