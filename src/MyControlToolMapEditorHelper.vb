@@ -181,6 +181,15 @@ Public Class MyControlToolMapEditorHelper
 
         Catch ex As Exception
 
+            ' Puts the edit folder back in base\map\ if it was left in the temp folder.
+            Try
+                If Directory.Exists(MyData.SCS.GameFolder & "base.BEM.tmp\map\" & MyData.SCS.MapEditFolder) AndAlso Not Directory.Exists(MyData.SCS.GameFolder & "base\map\" & MyData.SCS.MapEditFolder) Then
+                    Directory.Move(MyData.SCS.GameFolder & "base.BEM.tmp\map\" & MyData.SCS.MapEditFolder, MyData.SCS.GameFolder & "base\map\" & MyData.SCS.MapEditFolder)
+                End If
+            Catch exRestore As Exception
+                MyLibs.UI.ShowError("MyControlToolMapEditorHelper.BCreateQuickMod_Click: Error: " & exRestore.Message)
+            End Try
+
             MyLibs.UI.EndWorkingPanel()
             MyLibs.UI.ShowError("MyControlToolMapEditorHelper.BCreateQuickMod_Click: Error: " & ex.Message)
 
