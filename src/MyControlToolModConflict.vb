@@ -40,6 +40,9 @@ Public Class MyControlToolModConflict
     End Sub
 
     Private Sub ShowConflicts(ByRef TempConflicts As List(Of ClassSCSModConflict))
+        For Each old As Control In FlowConflicts.Controls.Cast(Of Control).ToList()
+            old.Dispose()
+        Next
         FlowConflicts.Controls.Clear()
 
         FlowConflicts.SuspendLayout()
@@ -104,14 +107,14 @@ Public Class MyControlToolModConflict
     Private Sub BStart_Click(sender As Object, e As EventArgs) Handles BStart.Click
         MyLibs.UI.StartWorkingPanel(0, True, Nothing, True)
 
+        GetModFiles()
+
         If ClassSteamWorkshopInfo.SteamWorkshopFolder(ClassSCS.EGame.NotSet, True) <> "" And ChIncludeWorkshopMods.Checked Then
             WorkshopInfo = New ClassSteamWorkshopInfo(MyLibs.SteamWorkshop.GetAppID(ClassSCS.EGame.NotSet))
             AddWorkshopFilesToNotAnalyzed()
         Else
             WorkshopInfo = New ClassSteamWorkshopInfo("")
         End If
-
-        GetModFiles()
 
         Dim TempConflicts As List(Of ClassSCSModConflict) =
             ClassSCSModConflict.GetConflicts(WorkshopInfo.Items, Mods, ChIncludeBaseFiles.Checked)
@@ -122,6 +125,9 @@ Public Class MyControlToolModConflict
             If TempConflicts.Count > 0 Then
                 ShowConflicts(TempConflicts)
             Else
+                For Each old As Control In FlowConflicts.Controls.Cast(Of Control).ToList()
+                    old.Dispose()
+                Next
                 FlowConflicts.Controls.Clear()
                 MsgBox("No mod conflicts found.")
             End If
