@@ -59,7 +59,14 @@ Public Class MyControlToolMultiMod
                 ' back into this pane.
                 RemoveHandler DirectCast(TempControl, MyControlToolMultiModModFile).AddToMultiClicked, AddressOf AddToMultiClicked_EventHandler
             Next
+            Dim OldControls(FlowModFiles.Controls.Count - 1) As Control
+            FlowModFiles.Controls.CopyTo(OldControls, 0)
             FlowModFiles.Controls.Clear()
+            For Each OldControl As MyControlToolMultiModModFile In OldControls
+                Dim OldIcon As Image = OldControl.PicModIcon.Image
+                OldControl.Dispose()
+                If OldIcon IsNot Nothing Then OldIcon.Dispose()
+            Next
             FlowModFiles.SuspendLayout()
             General.SetWaitCursor()
 
