@@ -39,6 +39,7 @@ Public Class MyControlToolMultiModModFile
 	End Function
 
 	Private Sub ModTypeChanged()
+		BAddRemoveMod.Visible = True
 		Select Case ModType
 			Case EModType.AddToMulti
 				BAddRemoveMod.Text = "Add to Multi"
