@@ -141,7 +141,7 @@ Public Class MyControlToolSCSFilesManagerExtractSingleSCSFile
     End Sub
 
     Private Sub BExtractSelectedItems_Click(sender As Object, e As EventArgs) Handles BExtractSelectedItems.Click
-        If (ListSCSItems.SelectedItems.Count > 0) Then
+        If (ListSCSItems.SelectedItems.Count > 0) AndAlso (ListSCSFiles.SelectedIndex > -1) Then
             ' The multi-item extraction takes no sub-folder flag, so the option is required to be
             ' checked here instead of being passed on.
             If (Not ChCreateSubFolders.Checked) Then
@@ -241,6 +241,9 @@ Public Class MyControlToolSCSFilesManagerExtractSingleSCSFile
     Private Sub BViewItem_Click(sender As Object, e As EventArgs) Handles BViewItem.Click
         ' Blocks input while the entry is looked up. This handler is also reached from a
         ' double-click with Nothing for sender and e, and neither is used.
+        If (ListSCSFiles.SelectedIndex = -1) Then
+            Exit Sub
+        End If
         Me.Enabled = False
         Dim TempItem As ClassSCSBaseEntry = MyData.SCS.BaseFiles.GetSCSBaseFile(GameFolder & ListSCSFiles.SelectedItem.ToString).GetEntry(TExtractItem.Text)
         Me.Enabled = True
