@@ -33,7 +33,7 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
             End If
 
             'Add the file to the data for converting
-            If Not MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Files.Contains(TempFile) Then
+            If Not MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Files.Any(Function(TempExisting) TempExisting.ToLower = TempFile.ToLower) Then
                 MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Files.Add(TempFile)
                 Changed = True
             End If
@@ -61,6 +61,8 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
             MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Save(ClassSCS.EGame.NotSet)
         End If
 
+        TempControl.Dispose()
+
         VerifyExistingFiles()
 
         UpdateInterface()
@@ -74,7 +76,7 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
         ' below.
         For Each TempControl As MyControlSourceDestinationFile In FlowFiles.Controls
             ' The comparison ignores case, so paths differing only in case share one row. The data
-            ' list's Contains check in AddFiles does not ignore case.
+            ' list's check in AddFiles also ignores case.
             If TempControl.SourceFile.ToLower = TempSourceFilename.ToLower Then
                 TempResult = TempControl
             End If
@@ -95,6 +97,8 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
             SetDestinationOfControl(MyControlSourceDestinationFile)
 
         Next
+
+        VerifyExistingFiles()
 
         MyLibs.General.SetDefaultCursor()
     End Sub
@@ -198,12 +202,16 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
     End Sub
     Private Sub BRemoveAllFiles_Click(sender As Object, e As EventArgs) Handles BRemoveAllFiles.Click
         If MsgBox("Remove all files from the list?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            For Each TempItem In FlowFiles.Controls
+            Dim TempItems As List(Of Control) = FlowFiles.Controls.Cast(Of Control)().ToList()
+            For Each TempItem In TempItems
                 ' Controls.Clear does not detach the RemoveClicked handlers, so they are removed
                 ' first.
                 RemoveHandler DirectCast(TempItem, MyControlSourceDestinationFile).RemoveClicked, AddressOf RemoveClicked_EventHandler
             Next
             FlowFiles.Controls.Clear()
+            For Each TempItem In TempItems
+                TempItem.Dispose()
+            Next
 
             MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Files.Clear()
             MyData.ToolsForModders.TextureManager.ConvertDDSFilesToImages.Save(ClassSCS.EGame.NotSet)
