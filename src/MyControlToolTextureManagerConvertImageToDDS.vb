@@ -95,6 +95,9 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 			SetDestinationOfControl(TempControl)
 		Next
 
+		'verify their destination files
+		VerifyExistingFiles()
+
 		MyLibs.General.SetDefaultCursor()
 	End Sub
 	Private Sub SetDestinationOfControl(ByRef TempControl As MyControlSourceDestinationFile)
@@ -233,7 +236,7 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 			MyData.Config.SetData("MyControlToolTextureManagerConvertImageToDDS.OutputPath", LOutputPath.Text)
 
 			SetDestinations()
-		Else
+		ElseIf LOutputPath.Text = "" Then
 			'no change
 			RadioOutputToOriginalPath.Checked = True
 		End If
