@@ -25,12 +25,12 @@ Public Class MyControlToolTextureManagerTobjCreator
         SetDestinationVisibleOfControl(TempControl)
 
         FlowFiles.Controls.Add(TempControl)
-      End If
 
-      ' Save below only runs when the shared list actually grew.
-      If Not (MyData.ToolsForModders.TextureManager.TobjFilesCreator.Files.Contains(TempSourceFilename)) Then
-        MyData.ToolsForModders.TextureManager.TobjFilesCreator.Files.Add(TempSourceFilename)
-        AddedAFile = True
+        ' Save below only runs when the shared list actually grew.
+        If Not (MyData.ToolsForModders.TextureManager.TobjFilesCreator.Files.Contains(TempSourceFilename)) Then
+          MyData.ToolsForModders.TextureManager.TobjFilesCreator.Files.Add(TempSourceFilename)
+          AddedAFile = True
+        End If
       End If
     Next
 
