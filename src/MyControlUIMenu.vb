@@ -25,8 +25,9 @@ Public Class MyControlUIMenu
             MyLibs.SourceFiles.GetSourceFileByName(MyData.SCS.CurrentGame.ToString & "_Base_ui_adviser_sii")
         }
         ' Creer et afficher la fenetre de l'editeur de fichiers
-        Dim TempEditor As New FSourceFileEditor(TempSourceFiles)
+        Using TempEditor As New FSourceFileEditor(TempSourceFiles)
         ' Modal: blocks until the editor closes, with this control's form as owner.
         TempEditor.ShowDialog(Me)
+        End Using
     End Sub
 End Class
