@@ -62,7 +62,9 @@ Public Class MyControlUIRouteAdviser
     Private Sub PicCabView_MouseMove(sender As Object, e As MouseEventArgs) Handles PicCabView.MouseMove
         If DragLayer IsNot Nothing And e.Button = MouseButtons.Left Then
             DragLayer.Drag(e.Location)
-            PicCabView.Image = MyLayers.OutputImage.Clone
+            Dim OldImage As Image = PicCabView.Image
+            PicCabView.Image = MyLayers.OutputImage
+            If OldImage IsNot Nothing Then OldImage.Dispose()
             PicCabView.Refresh()
             ShowLayerInfo(DragLayer)
         End If
