@@ -124,6 +124,7 @@ Public Class ClassSCS3DScene
                 DragRightNewOffset = New System.Windows.Point(TempX, TempY)
             End If
         End If
+        If Not Dragging Then Exit Sub
         If e.LeftButton = MouseButtonState.Pressed Then
             If RollEnabled Then
                 ' Roll follows horizontal movement only and keeps the last rotate angles.
@@ -261,11 +262,14 @@ Public Class ClassSCS3DScene
         End If
     End Sub
     Public Sub ResetView()
-        ' The new-offset fields are left alone, and the next drag overwrites them. The stored
-        ' angles apply at the next ShowScene.
+        ' The new-offset fields are cleared too, so a release without movement keeps the reset.
+        ' The stored angles apply at the next ShowScene.
         DragLeftOffset = New System.Windows.Point(0, 0)
         DragRightOffset = New System.Windows.Point(0, 0)
         DragRollLeftOffset = New System.Windows.Point(0, 0)
+        DragLeftNewOffset = New System.Windows.Point(0, 0)
+        DragRightNewOffset = New System.Windows.Point(0, 0)
+        DragRollLeftNewOffset = New System.Windows.Point(0, 0)
         RotateX = 0
         RotateY = 0
         RollZ = 0
