@@ -134,10 +134,6 @@ Public Class ClassDataAITrailersPaintJobs
 
         TempOut.Name = TempNewName
 
-        ' The copies get consecutive file indices starting at GetNewIndex, set explicitly on each
-        ' item.
-        Dim TempFileIndex As Integer = OriginalImagesLibrary.GetNewIndex
-
         ' Cleared so the copy gets its own library items instead of the source's.
         TempOut.LocationData.Clear()
 
@@ -147,7 +143,6 @@ Public Class ClassDataAITrailersPaintJobs
             TempImage = OriginalImagesLibrary.AddItem(ClassOriginalImage.EImageType.Png)
             TempImage.UserData.Add("TrailerName", TempNewName)
             TempImage.UserData.Add("Location", TempTrailer.LocationData.ElementAt(i).Key)
-            TempImage.FileIndex = TempFileIndex
 
             If TempTrailer.LocationData.ElementAt(i).Value.OriginalImage.MyImage IsNot Nothing Then
                 ' The pixels are cloned so that later edits to the copy leave the source image
@@ -164,7 +159,6 @@ Public Class ClassDataAITrailersPaintJobs
             End If
 
             TempOut.LocationData.Add(TempTrailer.LocationData.ElementAt(i).Key, TempImage)
-            TempFileIndex += 1
         Next
 
         Trailers.Add(TempNewName, TempOut)
