@@ -39,6 +39,7 @@ Public Class ClassLibConverterPix
         ' below.
         Dim p As Process = Process.Start(New ProcessStartInfo With {.FileName = CommandLine, .WindowStyle = ProcessWindowStyle.Hidden, .Arguments = Parameters,
                                          .RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False, .CreateNoWindow = True})
+        p.BeginErrorReadLine()
         Dim s As IO.StreamReader = p.StandardOutput
         While Not p.HasExited
             ' ReadLine blocks until the converter writes a line or closes its output, so progress
@@ -64,6 +65,7 @@ Public Class ClassLibConverterPix
             Application.DoEvents()
             If UI.WorkCanceled Then p.Kill()
         End While
+        p.Dispose()
     End Sub
     Public Sub ConvertFile(TempFilename As String, TempOutputPath As String)
         Try
@@ -98,6 +100,7 @@ Public Class ClassLibConverterPix
                     While Not p.HasExited
                         Application.DoEvents()
                     End While
+                    p.Dispose()
                     If IO.File.Exists(FolderMyProfile & BaseFilenameNoPath & ".pim") Then
                         IO.File.Move(FolderMyProfile & BaseFilenameNoPath & ".pim", TempOutputPath & BaseFilenameNoPath & ".pim")
                     End If
@@ -137,6 +140,7 @@ Public Class ClassLibConverterPix
                     While Not p.HasExited
                         Application.DoEvents()
                     End While
+                    p.Dispose()
                     If System.IO.File.Exists(FolderMyProfile & BaseFilenameNoPath & ".pim") Then
                         TempDictionary.Add("PIM", IO.File.ReadAllLines(FolderMyProfile & BaseFilenameNoPath & ".pim").ToList)
                         ' Output files are deleted after reading so the profile folder holds no
@@ -159,6 +163,7 @@ Public Class ClassLibConverterPix
             End If
             General.SetDefaultCursor()
         Catch ex As Exception
+            General.SetDefaultCursor()
             UI.ShowError("ClassLibConverterPix: GetFileLinesPimPit: Error: " & ex.Message)
         End Try
         Return TempDictionary
