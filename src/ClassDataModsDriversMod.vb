@@ -218,7 +218,9 @@ Public Class ClassDataModsDriversMod
             MyLibs.UI.AddToWorkProgressTotal(Drivers.Count)
             For Index = 0 To Drivers.Count - 1
                 If Not MyLibs.UI.WorkCanceled Then
-                    MyLibs.Files.SaveDDSFile(TempMatUiDriverPath & Index.ToString & ".dds", Drivers(Index).Photo128x128, My.Resources.DriversAlpha)
+                    Using TempPhoto As Image = Drivers(Index).Photo128x128, TempAlpha As Image = My.Resources.DriversAlpha
+                        MyLibs.Files.SaveDDSFile(TempMatUiDriverPath & Index.ToString & ".dds", TempPhoto, TempAlpha)
+                    End Using
                     MyLibs.UI.IncreaseWorkProgressValue(1)
                     Try
                         ' With 4 drivers this reports 0, 25, 50 and 75. Exceptions from handlers

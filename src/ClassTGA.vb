@@ -121,6 +121,7 @@ Public Class ClassTGA
         Dim OutPut(TempData.Stride * TempBitmap.Height - 1) As Byte
         Marshal.Copy(TempData.Scan0, OutPut, 0, OutPut.Length)
         TempBitmap.UnlockBits(TempData)
+        TempBitmap.Dispose()
 
         Return OutPut
 
