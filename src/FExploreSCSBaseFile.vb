@@ -76,6 +76,7 @@ JumpTextViewer:
                 If PanelViewer.Controls(0).GetType.ToString.Contains("MyControlItemViewerText") Then
                     CType(PanelViewer.Controls(0), MyControlItemViewerText).ShowData(Temp)
                 Else
+                    PanelViewer.Controls(0).Dispose()
                     PanelViewer.Controls.Clear()
                     PanelViewer.Controls.Add(New MyControlItemViewerText(Temp) With {.Dock = DockStyle.Fill})
                 End If
@@ -90,6 +91,7 @@ JumpDDSImage:
                 If PanelViewer.Controls(0).GetType.ToString.Contains("MyControlItemViewerDDS") Then
                     CType(PanelViewer.Controls(0), MyControlItemViewerDDS).ShowData(Temp)
                 Else
+                    PanelViewer.Controls(0).Dispose()
                     PanelViewer.Controls.Clear()
                     PanelViewer.Controls.Add(New MyControlItemViewerDDS(Temp) With {.Dock = DockStyle.Fill})
                 End If

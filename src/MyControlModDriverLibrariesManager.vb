@@ -55,6 +55,9 @@ Public Class MyControlModDriverLibrariesManager
         ' per driver.
         Call MyLibs.UI.StartWorkingPanel(If(CurrentLibrary IsNot Nothing, CurrentLibrary.Drivers.Count, 0), False, Nothing, True)
         FlowDrivers.SuspendLayout()
+        For Index As Integer = FlowDrivers.Controls.Count - 1 To 0 Step -1
+            FlowDrivers.Controls(Index).Dispose()
+        Next
         FlowDrivers.Controls.Clear()
 
         Application.DoEvents()

@@ -92,6 +92,7 @@ Public Class MyControlNewProfileModMain
 
         Dim NewEditor As New FSourceFileEditor(MyMasterDataList)
         NewEditor.ShowDialog(Me)
+        NewEditor.Dispose()
     End Sub
 
 
