@@ -164,7 +164,7 @@ Public Class ClassLibSCS
                 NewFloats.Add(MyLibs.Math.GetSingleFromHexFloat(NewValue))
             Else
                 MsgBox("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
-                End
+                Throw New FormatException("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
             End If
             NewValue = GetNextValue(TempValues)
         Loop
@@ -194,7 +194,7 @@ Public Class ClassLibSCS
                 NewFloats.Add(MyLibs.Math.GetSingleFromHexFloat(NewValue))
             Else
                 MsgBox("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
-                End
+                Throw New FormatException("ClassLibScs: GetSinglesFromHexLine: Value does not start with '&': " & NewValue)
             End If
             NewValue = GetNextValue(TempValues)
         Loop
