@@ -61,7 +61,9 @@ Public Class ClassLayeredImage
             Using TempGraphics = System.Drawing.Graphics.FromImage(TempBitmap)
                 MyLibs.Graphics.SetGraphicsQuality(TempGraphics)
                 ' Each layer is placed by its centred position within OutputSize.
-                TempGraphics.DrawImage(TempLayer.OutputImage, TempLayer.CenteredLocation(OutputSize).X, TempLayer.CenteredLocation(OutputSize).Y, TempLayer.OutputSize.Width, TempLayer.OutputSize.Height)
+                Using TempLayerImage As Image = TempLayer.OutputImage
+                    TempGraphics.DrawImage(TempLayerImage, TempLayer.CenteredLocation(OutputSize).X, TempLayer.CenteredLocation(OutputSize).Y, TempLayer.OutputSize.Width, TempLayer.OutputSize.Height)
+                End Using
             End Using
         Next
         Dim TempImage As Image = CType(TempBitmap.Clone, Image)
