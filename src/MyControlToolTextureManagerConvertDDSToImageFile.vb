@@ -275,9 +275,10 @@ Public Class MyControlToolTextureManagerConvertDDSToImageFile
             MyData.Config.SetData("MyControlToolTextureManagerConvertDDSToImageFile.OutputPath", LOutputPath.Text)
 
             SetDestinations()
-        Else
-            ' Cancelling the folder dialog switches back to the source-folder option. That fires
-            ' RadioOutputToOriginalPath_CheckedChanged, which recomputes the destinations.
+        ElseIf LOutputPath.Text = "" Then
+            ' Cancelling the folder dialog with no output folder set switches back to the
+            ' source-folder option. That fires RadioOutputToOriginalPath_CheckedChanged, which
+            ' recomputes the destinations.
             RadioOutputToOriginalPath.Checked = True
         End If
     End Sub

@@ -33,7 +33,7 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 			End If
 
 			'add it to data
-			If Not MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Files.Contains(TempFile) Then
+			If Not MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Files.Any(Function(TempExisting) TempExisting.ToLower = TempFile.ToLower) Then
 				' Load passes this same list in, so every entry is already present and nothing is
 				' added while it is being enumerated, which would throw.
 				MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Files.Add(TempFile)
@@ -67,6 +67,8 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 			MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Files.Remove(TempControl.SourceFile)
 			MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Save(ClassSCS.EGame.NotSet)
 		End If
+
+		TempControl.Dispose()
 
 		'verify their destination files
 		VerifyExistingFiles()
@@ -174,7 +176,8 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 		If MsgBox("Remove all files from the list?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
 			'unsubscribe from events
-			For Each TempControl As MyControlSourceDestinationFile In FlowFiles.Controls
+			Dim TempItems As List(Of MyControlSourceDestinationFile) = FlowFiles.Controls.Cast(Of MyControlSourceDestinationFile)().ToList()
+			For Each TempControl As MyControlSourceDestinationFile In TempItems
 				' Handlers are detached before Clear so removed controls no longer call back into
 				' this panel.
 				RemoveHandler TempControl.RemoveClicked, AddressOf RemoveClicked_EventHandler
@@ -182,6 +185,9 @@ Public Class MyControlToolTextureManagerConvertImageToDDS
 
 			'clear all
 			FlowFiles.Controls.Clear()
+			For Each TempControl As MyControlSourceDestinationFile In TempItems
+				TempControl.Dispose()
+			Next
 			MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Files.Clear()
 			MyData.ToolsForModders.TextureManager.ConvertImagesFilesToDDS.Save(ClassSCS.EGame.NotSet)
 

@@ -54,6 +54,8 @@ Public Class MyControlToolTextureManagerTobjCreator
       MyData.ToolsForModders.TextureManager.TobjFilesCreator.Save(ClassSCS.EGame.NotSet)
     End If
 
+    TempControl.Dispose()
+
     VerifyExistingFiles()
 
     UpdateInterface()
@@ -83,6 +85,8 @@ Public Class MyControlToolTextureManagerTobjCreator
     For Each TempControl As MyControlSourceDestinationFile In FlowFiles.Controls
       SetDestinationOfControl(TempControl)
     Next
+
+    VerifyExistingFiles()
 
     MyLibs.General.SetDefaultCursor()
   End Sub
@@ -234,11 +238,15 @@ Public Class MyControlToolTextureManagerTobjCreator
   Private Sub BRemoveAllFiles_Click(sender As Object, e As EventArgs) Handles BRemoveAllFiles.Click
     If (MsgBox("Remove all files from the list?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
       ' Clear does not go through RemoveFile, so every row's handler is detached here first.
-      For Each TempControl As MyControlSourceDestinationFile In FlowFiles.Controls
+      Dim TempItems As List(Of MyControlSourceDestinationFile) = FlowFiles.Controls.Cast(Of MyControlSourceDestinationFile)().ToList()
+      For Each TempControl As MyControlSourceDestinationFile In TempItems
         RemoveHandler TempControl.RemoveClicked, AddressOf RemoveClicked_EventHandler
       Next
 
       FlowFiles.Controls.Clear()
+      For Each TempControl As MyControlSourceDestinationFile In TempItems
+        TempControl.Dispose()
+      Next
       MyData.ToolsForModders.TextureManager.TobjFilesCreator.Files.Clear()
       MyData.ToolsForModders.TextureManager.TobjFilesCreator.Save(ClassSCS.EGame.NotSet)
 
@@ -291,9 +299,8 @@ Public Class MyControlToolTextureManagerTobjCreator
 
         MyData.Config.SetData("MyControlToolTextureManagerTobjCreator.OutputPath", LOutputPath.Text)
         SetDestinations()
-      Else
-        ' Cancelling always returns to the source-folder option, even when an output folder was
-        ' already set.
+      ElseIf (LOutputPath.Text = "") Then
+        ' Cancelling returns to the source-folder option when no output folder is set.
         RadioOutputToOriginalPath.Checked = True
       End If
     End With
