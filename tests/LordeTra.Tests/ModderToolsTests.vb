@@ -238,6 +238,21 @@ Public Class ModderToolsTests
         Assert.Equal(ClassSCSTobjFile.EAddr.Repeat, TempSaved.DecodedData.AddrV)
         Assert.Equal({"/vehicle/truck/upgrade/logo_2.dds"}, TempSaved.Files)
         Assert.Empty(TakeErrors())
+        ' With the open dialog cancelled there is nothing to save.
+        Dim TempOpening As Task = Later(Sub() TempMenu.BEditTobjFile.PerformClick())
+        Dim TempDialog As Form = WaitForForm(Function(TempForm) TempForm.GetType.Name = "DialogForm")
+        OnUI(Sub()
+                 Dim TempFlags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+                 Dim TempFileDialog As Object = TempDialog.GetType.GetField("owner", TempFlags).GetValue(TempDialog)
+                 CType(GetType(FileDialog).GetField("cancelButton", TempFlags).GetValue(TempFileDialog), Button).PerformClick()
+             End Sub)
+        Assert.True(TempOpening.Wait(60000))
+        OnUI(Sub()
+                 Dim TempEmpty As FTobjFileEditor = Application.OpenForms.OfType(Of FTobjFileEditor).Single
+                 TempEmpty.MenuFileSave.PerformClick()
+                 TempEmpty.Close()
+             End Sub)
+        Assert.Empty(TakeErrors())
     End Sub
 
     ''' <summary>

@@ -72,6 +72,38 @@ Public Class PaintJobsTests
     End Sub
 
     <Fact>
+    Public Sub CompanyLogoKeepsTheFlakeOfACancelledRemovalAndTheLevelOfAnEmptyBox()
+        Dim TempScreen As MyControlCompanyLogo = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.MyCompanyLogo)
+        Click(TempScreen.BLoadPhoto, Sub()
+                                         ChooseFile(NewImage(1000, 600))
+                                         Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
+                                         OnUI(Sub() TempEditor.BOK.PerformClick())
+                                     End Sub)
+        Dim TempMetallic As DMetallicPaintJob = OpenDialog(Of DMetallicPaintJob)(Sub() TempScreen.BAdvancedMetallic.PerformClick())
+        Click(TempMetallic.BLoadFlake, Sub() ChooseFile(NewImage(128, 128)))
+        CloseDialog(TempMetallic.OK_Button)
+        TempMetallic = OpenDialog(Of DMetallicPaintJob)(Sub() TempScreen.BAdvancedMetallic.PerformClick())
+        OnUI(Sub() TempMetallic.BRemoveFlake.PerformClick())
+        CloseDialog(TempMetallic.Cancel_Button)
+        Dim TempLevel As Integer = OnUI(Function() MyData.Mods.CompanyLogo.UnlockLevel)
+        OnUI(Sub()
+                 TempScreen.TPrice.Text = "3,500"
+                 TempScreen.TUnlockLevel.Text = ""
+                 TempScreen.ChMetallicPaint.Checked = True
+                 FindControl(Of MyControlModInformation)(TempScreen).TName.Text = "Logo Kept"
+             End Sub)
+        Assert.Equal("Saved.", Click(TempScreen.BSave, Function() AnswerBox(DialogResult.OK)))
+        Assert.StartsWith("Mod is now ready", Click(TempScreen.BPackMod, Function() AnswerBox(DialogResult.OK)))
+        Assert.Empty(TakeErrors())
+        Using TempZip As ZipArchive = ZipFile.OpenRead(MyData.SCS.ModFolder(ClassSCS.EGame.ETS2) & "logokept.zip")
+            Assert.NotNull(TempZip.GetEntry("material/custom/flake_noise_for_bem_logokept.dds"))
+            Dim TempDef As String = New StreamReader(TempZip.Entries.First(Function(TempEntry) TempEntry.FullName.EndsWith("scania.r_2016/paint_job/logokept.sii")).Open).ReadToEnd
+            Assert.Contains("price: 3500", TempDef)
+            Assert.Contains("unlock: " & TempLevel, TempDef)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CompanyLogoRefusesATooSmallImage()
         Dim TempScreen As MyControlCompanyLogo = OpenJob(ClassSCS.EGame.ETS2, ClassDataMods.EModType.MyCompanyLogo)
         Assert.Equal("The image must be at least 900x517 pixels.", Click(TempScreen.BLoadPhoto, Function()
