@@ -332,7 +332,7 @@ Public Class ClassCompanyLogoMainPrg
                     TempGraphics.Dispose()
                     TempGraphics = Nothing
 
-                    MyLibs.Files.SaveImageAsDDSFile(TempTrailerTobjPath & ".dds", CType(TempTextureBitmap, Image))
+                    MyLibs.Files.SaveImageAsDDSFile(TempTrailerTobjPath & ".dds", TempTextureBitmap)
                     TempTextureBitmap.Dispose()
                     TempTrailerImageBitmap.Dispose()
                 End If

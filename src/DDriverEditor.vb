@@ -141,7 +141,7 @@ Public Class DDriverEditor
                 ' The file is copied into a second Bitmap and the first one is disposed, so GDI+
                 ' releases its lock on the file.
                 Dim MyBitmap As New Bitmap(Dialog.FileName)
-                Dim NewPhoto As Image = CType(New Bitmap(MyBitmap), Image)
+                Dim NewPhoto As Image = New Bitmap(MyBitmap)
                 MyBitmap.Dispose()
 
                 If NewPhoto.Width >= 96 And NewPhoto.Height >= 96 Then
