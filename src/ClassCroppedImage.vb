@@ -250,11 +250,9 @@ Public Class ClassCroppedImage
     End Function
     Private Function GetCroppedImageToSize(TempSize As Size) As Image
         Dim FilteredCroppedImage As Image
-        ' Needs Crop.Width above zero, because otherwise GetCroppedImage returns Nothing and Clone
-        ' fails.
-        Dim CroppedSource As Image = GetCroppedImage()
-        FilteredCroppedImage = CType(CroppedSource.Clone, Image)
-        CroppedSource.Dispose()
+        ' Needs Crop.Width above zero, because otherwise GetCroppedImage returns Nothing and the
+        ' copy below fails.
+        FilteredCroppedImage = GetCroppedImage()
         Dim TempBmpResampled As New Bitmap(TempSize.Width, TempSize.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpFiltered As New Bitmap(FilteredCroppedImage)
         Dim TempG As Graphics = System.Drawing.Graphics.FromImage(TempBmpResampled)
