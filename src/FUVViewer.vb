@@ -284,12 +284,13 @@ Public Class FUVViewer
     Private Sub ShowSelectedThumbnails()
         Dim Index As Integer
         ' Every thumbnail is reset to black first and then the selected ones turn yellow. This way
-        ' pieces that were deselected lose their highlight.
+        ' pieces that were deselected lose their highlight. A cancelled run leaves some pieces
+        ' without a thumbnail.
         For Index = 0 To ListPieces.Items.Count - 1 Step 1
-            UVThumbnails(Index).BackColor = Color.Black
+            If UVThumbnails.ContainsKey(Index) Then UVThumbnails(Index).BackColor = Color.Black
         Next
         For Each Index In ListPieces.SelectedIndices
-            UVThumbnails(Index).BackColor = Color.Yellow
+            If UVThumbnails.ContainsKey(Index) Then UVThumbnails(Index).BackColor = Color.Yellow
         Next
     End Sub
 

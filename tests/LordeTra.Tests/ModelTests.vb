@@ -70,6 +70,14 @@ Public Class ModelTests
              End Sub)
         Dim TempPng As String = Path.Combine(Home, "uv.png")
         Assert.Equal({"Saved."}, Answer(Sub() TempViewer.MSaveImageAsPng.PerformClick(), TempPng))
+        OnUI(Sub() TempViewer.ComboUVs.SelectedItem = "UV1")
+        ' Thumbnails cancelled after the first: choosing a piece still works.
+        OnUI(Sub()
+                 Main.BeginInvoke(New Action(AddressOf Main.CancelWork))
+                 TempViewer.ComboUVs.SelectedItem = "UV0"
+                 TempViewer.ListPieces.SelectedItem = "002"
+             End Sub)
+        Assert.Equal({"002"}, Texts(TempViewer.ListPieces.SelectedItems))
         OnUI(Sub() TempViewer.Close())
         Using TempImage As New Bitmap(TempPng)
             Assert.Equal(New Size(64, 32), TempImage.Size)
