@@ -20,9 +20,9 @@ Public Class MyControlToolConfigFile
         End If
 
         If ConfigData.Data.ContainsKey("g_traffic") Then
-            ' The control accepts only 1 to 9, so a stored value outside that range makes this
-            ' assignment throw.
-            Num_g_traffic.Value = CInt(ConfigData.Data("g_traffic").NewValue)
+            ' The control accepts only 1 to 9, so a stored value outside that range shows as the
+            ' nearest end.
+            Num_g_traffic.Value = System.Math.Min(System.Math.Max(CDec(CInt(ConfigData.Data("g_traffic").NewValue)), Num_g_traffic.Minimum), Num_g_traffic.Maximum)
         Else
             MsgBox("Key g_traffic not found in config.cfg file.")
             Num_g_traffic.Enabled = False

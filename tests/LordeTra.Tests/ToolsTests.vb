@@ -62,6 +62,10 @@ Public Class ToolsTests
         TempScreen = OpenJob(ClassSCS.EGame.ATS, ClassDataMods.EModType.ConfigFile)
         Assert.Equal({False, False}, OnUI(Function() {TempScreen.Ch_g_save_indicator.Checked, TempScreen.Ch_g_pedestrian.Checked}))
         Assert.Equal(5D, OnUI(Function() TempScreen.Num_g_traffic.Value))
+        ' A traffic value past the box's 1 to 9 shows as the nearest end.
+        File.WriteAllText(Path.Combine(DataFolder(ClassSCS.EGame.ATS), "config.cfg"), File.ReadAllText(Path.Combine(DataFolder(ClassSCS.EGame.ATS), "config.cfg")).Replace("g_traffic ""5""", "g_traffic ""12"""))
+        TempScreen = OpenJob(ClassSCS.EGame.ATS, ClassDataMods.EModType.ConfigFile)
+        Assert.Equal(9D, OnUI(Function() TempScreen.Num_g_traffic.Value))
         Assert.Empty(TakeErrors())
     End Sub
 
