@@ -232,6 +232,9 @@ Public Class MyControlModDriverDriversManager
     End Sub
 
     Private Sub ShowModInfo()
+        ' The previous mod's panel goes before the selected mod's is added.
+        If CurrentWrapper IsNot Nothing Then CurrentWrapper.Dispose()
+        CurrentWrapper = Nothing
         If CurrentMod IsNot Nothing Then
             ' Plain concatenation, so MyData.Mods.Drivers.Path must already end with a path
             ' separator.

@@ -55,7 +55,11 @@ Public Class MyControlModDriverLibrariesManager
         ' per driver.
         Call MyLibs.UI.StartWorkingPanel(If(CurrentLibrary IsNot Nothing, CurrentLibrary.Drivers.Count, 0), False, Nothing, True)
         FlowDrivers.SuspendLayout()
+        ' The drivers outlive their cards, so the handlers added below for the old cards are
+        ' removed first.
         For Index As Integer = FlowDrivers.Controls.Count - 1 To 0 Step -1
+            RemoveHandler CType(FlowDrivers.Controls(Index), MyControlDriverInLibrary).MyDriver.DriverDeleted, AddressOf DriverDeleted_EventHandler
+            RemoveHandler CType(FlowDrivers.Controls(Index), MyControlDriverInLibrary).MyDriver.DriverChangedLibrary, AddressOf DriverChangedLibrary_EventHandler
             FlowDrivers.Controls(Index).Dispose()
         Next
         FlowDrivers.Controls.Clear()
@@ -152,6 +156,8 @@ Public Class MyControlModDriverLibrariesManager
             Call ShowLibraries(TempSelected)
             If ComboLibraries.Items.Contains(TempSelected) Then
                 ComboLibraries.SelectedItem = TempSelected
+            ElseIf ComboLibraries.Items.Count > 0 Then
+                ComboLibraries.SelectedIndex = 0
             End If
         Else
             Call ShowLibraries()

@@ -89,7 +89,21 @@ Public Class DriversTests
         EditDriver(Sub() TempCards(1).BEdit.PerformClick(), "Bert", False, "")
         Answer(Sub() TempCards(2).BRemove.PerformClick(), "Yes")
         NameDialog(Sub() TempLibraries.BRenameLibrary.PerformClick(), "Lib B")
+        ' A library shown again (here after Lib C is added and removed) hands each driver to one card only.
+        NameDialog(Sub() TempLibraries.BAddLibrary.PerformClick(), "Lib C")
+        Answer(Sub() TempLibraries.BRemoveLibrary.PerformClick(), "Yes")
+        Dim TempDeleted As [Delegate] = OnUI(Function() GetType(ClassDataModsDriversDriver).GetField("DriverDeletedEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(TempCards(0).MyDriver))
+        Assert.Single(TempDeleted.GetInvocationList)
         Answer(Sub() TempLibraries.BSave.PerformClick(), "OK")
+        ClickMenuButton("Drivers &Menu")
+        TempMenu = Screen()
+        ' A saved library that is gone: the first library is shown.
+        OnUI(Sub()
+                 MyData.Config.SetData("MyControlModDriverLibrariesManager.SelectedLibrary", "Lib A")
+                 TempMenu.BManageLibraries.PerformClick()
+             End Sub)
+        TempLibraries = Screen()
+        Assert.Equal(2, OnUI(Function() TempLibraries.FlowDrivers.Controls.Count))
         ClickMenuButton("Drivers &Menu")
         TempMenu = Screen()
         OnUI(Sub() TempMenu.BManageDriverMods.PerformClick())
@@ -99,6 +113,11 @@ Public Class DriversTests
             Thread.Sleep(50)
         Next
         NameDialog(Sub() TempMods.BAdd.PerformClick(), "My Drivers")
+        OnUI(Sub()
+                 TempMods.ComboMods.SelectedIndex = -1
+                 TempMods.ComboMods.SelectedIndex = 0
+             End Sub)
+        Assert.Single(OnUI(Function() TempMods.Controls.OfType(Of MyControlModInfoWrapper).ToList))
         OnUI(Sub()
                  TempMods.BAddAllFromLibraryToMod.PerformClick()
                  Dim TempFirst = TempMods.FlowDrivers.Controls(0), TempSecond = TempMods.FlowDrivers.Controls(1)
