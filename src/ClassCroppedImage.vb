@@ -294,7 +294,7 @@ Public Class ClassCroppedImage
         End If
 
         ' A new bitmap replaces AnimatedCrop on every tick, so readers should take it at the time
-        ' of use.
+        ' of use; FPhotoEditor disposes the frame its picture box no longer shows.
         AnimatedCrop = New Bitmap(MyImage.Width, MyImage.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim TempBmpImage As Bitmap = New Bitmap(MyImage)
         Dim TempG As Graphics = System.Drawing.Graphics.FromImage(AnimatedCrop)

@@ -354,8 +354,11 @@ Public Class FPhotoEditor
 
     Private Sub TimerCrop_Tick(sender As Object, e As EventArgs) Handles TimerCrop.Tick
 
-        ' Every 25 ms tick swaps in the current frame of the animated crop outline.
+        ' Every 25 ms tick swaps in the current frame of the animated crop outline. The crop makes
+        ' a new frame on each of its ticks, so the frame replaced here is disposed.
+        Dim OldFrame As Image = PicOriginal.Image
         PicOriginal.Image = SourceImage.AnimatedCrop
+        If OldFrame IsNot Nothing AndAlso OldFrame IsNot PicOriginal.Image Then OldFrame.Dispose()
 
     End Sub
 

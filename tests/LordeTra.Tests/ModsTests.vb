@@ -165,6 +165,16 @@ Public Class ModsTests
                  TempFileDialog.Controls.OfType(Of Button).First(Function(TempButton) TempButton.Text = "Open").PerformClick()
              End Sub)
         Dim TempEditor As FPhotoEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
+        ' Two ticks of the crop animation and of the picture box: the frame the box no longer shows is disposed.
+        Dim TempFrames As New List(Of Image)
+        OnUI(Sub()
+                 For Each TempTick In {1, 2}
+                     GetType(ClassCroppedImage).GetMethod("ShowAnimatedCrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(TempEditor.SourceImage, Nothing)
+                     GetType(FPhotoEditor).GetMethod("TimerCrop_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(TempEditor, {Nothing, EventArgs.Empty})
+                     TempFrames.Add(TempEditor.PicOriginal.Image)
+                 Next
+             End Sub)
+        Assert.Throws(Of ArgumentException)(Function() TempFrames(0).Width)
         OnUI(Sub() TempEditor.BOK.PerformClick())
         AnswerBoxes(TempLoad)
         OnUI(Sub()
