@@ -104,10 +104,17 @@ Public Class DDriverEditor
                     Dim NewPhoto As Image = CType(MyData.GetData(DataFormats.Bitmap, True), Image)    'since I added System.Drawing.
                     If NewPhoto IsNot Nothing Then
                         If NewPhoto.Width >= 96 And NewPhoto.Height >= 96 Then
+                            Dim PreviousOriginalImage As Image = MyDriver.OriginalImage.MyImage
                             MyDriver.OriginalImage.SetImage(NewPhoto)
                             If MyEditor IsNot Nothing Then MyEditor.Dispose()
                             MyEditor = Nothing      'start with new editor settings
                             StartEditor(NewPhoto, FPhotoEditor.EImageType.Driver, MyDriver.OriginalImage)
+                            ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+                            If MyEditor.Canceled Then
+                                MyDriver.OriginalImage.SetImage(PreviousOriginalImage)
+                                MyEditor.Dispose()
+                                MyEditor = Nothing
+                            End If
                         Else
                             MsgBox("The image must be at least 96x96 pixels.")
                         End If
@@ -147,8 +154,15 @@ Public Class DDriverEditor
                 If NewPhoto.Width >= 96 And NewPhoto.Height >= 96 Then
                     If MyEditor IsNot Nothing Then MyEditor.Dispose()
                     MyEditor = Nothing      'start with new editor settings
+                    Dim PreviousOriginalImage As Image = MyDriver.OriginalImage.MyImage
                     MyDriver.OriginalImage.SetImage(NewPhoto)
                     StartEditor(NewPhoto, FPhotoEditor.EImageType.Driver, MyDriver.OriginalImage)
+                    ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+                    If MyEditor.Canceled Then
+                        MyDriver.OriginalImage.SetImage(PreviousOriginalImage)
+                        MyEditor.Dispose()
+                        MyEditor = Nothing
+                    End If
                 Else
                     MsgBox("The image must be at least 96x96 pixels.")
                 End If

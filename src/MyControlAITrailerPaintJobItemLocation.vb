@@ -92,12 +92,20 @@ Public Class MyControlAITrailerPaintJobItemLocation
             MyEditor = Nothing
 
             ' Update original image
+            Dim PreviousOriginalImage As Image = MyTrailer.LocationData(MyTrailerLocation).OriginalImage.MyImage
             MyTrailer.LocationData(MyTrailerLocation).OriginalImage.SetImage(TempImage)
 
             ' Start editor
             StartEditor(TempImage,
                         FPhotoEditor.EImageType.Other,
                         MyTrailer.LocationData(MyTrailerLocation).OriginalImage, TempSize)
+
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor
+            If MyEditor.Canceled Then
+                MyTrailer.LocationData(MyTrailerLocation).OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
 
             ' Interface
             UpdateInterface()
@@ -117,12 +125,20 @@ Public Class MyControlAITrailerPaintJobItemLocation
             MyEditor = Nothing
 
             ' Update original image
+            Dim PreviousOriginalImage As Image = MyTrailer.LocationData(MyTrailerLocation).OriginalImage.MyImage
             MyTrailer.LocationData(MyTrailerLocation).OriginalImage.SetImage(TempImage)
 
             ' Start editor
             StartEditor(TempImage,
                         FPhotoEditor.EImageType.Other,
                         MyTrailer.LocationData(MyTrailerLocation).OriginalImage, TempSize)
+
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor
+            If MyEditor.Canceled Then
+                MyTrailer.LocationData(MyTrailerLocation).OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
 
             ' Interface
             UpdateInterface()
@@ -177,9 +193,8 @@ Public Class MyControlAITrailerPaintJobItemLocation
 
         ' Load photo from clipboard
         ProcessPasteImage(MyTrailer.GetImageSize(MyTrailerLocation))
-        ' MyEditor stays Nothing until an editor has been opened. Plain And evaluates both of its
-        ' operands.
-        If MyEditor IsNot Nothing AndAlso MyEditor.OutputImage IsNot Nothing And Not MyEditor.Canceled Then
+        ' MyEditor is Nothing until an editor has been opened, and again after a cancelled one.
+        If MyEditor IsNot Nothing AndAlso MyEditor.OutputImage IsNot Nothing AndAlso Not MyEditor.Canceled Then
             PicLocation.Image = MyEditor.OutputImage
             UpdateInterface()
         End If
@@ -190,7 +205,7 @@ Public Class MyControlAITrailerPaintJobItemLocation
 
         ' Load photo from file
         ProcessLoadImage(MyTrailer.GetImageSize(MyTrailerLocation))
-        If MyEditor IsNot Nothing AndAlso MyEditor.OutputImage IsNot Nothing And Not MyEditor.Canceled Then
+        If MyEditor IsNot Nothing AndAlso MyEditor.OutputImage IsNot Nothing AndAlso Not MyEditor.Canceled Then
             PicLocation.Image = MyEditor.OutputImage
             UpdateInterface()
         End If

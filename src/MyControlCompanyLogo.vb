@@ -214,10 +214,17 @@ Public Class MyControlCompanyLogo
         Dim TempImage As Image = MyLibs.Graphics.GetImageFromClipboard(New Size With {.Width = 900, .Height = 517})
 
         If TempImage IsNot Nothing Then
+            Dim PreviousOriginalImage As Image = MyData.Mods.CompanyLogo.OriginalImage.MyImage
             MyData.Mods.CompanyLogo.OriginalImage.SetImage(CType(TempImage.Clone(), Image))
             If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
             StartEditor(TempImage, FPhotoEditor.EImageType.Other, MyData.Mods.CompanyLogo.OriginalImage)
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+            If MyEditor.Canceled Then
+                MyData.Mods.CompanyLogo.OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
         End If
 
     End Sub
@@ -229,8 +236,15 @@ Public Class MyControlCompanyLogo
         If TempImage IsNot Nothing Then
             If MyEditor IsNot Nothing Then MyEditor.Dispose()
             MyEditor = Nothing
+            Dim PreviousOriginalImage As Image = MyData.Mods.CompanyLogo.OriginalImage.MyImage
             MyData.Mods.CompanyLogo.OriginalImage.SetImage(TempImage)
             StartEditor(TempImage, FPhotoEditor.EImageType.Other, MyData.Mods.CompanyLogo.OriginalImage)
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+            If MyEditor.Canceled Then
+                MyData.Mods.CompanyLogo.OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
         End If
 
     End Sub

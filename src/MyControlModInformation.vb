@@ -110,8 +110,15 @@ Public Class MyControlModInformation
             If ModInfo.OriginalImage Is Nothing Then
                 ModInfo.OriginalImage = New ClassOriginalImage(ModInfo.Path, "ModImageOriginal.jpg", ClassOriginalImage.EImageType.Jpg)
             End If
+            Dim PreviousOriginalImage As Image = ModInfo.OriginalImage.MyImage
             ModInfo.OriginalImage.SetImage(TempImage)
             StartEditor(TempImage, FPhotoEditor.EImageType.ModImage, ModInfo.OriginalImage)
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+            If MyEditor.Canceled Then
+                ModInfo.OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
         End If
     End Sub
 
@@ -123,8 +130,15 @@ Public Class MyControlModInformation
             If ModInfo.OriginalImage Is Nothing Then
                 ModInfo.OriginalImage = New ClassOriginalImage(ModInfo.Path, "ModImageOriginal.jpg", ClassOriginalImage.EImageType.Jpg)
             End If
+            Dim PreviousOriginalImage As Image = ModInfo.OriginalImage.MyImage
             ModInfo.OriginalImage.SetImage(tempimage)
             StartEditor(tempimage, FPhotoEditor.EImageType.ModImage, ModInfo.OriginalImage)
+            ' Cancelled: the previous original stays, and the next Edit starts a new editor.
+            If MyEditor.Canceled Then
+                ModInfo.OriginalImage.SetImage(PreviousOriginalImage)
+                MyEditor.Dispose()
+                MyEditor = Nothing
+            End If
         End If
     End Sub
 

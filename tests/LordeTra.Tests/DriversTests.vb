@@ -26,9 +26,9 @@ Public Class DriversTests
     End Sub
 
     ''' <summary>
-    ''' Clicks a "Load Image" button, picks the file in the open-file box, and accepts FPhotoEditor.
+    ''' Clicks a "Load Image" button, picks the file in the open-file box, and accepts (or cancels) FPhotoEditor.
     ''' </summary>
-    Private Sub LoadPhoto(TempButton As Button, TempFile As String)
+    Private Sub LoadPhoto(TempButton As Button, TempFile As String, Optional TempAccept As Boolean = True)
         Dim TempTask = Later(Sub() TempButton.PerformClick())
         Dim TempBox = WaitForForm(Function(TempForm) TempForm.GetType.Name = "DialogForm")
         OnUI(Sub()
@@ -36,7 +36,7 @@ Public Class DriversTests
                  TempBox.Controls.OfType(Of Button).First(Function(TempControl) TempControl.Text = "Open").PerformClick()
              End Sub)
         Dim TempEditor As FPhotoEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
-        OnUI(Sub() TempEditor.BOK.PerformClick())
+        OnUI(Sub() If TempAccept Then TempEditor.BOK.PerformClick() Else TempEditor.BCancel.PerformClick())
         Assert.True(TempTask.Wait(20000))
     End Sub
 
@@ -85,6 +85,22 @@ Public Class DriversTests
         For Each TempName In {"Anna", "Bob", "Carl"}
             EditDriver(Sub() TempLibraries.BCreateNewDriver.PerformClick(), TempName, TempName = "Anna", TempPhoto)
         Next
+        ' A new photo whose editor is cancelled: Edit starts from the photo kept.
+        Dim TempNewDriver = Later(Sub() TempLibraries.BCreateNewDriver.PerformClick())
+        Dim TempDriverEditor As DDriverEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is DDriverEditor)
+        LoadPhoto(TempDriverEditor.BLoadPhoto, TempPhoto)
+        Using TempBitmap As New Bitmap(220, 150)
+            TempBitmap.Save(Path.Combine(Home, "other photo.png"))
+        End Using
+        LoadPhoto(TempDriverEditor.BLoadPhoto, Path.Combine(Home, "other photo.png"), False)
+        Dim TempEdit = Later(Sub() TempDriverEditor.BEditImage.PerformClick())
+        Dim TempPhotoEditor As FPhotoEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
+        Dim TempEdited As Size = OnUI(Function() TempPhotoEditor.SourceImage.MyImage.Size)
+        OnUI(Sub() TempPhotoEditor.BCancel.PerformClick())
+        Assert.True(TempEdit.Wait(20000))
+        OnUI(Sub() TempDriverEditor.Cancel_Button.PerformClick())
+        Assert.True(TempNewDriver.Wait(20000))
+        Assert.Equal(New Size(200, 150), TempEdited)
         Dim TempCards = OnUI(Function() TempLibraries.FlowDrivers.Controls.OfType(Of MyControlDriverInLibrary).ToList)
         EditDriver(Sub() TempCards(1).BEdit.PerformClick(), "Bert", False, "")
         Answer(Sub() TempCards(2).BRemove.PerformClick(), "Yes")

@@ -177,6 +177,25 @@ Public Class ModsTests
         Assert.Throws(Of ArgumentException)(Function() TempFrames(0).Width)
         OnUI(Sub() TempEditor.BOK.PerformClick())
         AnswerBoxes(TempLoad)
+        ' A new picture whose editor is cancelled: Edit starts from the picture kept.
+        Using TempBitmap As New Bitmap(560, 324)
+            TempBitmap.Save(Path.Combine(Home, "other.png"))
+        End Using
+        TempLoad = Later(Sub() TempInfo.BLoadPhoto.PerformClick())
+        TempFileDialog = WaitForForm(Function(TempForm) TempForm.GetType.Name = "DialogForm")
+        OnUI(Sub()
+                 TempFileDialog.Controls.OfType(Of ComboBox).First(Function(TempCombo) TempCombo.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(Home, "other.png")
+                 TempFileDialog.Controls.OfType(Of Button).First(Function(TempButton) TempButton.Text = "Open").PerformClick()
+             End Sub)
+        TempEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
+        OnUI(Sub() TempEditor.BCancel.PerformClick())
+        AnswerBoxes(TempLoad)
+        TempLoad = Later(Sub() TempInfo.BEditImage.PerformClick())
+        TempEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
+        Dim TempEdited As Size = OnUI(Function() TempEditor.SourceImage.MyImage.Size)
+        OnUI(Sub() TempEditor.BCancel.PerformClick())
+        AnswerBoxes(TempLoad)
+        Assert.Equal(New Size(552, 324), TempEdited)
         OnUI(Sub()
                  TempInfo.TName.Text = "Photo Mod"
                  TempInfo.TAuthor.Text = "Tester"

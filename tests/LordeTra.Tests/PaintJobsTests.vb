@@ -82,6 +82,8 @@ Public Class PaintJobsTests
         Dim TempMetallic As DMetallicPaintJob = OpenDialog(Of DMetallicPaintJob)(Sub() TempScreen.BAdvancedMetallic.PerformClick())
         Click(TempMetallic.BLoadFlake, Sub() ChooseFile(NewImage(128, 128)))
         CloseDialog(TempMetallic.OK_Button)
+        ' A new picture whose editor is cancelled: Edit starts from the picture kept.
+        Assert.Equal(New Size(1000, 600), SizeEditedAfterACancelledLoad(TempScreen.BLoadPhoto, TempScreen.BEditImage, NewImage(1000, 640)))
         TempMetallic = OpenDialog(Of DMetallicPaintJob)(Sub() TempScreen.BAdvancedMetallic.PerformClick())
         OnUI(Sub() TempMetallic.BRemoveFlake.PerformClick())
         CloseDialog(TempMetallic.Cancel_Button)
@@ -124,6 +126,9 @@ Public Class PaintJobsTests
         Assert.Equal("1 Beta", OnUI(Function() TempCopy.MyTrailer.Name))
         Click(TempCopy.BRename, Sub() Answer("Form", Sub(TempForm) Type(TempForm, "Gone")))
         Click(TempCopy.BRemove, Function() AnswerBox(DialogResult.Yes))
+        ' Load cancelled at the file box before any editor was opened.
+        Dim TempFirst As MyControlAITrailerPaintJobItemLocation = OnUI(Function() TempItems(0).FlowLocations.Controls.OfType(Of MyControlAITrailerPaintJobItemLocation).First)
+        Click(TempFirst.BLoadPhoto, Sub() Answer("DialogForm", Sub(TempForm) CType(Field(Field(TempForm, TempForm.GetType, "owner"), GetType(FileDialog), "cancelButton"), Button).PerformClick()))
         For Each TempLocation In OnUI(Function() TempItems(0).FlowLocations.Controls.OfType(Of MyControlAITrailerPaintJobItemLocation).ToList)
             Dim TempSize As Size = OnUI(Function() TempItems(0).MyTrailer.GetImageSize(TempLocation.MyTrailerLocation))
             Click(TempLocation.BLoadPhoto, Sub()
@@ -132,6 +137,8 @@ Public Class PaintJobsTests
                                                OnUI(Sub() TempEditor.BOK.PerformClick())
                                            End Sub)
         Next
+        Dim TempFirstSize As Size = OnUI(Function() TempItems(0).MyTrailer.GetImageSize(TempFirst.MyTrailerLocation))
+        Assert.Equal(TempFirstSize, SizeEditedAfterACancelledLoad(TempFirst.BLoadPhoto, TempFirst.BEditImage, NewImage(TempFirstSize.Width + 8, TempFirstSize.Height)))
         Dim TempPickColor = Later(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(FindControl(Of MyControlColorPickerSmall)(TempItems(0)).PicColor, {EventArgs.Empty}))
         Answer("DialogForm", Sub(TempForm)
                                  CType(Field(TempForm, TempForm.GetType, "owner"), ColorDialog).Color = Color.FromArgb(255, 0, 128, 0)
@@ -202,6 +209,25 @@ Public Class PaintJobsTests
             TempBitmap.Save(TempFile)
         End Using
         Return TempFile
+    End Function
+
+    ''' <summary>
+    ''' Loads TempFile and cancels the photo editor, then clicks Edit and cancels again; returns the size of the picture
+    ''' that Edit's editor starts from.
+    ''' </summary>
+    Private Shared Function SizeEditedAfterACancelledLoad(TempLoad As Button, TempEdit As Button, TempFile As String) As Size
+        Click(TempLoad, Sub()
+                            ChooseFile(TempFile)
+                            Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
+                            OnUI(Sub() TempEditor.BCancel.PerformClick())
+                        End Sub)
+        Dim TempSize As Size
+        Click(TempEdit, Sub()
+                            Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
+                            TempSize = OnUI(Function() TempEditor.SourceImage.MyImage.Size)
+                            OnUI(Sub() TempEditor.BCancel.PerformClick())
+                        End Sub)
+        Return TempSize
     End Function
 
     Private Shared Function SourceColor(TempX As Integer, TempY As Integer) As Color
