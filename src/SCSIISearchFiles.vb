@@ -108,9 +108,11 @@ Public Class ClassSCSSIIFile
 
         For Each TempSIIData In Data
             If TempSIIData.Keyword.StartsWith(TempStartsWithString) Then
-                ' Dictionary.Add throws on a keyword already added, so a keyword repeated
-                ' under the prefix fails here. StartsWith is case-sensitive.
-                TempData.Add(TempSIIData.Keyword, TempSIIData.Value)
+                ' A repeated array key ("name[]") is numbered by its place among the matches,
+                ' so every value is kept. StartsWith is case-sensitive.
+                Dim TempKeyword As String = TempSIIData.Keyword
+                If TempKeyword.EndsWith("[]") Then TempKeyword = TempKeyword.Insert(TempKeyword.Length - 1, TempData.Count.ToString)
+                TempData.Add(TempKeyword, TempSIIData.Value)
             End If
         Next
 

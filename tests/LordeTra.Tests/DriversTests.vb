@@ -170,6 +170,10 @@ Public Class DriversTests
         Dim TempMod = MyData.Mods.Drivers.AllMods.FindModByName("My Drivers")
         Assert.Equal({"Bert", "Anna"}, TempMod.Drivers.Select(Function(TempDriver) TempDriver.Name))
         Assert.Equal("2.5", TempMod.ModInfo.Version)
+        ' The game's driver names as one repeated array key are all read.
+        Dim TempNamesFile As New ClassSCSSIIFile
+        TempNamesFile.LoadFromText("localization_db : .driver_names" & vbLf & "{" & vbLf & " name[]: ""Adam""" & vbLf & " name[]: ""+Berta""" & vbLf & "}", "")
+        Assert.Equal({"Adam", "+Berta"}, TempNamesFile.GetKeywordsStartingWith("name[").Values)
     End Sub
 
     Private Function NewDriver(TempName As String) As ClassDataModsDriversDriver
