@@ -387,7 +387,6 @@ Public Class FModelViewer
             Dim TempID = "SetUVImageAsTexture" + ComboPieces.SelectedItem.ToString + ComboUVs.SelectedItem.ToString
             If NormalScene.Textures.ContainsKey(TempID) Then
                 NormalScene.RemoveTexture(TempID)
-                TextureNames.Remove(TempID)
             End If
 
             'Assigns the image to the UV in the part            
@@ -482,12 +481,12 @@ Public Class FModelViewer
         Dim TempID = "SetUVImageAsTexture" + ComboPieces.SelectedItem.ToString + ComboUVs.SelectedItem.ToString
         If NormalScene.Textures.ContainsKey(TempID) Then
             NormalScene.RemoveTexture(TempID)
-            TextureNames.Remove(TempID)
         End If
 
         MyLibs.UI.StartWorkingPanel(0, False, Me, True)
 
-        TextureNames.Add(TempID)
+        ' TextureNames follows ComboTextures item for item, so the generated texture, which the
+        ' combo does not list, is kept in the scene only.
         Dim TempTexture As New Class3DTexture
         TempTexture.ImageFilename = TempID
         ' The ID is not a file, so there is nothing to watch.
