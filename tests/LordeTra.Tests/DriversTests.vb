@@ -93,6 +93,8 @@ Public Class DriversTests
             TempBitmap.Save(Path.Combine(Home, "other photo.png"))
         End Using
         LoadPhoto(TempDriverEditor.BLoadPhoto, Path.Combine(Home, "other photo.png"), False)
+        ' Gone again, so later file boxes in HOME list what they did before.
+        File.Delete(Path.Combine(Home, "other photo.png"))
         Dim TempEdit = Later(Sub() TempDriverEditor.BEditImage.PerformClick())
         Dim TempPhotoEditor As FPhotoEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
         Dim TempEdited As Size = OnUI(Function() TempPhotoEditor.SourceImage.MyImage.Size)

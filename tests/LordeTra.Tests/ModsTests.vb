@@ -190,6 +190,7 @@ Public Class ModsTests
         TempEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
         OnUI(Sub() TempEditor.BCancel.PerformClick())
         AnswerBoxes(TempLoad)
+        File.Delete(Path.Combine(Home, "other.png"))
         TempLoad = Later(Sub() TempInfo.BEditImage.PerformClick())
         TempEditor = WaitForForm(Function(TempForm) TypeOf TempForm Is FPhotoEditor)
         Dim TempEdited As Size = OnUI(Function() TempEditor.SourceImage.MyImage.Size)

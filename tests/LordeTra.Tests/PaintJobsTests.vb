@@ -221,6 +221,8 @@ Public Class PaintJobsTests
                             Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
                             OnUI(Sub() TempEditor.BCancel.PerformClick())
                         End Sub)
+        ' Gone again, so later file boxes in HOME list what they did before.
+        File.Delete(TempFile)
         Dim TempSize As Size
         Click(TempEdit, Sub()
                             Dim TempEditor As FPhotoEditor = OpenDialog(Of FPhotoEditor)(Sub() Exit Sub)
